@@ -1,0 +1,4 @@
+Partial Class Frmmon
+    Inherits System.Windows.Forms.Form
+
+End Class
