@@ -600,6 +600,81 @@ Public Class Frm_reportes
     End Sub
 
     ''' <summary>
+    ''' Loads the maintenance visits (mantenimientos, zonas_mant, log_opr_mant, report_mant_hst). There is no layout of its own for this report, Spanish or English, so a plain
+    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' </summary>
+    Friend Sub cargar_mantenimientos(ByVal dts As DataSet)
+        Try
+            Dim rpt As New ReportDocument
+            rpt.SetDataSource(dts)
+            Me.CrystalReportViewer1.ReportSource = rpt
+            Me.CrystalReportViewer1.Refresh()
+        Catch ex As Exception
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the equipment list (rpt_equip). There is no layout of its own for this report, Spanish or English, so a plain
+    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' </summary>
+    Friend Sub cargar_reporte_equip(ByVal dts As DataSet)
+        Try
+            Dim rpt As New ReportDocument
+            rpt.SetDataSource(dts)
+            Me.CrystalReportViewer1.ReportSource = rpt
+            Me.CrystalReportViewer1.Refresh()
+        Catch ex As Exception
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the guard check-ins (rpt_ctr_vig). There is no layout of its own for this report, Spanish or English, so a plain
+    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' </summary>
+    Friend Sub cargar_reporte_vig_crt(ByVal dts As DataSet)
+        Try
+            Dim rpt As New ReportDocument
+            rpt.SetDataSource(dts)
+            Me.CrystalReportViewer1.ReportSource = rpt
+            Me.CrystalReportViewer1.Refresh()
+        Catch ex As Exception
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the guards' periodic reports (rpt_vig_repo). There is no layout of its own for this report, Spanish or English, so a plain
+    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' </summary>
+    Friend Sub cargar_reporte_vig_repo(ByVal dts As DataSet)
+        Try
+            Dim rpt As New ReportDocument
+            rpt.SetDataSource(dts)
+            Me.CrystalReportViewer1.ReportSource = rpt
+            Me.CrystalReportViewer1.Refresh()
+        Catch ex As Exception
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the guards' incidents (novedades). There is no layout of its own for this report, Spanish or English, so a plain
+    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' </summary>
+    Friend Sub cargar_reporte_vig_novedades(ByVal dts As DataSet)
+        Try
+            Dim rpt As New ReportDocument
+            rpt.SetDataSource(dts)
+            Me.CrystalReportViewer1.ReportSource = rpt
+            Me.CrystalReportViewer1.Refresh()
+        Catch ex As Exception
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The Handles clause ties this method to this form's FormClosed event, whatever its name. It
     ''' runs after Escape as well as after any other close.
     ''' </summary>

@@ -390,7 +390,7 @@ Partial Public Class Frmmon
                 rst97 = Nothing
 
                 ' The companion process is killed by name before the application ends.
-                cerrar_app("Rastreador GPS Gmap Tellatra")
+                cerrar_app("Rastreador_GPS_Gmap_Tellatra")
                 Application.Exit()
                 End
             End If

@@ -1812,7 +1812,7 @@ Module Module1
     ''' the insert or the overall block hands the same event to re_hist_dat, which repeats the write
     ''' through hist_dat_id.
     ''' </summary>
-    Public function hist_dat(ByVal array_hist_dat() As Object) As Boolean
+    Public function hist_dat(ByVal ParamArray array_hist_dat() As Object) As Boolean
         
         ' The array must hold at least 14 items in this fixed order: account, partition number,
         ' code, type, priority, description, account name, partition, event time, event date,

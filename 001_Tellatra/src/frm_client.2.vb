@@ -153,7 +153,7 @@ Partial Public Class frm_client
     ''' chosen. Unticking it resets the interval to zero and unticks synchronous test, which
     ''' Button4_Click refuses to save without autotest.
     ''' </summary>
-    Private Sub CheckBox1_Click1(sender As Object, e As EventArgs)
+    Private Sub CheckBox1_Click1(sender As Object, e As EventArgs) Handles CheckBox1.Click
         If CheckBox1.Checked = True And ComboBox3.Text = "" Then
             If idioma = "English" Then
                 MsgBox("Choose or Create a Partition", 48)

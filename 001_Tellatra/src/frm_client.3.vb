@@ -6,7 +6,7 @@ Partial Public Class frm_client
     ''' Supplies the translated captions; lgj_frm_client is called on it first thing in Load, before
     ''' any control is filled.
     ''' </summary>
-    Dim lengua As lenguaje
+    Dim lengua As New lenguaje
 
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox

@@ -41,7 +41,7 @@ Partial Public Class frm_client
     ''' Val reads the leading number of the combo text and gives 0 for empty or non-numeric text, so
     ''' "7" or "7 days" passes while "" stops here with a message in the current language.
     ''' </summary>
-    Private Sub Button9_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button9_Click_1(sender As Object, e As EventArgs) Handles Button9.Click
         If Val(ComboBox5.Text) > 0 Then
 
             ' The same scheduling dialog serves inactivity and autotest; the event string must be

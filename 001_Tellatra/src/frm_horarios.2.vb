@@ -3,7 +3,7 @@ Imports ADODB
 Partial Public Class frm_horarios
     Inherits System.Windows.Forms.Form
 
-    Dim lengua As lenguaje
+    Dim lengua As New lenguaje
 
     ''' <summary>
     ''' Resets every time picker to midnight and clears the three option boxes. This way a partition
@@ -74,7 +74,7 @@ Partial Public Class frm_horarios
         CheckBox3.Checked = False
     End Sub
 
-    Private Sub frm_horarios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) 'APARTIR DE AQUI EMPIEZA CARGAR DATOS DE  HORARIO
+    Private Sub frm_horarios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load 'APARTIR DE AQUI EMPIEZA CARGAR DATOS DE  HORARIO
         ' This call is outside the Try, so an error here is not caught by the handler below.
         Call lengua.lgj_frm_horario()
         Try

@@ -224,14 +224,14 @@ Partial Public Class frm_horarios
 
 #End Region
 
-    Private Sub frm_horarios_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frm_horarios_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' An ADODB State of 0 means closed. Calling Close on a recordset that is already closed
         ' raises an error, hence the check.
         If rst83.State > 0 Then
             rst83.Close()
         End If
     End Sub
-    Private Sub frm_horarios_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frm_horarios_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape saves and closes, the same as the menu item, rather than discarding changes.
             ' A schedule that fails the hour check keeps the form open. Passing Nothing for the

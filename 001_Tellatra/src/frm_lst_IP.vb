@@ -80,7 +80,7 @@ Public Class Frm_lst_IP
                             Dim zona As Integer = rst_cam("zona").Value.ToString
                             ' Only the last five characters of frm_events.Label25 are used, e.g.
                             ' "Zona 00012" gives "00012", which is passed to Valor_Dev.
-                            Dim z_cam As Integer = Valor_Dev(Right(frm_events.Label25.Text, 5))
+                            Dim z_cam As Integer = Valor_Dev(Microsoft.VisualBasic.Right(frm_events.Label25.Text, 5))
 
                             If zona = z_cam Then
 

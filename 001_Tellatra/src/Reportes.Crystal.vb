@@ -1,0 +1,54 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+' The report layouts Frm_reportes shows, a Spanish and an English (_eng) one per report. No layout
+' files exist here: each class is only a report document that carries the DataSet it is given.
+Public Class Historicos : Inherits ReportClass : End Class
+Public Class Historicos_eng : Inherits ReportClass : End Class
+Public Class Historicos_clicl : Inherits ReportClass : End Class
+Public Class Historicos_clicl_eng : Inherits ReportClass : End Class
+Public Class Reporte_Bitacora : Inherits ReportClass : End Class
+Public Class Reporte_Bitacora_eng : Inherits ReportClass : End Class
+Public Class Reporte_Datos : Inherits ReportClass : End Class
+Public Class Reporte_Datos_eng : Inherits ReportClass : End Class
+Public Class Reporte_Datos_horarios : Inherits ReportClass : End Class
+Public Class Reporte_Datos_horarios_eng : Inherits ReportClass : End Class
+Public Class Reporte_Datos_sin_adicionales : Inherits ReportClass : End Class
+Public Class Reporte_Datos_sin_adicionales_eng : Inherits ReportClass : End Class
+Public Class listado_cliente : Inherits ReportClass : End Class
+Public Class listado_cliente_eng : Inherits ReportClass : End Class
+Public Class listado_correo : Inherits ReportClass : End Class
+Public Class listado_correo_eng : Inherits ReportClass : End Class
+Public Class listado_sms_msj : Inherits ReportClass : End Class
+Public Class listado_sms_msj_eng : Inherits ReportClass : End Class
+Public Class listado_telegram : Inherits ReportClass : End Class
+Public Class listado_telegram_eng : Inherits ReportClass : End Class
+Public Class listado_panel : Inherits ReportClass : End Class
+Public Class listado_panel_eng : Inherits ReportClass : End Class
+Public Class etiqueta_cliente : Inherits ReportClass : End Class
+Public Class etiqueta_cliente_eng : Inherits ReportClass : End Class
+Public Class reporte_averia : Inherits ReportClass : End Class
+Public Class reporte_averia_eng : Inherits ReportClass : End Class
+Public Class Reporte_Datos_usuarios : Inherits ReportClass : End Class
+Public Class Reporte_Datos_usuarios_eng : Inherits ReportClass : End Class
+Public Class Reporte_Datos_usuarios_horarios : Inherits ReportClass : End Class
+Public Class Reporte_Datos_usuarios_horarios_eng : Inherits ReportClass : End Class
+Public Class Reporte_Datos_usuarios_zonas : Inherits ReportClass : End Class
+Public Class Reporte_Datos_usuarios_zonas_eng : Inherits ReportClass : End Class
+Public Class Reporte_Datos_zonas : Inherits ReportClass : End Class
+Public Class Reporte_Datos_zonas_eng : Inherits ReportClass : End Class
+Public Class Reporte_Datos_zonas_horarios : Inherits ReportClass : End Class
+Public Class Reporte_Datos_zonas_horarios_eng : Inherits ReportClass : End Class
+Public Class reporte_usuarios : Inherits ReportClass : End Class
+Public Class reporte_usuarios_eng : Inherits ReportClass : End Class
+Public Class reporte_zonas : Inherits ReportClass : End Class
+Public Class reporte_zonas_eng : Inherits ReportClass : End Class
+Public Class reporte_horario : Inherits ReportClass : End Class
+Public Class reporte_horario_eng : Inherits ReportClass : End Class
+Public Class reporte_usuario_horario : Inherits ReportClass : End Class
+Public Class reporte_usuario_horario_eng : Inherits ReportClass : End Class
+Public Class Reporte_usuario_zonas : Inherits ReportClass : End Class
+Public Class Reporte_usuario_zonas_eng : Inherits ReportClass : End Class
+Public Class reporte_zonas_horario : Inherits ReportClass : End Class
+Public Class reporte_zonas_horario_eng : Inherits ReportClass : End Class
+Public Class Reporte_usuarios_zonas_horario : Inherits ReportClass : End Class
+Public Class Reporte_usuarios_zonas_horario_eng : Inherits ReportClass : End Class

@@ -1,0 +1,35 @@
+#!/usr/bin/env bash
+# Builds 002, 003, stubs, 001 and the tests, starts MariaDB with the schema and runs the tests under
+# Mono (forms under Xvfb). Prints "N passed, N failed" last.
+set -u
+cd "$(dirname "$0")/.."
+root=$(pwd)
+
+# What a run needs: Mono, Xvfb and MariaDB from Debian (installed when missing and we are root).
+need=""
+command -v mono >/dev/null || need="$need mono-complete"
+command -v xvfb-run >/dev/null || need="$need xvfb xauth"
+command -v mariadbd >/dev/null || command -v mysqld >/dev/null || need="$need mariadb-server"
+if [ -n "$need" ] && [ "$(id -u)" = 0 ]; then
+  apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
+fi
+
+dotnet build tests/Tellatra.Tests.vbproj -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 failed"; exit 1; }
+
+scripts/db.sh start >/dev/null && scripts/db.sh reset >/dev/null || { echo "0 passed, 1 failed"; exit 1; }
+
+export MONO_IOMAP=all
+export appdata="${appdata:-/tmp/tellatra-appdata}"
+mkdir -p "$appdata/tellatra"
+cp 001_Tellatra/sonidos/*.wav "$appdata/tellatra/" 2>/dev/null || true
+
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+out=$(mktemp)
+xvfb-run -a mono "$runner" tests/bin/Debug/net48/Tellatra.Tests.dll -parallel none -noshadow "$@" 2>&1 | tee "$out"
+total=$(grep -oE "Total: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+")
+failed=$(( $(grep -oE "Failed: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0) + $(grep -oE "Errors: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0) ))
+skipped=$(grep -oE "Skipped: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0)
+rm -f "$out"
+if [ -z "$total" ]; then echo "0 passed, 1 failed"; exit 1; fi
+echo "$((total - failed - skipped)) passed, $failed failed"
+[ "$failed" = 0 ] && [ "$total" -gt 0 ]

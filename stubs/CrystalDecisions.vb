@@ -1,0 +1,76 @@
+' Stand-in for the Crystal Reports runtime (report documents and their viewer), a renderer that can't be
+' had here. A report keeps the DataSet it is given; the viewer shows each table of it that has rows in a
+' grid, one tab per table, instead of a laid-out report.
+Namespace CrystalDecisions.CrystalReports.Engine
+
+    Public Class ReportDocument
+        Private _datos As DataSet
+
+        Public Sub SetDataSource(ByVal dataSet As DataSet)
+            _datos = dataSet
+        End Sub
+
+        Public ReadOnly Property DataSet As DataSet
+            Get
+                Return _datos
+            End Get
+        End Property
+    End Class
+
+    Public Class ReportClass
+        Inherits ReportDocument
+    End Class
+
+End Namespace
+
+Namespace CrystalDecisions.Windows.Forms
+
+    Public Class CrystalReportViewer
+        Inherits UserControl
+
+        Private ReadOnly _pestanas As New TabControl
+        Private _reporte As Object
+
+        Public Property ActiveViewIndex As Integer
+        Public Property DisplayGroupTree As Boolean
+        Public Property SelectionFormula As String = ""
+        Public Property ViewTimeSelectionFormula As String = ""
+
+        Public Sub New()
+            _pestanas.Dock = DockStyle.Fill
+            Controls.Add(_pestanas)
+        End Sub
+
+        Public Property ReportSource As Object
+            Get
+                Return _reporte
+            End Get
+            Set(ByVal value As Object)
+                _reporte = value
+                _pestanas.TabPages.Clear()
+                Dim doc As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(value, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                If doc Is Nothing OrElse doc.DataSet Is Nothing Then Return
+                For Each tabla As DataTable In doc.DataSet.Tables
+                    If tabla.Rows.Count = 0 Then Continue For
+                    Dim grilla As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .DataSource = tabla}
+                    AddHandler grilla.DataError, Sub(s, e) e.ThrowException = False
+                    Dim pagina As New TabPage(tabla.TableName)
+                    pagina.Controls.Add(grilla)
+                    _pestanas.TabPages.Add(pagina)
+                Next
+            End Set
+        End Property
+    End Class
+
+End Namespace
+
+' Imported by some files of the program but nothing of them is used; a type makes the names resolve.
+Namespace CrystalDecisions.Shared
+    Friend Module Espacio
+    End Module
+End Namespace
+
+Namespace CrystalDecisions.ReportSource
+    Friend Module Espacio
+    End Module
+End Namespace
