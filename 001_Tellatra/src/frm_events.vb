@@ -567,9 +567,8 @@ Public Class frm_events
                 rst_enlace_ap = New Recordset
                 rst_enlace_ap.Open(comando_sql(dbs, "select * from temporales where cuenta_mst = ? and num_part = ?", Label2.Text, Label5.Text), , CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                 While Not rst_enlace_ap.EOF
-                    ' The row id is read into a Double from its text form. A non-numeric id would
-                    ' throw here and end the loop through the Catch, which shows the message.
-                    Dim ind As Double = rst_enlace_ap.Fields("id").Value.ToString()
+                    ' The row key (indice) is read into a Double from its text form.
+                    Dim ind As Double = rst_enlace_ap.Fields("indice").Value.ToString()
                     If Not rst_enlace_ap.Fields("prioridad").Value.ToString() = "9" Then
                         Dim textoaccion As String
 

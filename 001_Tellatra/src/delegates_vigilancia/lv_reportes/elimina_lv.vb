@@ -48,9 +48,9 @@ Module elimina_lv
                                 End If
                             Else
                                 If est_num_opr > 0 Then
-                                    rst_eli.Open("select id, estacion from no_reportes where id = '" & Replace(lv1.Items.Item(i).SubItems.Item(3).Text, "'", "''") & "' and estacion = '" & est_num_opr & "'", dbs, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+                                    rst_eli.Open("select id, estacion from no_reportes where id = '" & Replace(lv1.Items.Item(i).SubItems.Item(3).Text, "'", "''") & "' and estacion = '" & est_num_opr & "'", dbs_vigilancia, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                                 Else
-                                    rst_eli.Open("select id from no_reportes where id = '" & Replace(lv1.Items.Item(i).SubItems.Item(3).Text, "'", "''") & "'", dbs, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+                                    rst_eli.Open("select id from no_reportes where id = '" & Replace(lv1.Items.Item(i).SubItems.Item(3).Text, "'", "''") & "'", dbs_vigilancia, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                                 End If
                             End If
                             ' No row means the report is gone. Decrementing i makes the item that
