@@ -19,7 +19,7 @@ Partial Public Class frm_opclient
     Friend WithEvents Button5 As System.Windows.Forms.Button
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         Try
             ListView2.Items.Clear()
             ' Requery reloads the partitions before filtering, so the list shows current rows
@@ -44,7 +44,7 @@ Partial Public Class frm_opclient
         End Try
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Try
             If TextBox4.Text <> "" Then
                 If RadioButton4.Checked = True Or RadioButton5.Checked = True Then
@@ -103,7 +103,7 @@ Partial Public Class frm_opclient
         End Try
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Try
             If TextBox4.Text <> "" Then
                 If RadioButton4.Checked = True Or RadioButton5.Checked = True Then
@@ -189,7 +189,7 @@ Partial Public Class frm_opclient
         End Try
     End Sub
 
-    Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
         ' Letters and digits pass through upper-cased, and control keys such as Backspace and
         ' separators such as Space are kept.
         If Char.IsLetterOrDigit(e.KeyChar) Then
@@ -218,7 +218,7 @@ Partial Public Class frm_opclient
     ''' This returns the search to its starting state: both options are cleared, and stepping is
     ''' disabled until a new search starts.
     ''' </summary>
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         RadioButton4.Checked = False
         RadioButton5.Checked = False
         Button5.Enabled = True
@@ -226,21 +226,21 @@ Partial Public Class frm_opclient
         Button7.Enabled = False
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         ' Assigning Text raises TextChanged again whenever the value changes, so valida_textbox
         ' must return its input unchanged once applied, or this handler keeps calling itself.
         Me.TextBox1.Text = Tellatra.valida_textbox(Me.TextBox1.Text)
     End Sub
 
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         Me.TextBox2.Text = Tellatra.valida_textbox(Me.TextBox2.Text)
     End Sub
 
-    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
         Me.TextBox3.Text = Tellatra.valida_textbox(Me.TextBox3.Text)
     End Sub
 
-    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
         Me.TextBox4.Text = Tellatra.valida_textbox(Me.TextBox4.Text)
     End Sub
 

@@ -361,4 +361,268 @@ Partial Public Class frm_opclient
 
     End Sub
 
+    ''' <summary>
+    ''' Supplies the English captions; lgj_frm_opclient is called first thing in Load.
+    ''' </summary>
+    Dim lengua As New lenguaje
+
+    ''' <summary>
+    ''' Builds an ADODB command on dbs, binding each value in order to the next "?" placeholder as a
+    ''' wide string of at least length 1, the same way frm_client does.
+    ''' </summary>
+    Private Function comando_sql(ByVal sql As String, ByVal ParamArray valores() As String) As ADODB.Command
+        Dim cmd As New ADODB.Command
+        cmd.ActiveConnection = dbs
+        cmd.CommandText = sql
+        For Each valor As String In valores
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(valor)), valor))
+        Next
+        Return cmd
+    End Function
+
+    ''' <summary>
+    ''' Opens rst_clientes (only the clients of var_estacion when a station is set) and
+    ''' rst_particiones, which stay open for the search, list and partition handlers, and fills the
+    ''' group list and the account list.
+    ''' </summary>
+    Private Sub frm_opclient_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        lengua.lgj_frm_opclient()
+        Try
+            rst_clientes = New ADODB.Recordset
+            rst_particiones = New ADODB.Recordset
+            If Val(var_estacion) > 0 Then
+                rst_clientes.Open(comando_sql("select * from cliente where estacion = ?", var_estacion), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            Else
+                rst_clientes.Open("select * from cliente", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            End If
+            rst_particiones.Open("select * from particiones", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            ComboBox1.Items.Clear()
+            ComboBox1.Items.Add("")
+            Dim rst_grupos As New ADODB.Recordset
+            rst_grupos.Open("select nombre from grupos", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
+            Do Until rst_grupos.EOF
+                If rst_grupos.Fields("nombre").Value.ToString <> "" Then
+                    ComboBox1.Items.Add(rst_grupos.Fields("nombre").Value.ToString)
+                End If
+                rst_grupos.MoveNext()
+            Loop
+            rst_grupos.Close()
+            ListView2.Items.Clear()
+            act_lv1()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Err.Clear()
+        End Try
+    End Sub
+
+    Private Sub frm_opclient_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If rst_clientes IsNot Nothing Then
+            If rst_clientes.State > 0 Then rst_clientes.Close()
+        End If
+        If rst_particiones IsNot Nothing Then
+            If rst_particiones.State > 0 Then rst_particiones.Close()
+        End If
+    End Sub
+
+    Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the account list (account, name, address) and the "name - account" entries of
+    ''' ComboBox2 from rst_clientes. frm_client calls it after saving an account while this form is
+    ''' open.
+    ''' </summary>
+    Friend Sub act_lv1()
+        Try
+            ListView1.Items.Clear()
+            ComboBox2.Items.Clear()
+            ComboBox2.Items.Add("")
+            rst_clientes.Requery()
+            Do Until rst_clientes.EOF
+                With ListView1.Items.Add(rst_clientes.Fields("cuenta").Value.ToString)
+                    .SubItems.Add(rst_clientes.Fields("nombre").Value.ToString)
+                    .SubItems.Add(rst_clientes.Fields("direccion").Value.ToString)
+                End With
+                ComboBox2.Items.Add(rst_clientes.Fields("nombre").Value.ToString & " - " & rst_clientes.Fields("cuenta").Value.ToString)
+                rst_clientes.MoveNext()
+            Loop
+            ' Back on the first row, so the "Next" search starts from the top of the list.
+            rst_clientes.Requery()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens this form on the Add tab with the account number already typed, for an account that
+    ''' reports events but is not registered yet.
+    ''' </summary>
+    Friend Sub crear_cli(ByVal cuenta As String)
+        TabControl1.SelectedIndex = 0
+        TextBox1.Text = cuenta
+        Me.TopLevel = True
+        Me.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Opens frm_client on the account when it exists in cliente and returns True; otherwise shows a
+    ''' message and returns False.
+    ''' </summary>
+    Friend Function modif_cli(ByVal cuenta As String) As Boolean
+        Dim rst_cli As New ADODB.Recordset
+        Try
+            rst_cli.Open(comando_sql("select cuenta from cliente where cuenta = ?", cuenta), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
+            modif_cli = (rst_cli.EOF = False)
+            rst_cli.Close()
+            If modif_cli = True Then
+                frm_client.carga_cuenta(cuenta)
+                frm_client.TopLevel = True
+                frm_client.ShowDialog()
+            Else
+                If idioma = "English" Then
+                    MsgBox("The Account does not Exist", vbExclamation)
+                Else
+                    MsgBox("No Existe la Cuenta", vbExclamation)
+                End If
+            End If
+        Catch ex As Exception
+            If rst_cli.State > 0 Then rst_cli.Close()
+            MsgBox(ex.Message)
+            Err.Clear()
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Add: creates the account typed in TextBox1 in cliente with its first partition "001", then
+    ''' opens frm_client on it so its data can be filled in. An empty or already registered account
+    ''' is refused with a message.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim rst_cli As New ADODB.Recordset
+        Try
+            If TextBox1.Text = "" Then
+                If idioma = "English" Then
+                    MsgBox("Enter Account Number", vbExclamation)
+                Else
+                    MsgBox("Ingrese el número de Cuenta", vbExclamation)
+                End If
+                Exit Sub
+            End If
+            rst_cli.Open(comando_sql("select cuenta from cliente where cuenta = ?", TextBox1.Text), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
+            If rst_cli.EOF = False Then
+                rst_cli.Close()
+                If idioma = "English" Then
+                    MsgBox("The Account Already Exists", vbExclamation)
+                Else
+                    MsgBox("La Cuenta ya está Ingresada", vbExclamation)
+                End If
+                Exit Sub
+            End If
+            rst_cli.Close()
+            ' The station follows frm_client's rule: the monitor's station, or 0 when none is shown.
+            Dim estacion As String = Frmmon.Label12.Text
+            If estacion = "" Then estacion = "0"
+            comando_sql("insert into cliente (cuenta,estacion) values (?,?)", TextBox1.Text, estacion).Execute()
+            comando_sql("insert into particiones (num_part,particion,cuenta_mst,tabla,nom_cuenta,test,intervalo,telefono1,telefono2,telefono3,inactividad,llamada,sincronico,ctr_apertura) VALUES ('001','',?,'','','False',?,'','','','','False','False','False')", TextBox1.Text, FormatDateTime(CDate("00:00:00"), DateFormat.LongTime)).Execute()
+            If idioma = "English" Then
+                hist_aud(TextBox1.Text, "001", "CONFIGURATION CHANGE", "CREATING A NEW ACCOUNT", hora_mon & " - " & operador_trn & " - Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+            Else
+                hist_aud(TextBox1.Text, "001", "CAMBIO CONFIGURACION", "CREACION NUEVA CUENTA", hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+            End If
+            act_lv1()
+            frm_client.carga_cuenta(TextBox1.Text)
+            TextBox1.Text = ""
+            frm_client.TopLevel = True
+            frm_client.ShowDialog()
+        Catch ex As Exception
+            If rst_cli.State > 0 Then rst_cli.Close()
+            MsgBox(ex.Message)
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Edit: opens frm_client on the account typed in TextBox2.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If TextBox2.Text = "" Then
+            If idioma = "English" Then
+                MsgBox("Enter Account Number", vbExclamation)
+            Else
+                MsgBox("Ingrese el número de Cuenta", vbExclamation)
+            End If
+            Exit Sub
+        End If
+        If modif_cli(TextBox2.Text) = True Then
+            TextBox2.Text = ""
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Remove: after a Yes/No prompt, deletes the account typed in TextBox3 from cliente and its
+    ''' partitions, users, zones, schedules, autotest, opening and closing rows.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim rst_cli As New ADODB.Recordset
+        Try
+            If TextBox3.Text = "" Then
+                If idioma = "English" Then
+                    MsgBox("Enter Account Number", vbExclamation)
+                Else
+                    MsgBox("Ingrese el número de Cuenta", vbExclamation)
+                End If
+                Exit Sub
+            End If
+            rst_cli.Open(comando_sql("select cuenta from cliente where cuenta = ?", TextBox3.Text), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
+            If rst_cli.EOF = True Then
+                rst_cli.Close()
+                If idioma = "English" Then
+                    MsgBox("The Account does not Exist", vbExclamation)
+                Else
+                    MsgBox("No Existe la Cuenta", vbExclamation)
+                End If
+                Exit Sub
+            End If
+            rst_cli.Close()
+            Dim borra As Integer
+            If idioma = "English" Then
+                borra = MsgBox("You Want Delete Account", 4, "Delete Account")
+            Else
+                borra = MsgBox("Desea Eliminar la Cuenta", 4, "Borrar Cuenta")
+            End If
+            If borra = 6 Then
+                comando_sql("delete from cliente where cuenta = ?", TextBox3.Text).Execute()
+                For Each tabla As String In New String() {"particiones", "usuarios", "zonas", "horario", "autotest", "apertura", "cierre"}
+                    comando_sql("delete from " & tabla & " where cuenta_mst = ?", TextBox3.Text).Execute()
+                Next
+                If idioma = "English" Then
+                    hist_aud(TextBox3.Text, "", "CONFIGURATION CHANGE", "DELETE ACCOUNT", hora_mon & " - " & operador_trn & " - Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+                Else
+                    hist_aud(TextBox3.Text, "", "CAMBIO CONFIGURACION", "ELIMINA CUENTA", hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+                End If
+                TextBox3.Text = ""
+                act_lv1()
+            End If
+        Catch ex As Exception
+            If rst_cli.State > 0 Then rst_cli.Close()
+            MsgBox(ex.Message)
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' List tab: runs the listing chosen with the option buttons. Only the SMS and Telegram
+    ''' listings exist in this form (list_mensajes, list_telegram).
+    ''' </summary>
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        If RadioButton7.Checked = True Then
+            list_mensajes()
+        ElseIf RadioButton8.Checked = True Then
+            list_telegram()
+        End If
+    End Sub
+
 End Class

@@ -3,7 +3,8 @@
 ''' called whatever the chosen language is. For any value other than exactly "English", the method
 ''' returns without touching a control. Nothing here writes a non-English caption. If idioma changes
 ''' away from "English" later, captions already switched stay in English until something else
-''' rewrites them.
+''' rewrites them. Exception: the subs for forms whose Designer holds English captions (routes,
+''' GPS phones, devices, image list, device report, system) set those captions in Spanish otherwise.
 ''' </summary>
 Public Class lenguaje
 #Region "Ingles"
@@ -1088,6 +1089,142 @@ Public Class lenguaje
             frm_whats_tag_gprs.SalirToolStripMenuItem.Text = "Exit"
             frm_whats_tag_gprs.Label3.Text = "Telegram Number"
             frm_whats_tag_gprs.Label4.Text = "Reference"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Route assignment form. Its Designer title is English, so Spanish gets its own title.
+    ''' </summary>
+    Public Sub lgj_frm_aplica_rutas()
+        If idioma = "English" Then
+            frm_aplicar_rutas.Text = "Client Routes"
+            frm_aplicar_rutas.SalirToolStripMenuItem.Text = "Exit"
+            frm_aplicar_rutas.GroupBox1.Text = "Device Id"
+            frm_aplicar_rutas.ListView1.Columns(0).Text = "Account"
+            frm_aplicar_rutas.ListView1.Columns(1).Text = "Account Name"
+            frm_aplicar_rutas.ListView1.Columns(2).Text = "Part Number"
+            frm_aplicar_rutas.ListView1.Columns(3).Text = "Partition Name"
+        Else
+            frm_aplicar_rutas.Text = "Aplicar Rutas"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' GPS phones form. The Designer holds some English captions, so Spanish sets those too.
+    ''' </summary>
+    Public Sub lgj_frm_dispositivos()
+        If idioma = "English" Then
+            Frm_dispositivos.Text = "GPS Phones"
+            Frm_dispositivos.Label1.Text = "ID PHONE"
+            Frm_dispositivos.Label2.Text = "NAME"
+            Frm_dispositivos.Label3.Text = "PHONE NUMBER"
+            Frm_dispositivos.Button1.Text = "Save"
+            Frm_dispositivos.Button2.Text = "Delete"
+            Frm_dispositivos.Button3.Text = "Routes"
+            Frm_dispositivos.Button4.Text = "Assign"
+            Frm_dispositivos.ListView1.Columns(1).Text = "ID PHONE"
+            Frm_dispositivos.ListView1.Columns(2).Text = "PHONE NUMBER"
+            Frm_dispositivos.ListView1.Columns(3).Text = "NAME"
+            Frm_dispositivos.ListView1.Columns(4).Text = "ROUTE"
+        Else
+            Frm_dispositivos.Text = "Teléfonos GPS"
+            Frm_dispositivos.Label1.Text = "ID TELÉFONO"
+            Frm_dispositivos.Label3.Text = "NÚMERO DE TELÉFONO"
+            Frm_dispositivos.ListView1.Columns(1).Text = "ID TELÉFONO"
+            Frm_dispositivos.ListView1.Columns(2).Text = "NÚMERO DE TELÉFONO"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Client devices form; ListView1 must have its 18 columns.
+    ''' </summary>
+    Public Sub lgj_frm_equip_gen()
+        If idioma = "English" Then
+            frm_equipos.Text = "Devices"
+            frm_equipos.ArchivoToolStripMenuItem.Text = "File"
+            frm_equipos.ReportesToolStripMenuItem.Text = "Reports"
+            frm_equipos.SalirToolStripMenuItem.Text = "Exit"
+            frm_equipos.Label1.Text = "Devices"
+            frm_equipos.Label6.Text = "Client"
+            frm_equipos.Button1.Text = "Devices"
+            Dim columnas() As String = {"Name", "Brand", "Serial", "Model", "Version", "IP Address", "Mask", "Gateway", "MAC", _
+                                        "DNS", "Installation Date", "Asset Code", "User", "Password", "Location", "Details", "Status", "id"}
+            For i As Integer = 0 To columnas.Length - 1
+                frm_equipos.ListView1.Columns(i).Text = columnas(i)
+            Next
+        Else
+            frm_equipos.Text = "Equipos"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Camera image list form.
+    ''' </summary>
+    Public Sub lgj_frm_img_list()
+        If idioma = "English" Then
+            frm_cam_list.Text = "Images List"
+            frm_cam_list.SalirToolStripMenuItem.Text = "Exit"
+            frm_cam_list.GroupBox1.Text = "Image"
+            frm_cam_list.ListView1.Columns(0).Text = "Date"
+            frm_cam_list.ListView1.Columns(1).Text = "Time"
+            frm_cam_list.ListView1.Columns(2).Text = "Location"
+            frm_cam_list.ListView1.Columns(3).Text = "index"
+        Else
+            frm_cam_list.Text = "Lista de Imágenes"
+            frm_cam_list.GroupBox1.Text = "Imagen"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Maintenance report form: date range, client and options.
+    ''' </summary>
+    Public Sub lgj_frm_rep_mant()
+        If idioma = "English" Then
+            frm_rep_mant.Text = "Maintenance Report"
+            frm_rep_mant.Label1.Text = "Start Date"
+            frm_rep_mant.Label2.Text = "End Date"
+            frm_rep_mant.Label3.Text = "Client"
+            frm_rep_mant.CheckBox1.Text = "Excel Export"
+            frm_rep_mant.CheckBox2.Text = "Complete"
+            frm_rep_mant.CheckBox3.Text = "History"
+            frm_rep_mant.Button1.Text = "Accept"
+            frm_rep_mant.SalirToolStripMenuItem.Text = "Exit"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Device report form.
+    ''' </summary>
+    Public Sub lgj_frm_report_equ()
+        If idioma = "English" Then
+            frm_report_eq.Text = "Device Reports"
+            frm_report_eq.Label1.Text = "Device"
+            frm_report_eq.Label3.Text = "Client"
+            frm_report_eq.CheckBox1.Text = "Excel Export"
+            frm_report_eq.Button1.Text = "Accept"
+            frm_report_eq.SalirToolStripMenuItem.Text = "Exit"
+        Else
+            frm_report_eq.Text = "Reportes de Equipos"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Device types form of a client.
+    ''' </summary>
+    Public Sub lgj_frm_system_equ()
+        If idioma = "English" Then
+            Frm_system.Text = "System"
+            Frm_system.ArchivoToolStripMenuItem.Text = "File"
+            Frm_system.SalirToolStripMenuItem.Text = "Exit"
+            Frm_system.Label1.Text = "Devices"
+            Frm_system.Label3.Text = "Account"
+            Frm_system.Label5.Text = "Client"
+            Frm_system.Button1.Text = "Save"
+            Frm_system.Button2.Text = "Delete"
+            Frm_system.ListView1.Columns(0).Text = "Devices"
+            Frm_system.ListView1.Columns(1).Text = "id"
+        Else
+            Frm_system.Text = "Sistema"
         End If
     End Sub
 

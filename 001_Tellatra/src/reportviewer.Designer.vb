@@ -10,7 +10,6 @@ Partial Public Class reportviewer
     Public Sub New()
         MyBase.New()
         Me.DataSetName = "reportviewer"
-        Me.Tables.Add("logo_tellatra").Columns.Add("logo", GetType(Byte()))
         tabla("rpt_historia", "fecha", "hora", "fecha_d", "hora_d", "nombre", "particion", "tipo", "codigo", _
               "descripcion", "comentario", "num_part", "cuenta_mst", "prioridad", "fecha_organizacion", _
               "hora_organizacion", "fecha_recepcion", "hora_recepcion", "fecha_despacho", "hora_despacho", _
@@ -33,6 +32,7 @@ Partial Public Class reportviewer
         tabla("log_opr_mant", "operador", "cuenta_mst", "fecha", "hora", "id_cli")
         tabla("report_mant_hst", "cuenta_mst", "fecha", "hora", "nom_cuenta", "num_part", "particion", "tipo", "codigo", _
               "descripcion", "comentario", "opr", "linea", "receptor")
+        Me.Tables.Add("logo_tellatra").Columns.Add("logo", GetType(Byte()))
     End Sub
 
     ''' <summary>

@@ -616,13 +616,13 @@ Module Container_hst
                         Else
                             Try
                                 ' Loads the ADODB recordset into the reportviewer DataSet as table
-                                ' rpt_historia, using the OleDbDataAdapter.Fill overload that
-                                ' accepts an ADO Recordset. carga_logo runs first on the same
+                                ' rpt_historia, each row's fields going into the columns of the
+                                ' same name. carga_logo runs first on the same
                                 ' DataSet.
                                 Dim da As New OleDb.OleDbDataAdapter
                                 Dim reportviewerds As New reportviewer
                                 carga_logo(reportviewerds)
-                                da.Fill(reportviewerds, rs, "rpt_historia")
+                                Do Until rs.EOF : Dim fila As DataRow = reportviewerds.Tables("rpt_historia").NewRow() : For Each campo As ADODB.Field In rs.Fields.Cast(Of ADODB.Field)().Where(Function(c) fila.Table.Columns.Contains(c.Name)) : fila(campo.Name) = campo.Value : Next : fila.Table.Rows.Add(fila) : rs.MoveNext() : Loop
                                 Dim dt As DataTable = reportviewerds.Tables("rpt_historia")
                                 ' The DataTable is passed along with its DataSet, so DataReport
                                 ' can check the row count and hand the whole DataSet to the report

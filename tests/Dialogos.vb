@@ -1,0 +1,49 @@
+Imports System.Reflection
+
+''' <summary>
+''' Answers the modal windows that the program opens while a test drives it: it keeps the text of each
+''' MsgBox and closes it, types the next answer into an InputBox, and hands any other modal form to
+''' AlAbrir (or closes it). It runs on a timer of the test's own thread, which the modal loop pumps.
+''' </summary>
+Friend Class Dialogos
+    Implements IDisposable
+
+    Public ReadOnly Mensajes As New List(Of String)
+    Public ReadOnly Respuestas As New Queue(Of String)
+    Public AlAbrir As Action(Of Form)
+    Private ReadOnly vistos As New HashSet(Of Form)
+    Private WithEvents reloj As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        reloj.Start()
+    End Sub
+
+    Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse vistos.Contains(f) Then Continue For
+            vistos.Add(f)
+            Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If texto IsNot Nothing Then
+                Mensajes.Add(CStr(texto.GetValue(f)))
+                f.DialogResult = DialogResult.OK
+            ElseIf f.GetType().Assembly Is GetType(Interaction).Assembly Then
+                Dim caja = Todos(f).OfType(Of TextBox)().First()
+                caja.Text = If(Respuestas.Count > 0, Respuestas.Dequeue(), "")
+                f.DialogResult = DialogResult.OK
+            ElseIf AlAbrir IsNot Nothing Then
+                AlAbrir(f)
+            Else
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    Friend Shared Function Todos(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(h) {h}.Concat(Todos(h)))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        reloj.Stop()
+        reloj.Dispose()
+    End Sub
+End Class
