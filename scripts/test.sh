@@ -25,7 +25,9 @@ cp 001_Tellatra/sonidos/*.wav "$appdata/tellatra/" 2>/dev/null || true
 
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 out=$(mktemp)
-xvfb-run -a mono "$runner" tests/bin/Debug/net48/Tellatra.Tests.dll -parallel none -noshadow "$@" 2>&1 | tee "$out"
+bin=tests/bin
+[ -n "${BUILDROOT:-}" ] && bin="$BUILDROOT/Tellatra.Tests/bin"
+xvfb-run -a mono "$runner" "$bin/Debug/net48/Tellatra.Tests.dll" -parallel none -noshadow "$@" 2>&1 | tee "$out"
 total=$(grep -oE "Total: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+")
 failed=$(( $(grep -oE "Failed: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0) + $(grep -oE "Errors: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0) ))
 skipped=$(grep -oE "Skipped: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0)

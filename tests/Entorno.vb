@@ -23,7 +23,8 @@ Friend Module Entorno
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = cn
         cmd.CommandText = "insert into serv_com (campo_srv, campo_usr, campo_psw, campo_port, lenguaje, justphone) values (?, ?, ?, ?, ?, ?)"
-        For Each v In {"127.0.0.1", "tellatra", "tellatra", "3306", "Español", "True"}
+        Dim puerto = If(Environ("DB_PORT"), "")
+        For Each v In {"127.0.0.1", "tellatra", "tellatra", If(puerto = "", "3306", puerto), "Español", "True"}
             cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Len(v), v))
         Next
         cmd.Execute()

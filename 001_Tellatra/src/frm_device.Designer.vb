@@ -147,7 +147,7 @@ Partial Class frm_device
         'TextBox1
         '
         Me.TextBox1.Location = New System.Drawing.Point(132, 70)
-        Me.TextBox1.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(240, 20)
         Me.TextBox1.TabIndex = 1
         Me.TextBox1.MaxLength = 255
         Me.TextBox1.Name = "TextBox1"
@@ -163,7 +163,7 @@ Partial Class frm_device
         'TextBox2
         '
         Me.TextBox2.Location = New System.Drawing.Point(132, 98)
-        Me.TextBox2.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox2.Size = New System.Drawing.Size(240, 20)
         Me.TextBox2.TabIndex = 2
         Me.TextBox2.MaxLength = 255
         Me.TextBox2.Name = "TextBox2"
@@ -179,7 +179,7 @@ Partial Class frm_device
         'TextBox3
         '
         Me.TextBox3.Location = New System.Drawing.Point(132, 126)
-        Me.TextBox3.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox3.Size = New System.Drawing.Size(240, 20)
         Me.TextBox3.TabIndex = 3
         Me.TextBox3.MaxLength = 255
         Me.TextBox3.Name = "TextBox3"
@@ -195,7 +195,7 @@ Partial Class frm_device
         'TextBox4
         '
         Me.TextBox4.Location = New System.Drawing.Point(132, 154)
-        Me.TextBox4.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox4.Size = New System.Drawing.Size(240, 20)
         Me.TextBox4.TabIndex = 4
         Me.TextBox4.MaxLength = 255
         Me.TextBox4.Name = "TextBox4"
@@ -211,7 +211,7 @@ Partial Class frm_device
         'TextBox5
         '
         Me.TextBox5.Location = New System.Drawing.Point(132, 182)
-        Me.TextBox5.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox5.Size = New System.Drawing.Size(240, 20)
         Me.TextBox5.TabIndex = 5
         Me.TextBox5.MaxLength = 255
         Me.TextBox5.Name = "TextBox5"
@@ -227,7 +227,7 @@ Partial Class frm_device
         'TextBox6
         '
         Me.TextBox6.Location = New System.Drawing.Point(132, 210)
-        Me.TextBox6.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox6.Size = New System.Drawing.Size(240, 20)
         Me.TextBox6.TabIndex = 6
         Me.TextBox6.MaxLength = 255
         Me.TextBox6.Name = "TextBox6"
@@ -243,7 +243,7 @@ Partial Class frm_device
         'TextBox7
         '
         Me.TextBox7.Location = New System.Drawing.Point(132, 238)
-        Me.TextBox7.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox7.Size = New System.Drawing.Size(240, 20)
         Me.TextBox7.TabIndex = 7
         Me.TextBox7.MaxLength = 255
         Me.TextBox7.Name = "TextBox7"
@@ -259,7 +259,7 @@ Partial Class frm_device
         'TextBox8
         '
         Me.TextBox8.Location = New System.Drawing.Point(132, 266)
-        Me.TextBox8.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox8.Size = New System.Drawing.Size(240, 20)
         Me.TextBox8.TabIndex = 8
         Me.TextBox8.MaxLength = 255
         Me.TextBox8.Name = "TextBox8"
@@ -275,7 +275,7 @@ Partial Class frm_device
         'TextBox9
         '
         Me.TextBox9.Location = New System.Drawing.Point(132, 294)
-        Me.TextBox9.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox9.Size = New System.Drawing.Size(240, 20)
         Me.TextBox9.TabIndex = 9
         Me.TextBox9.MaxLength = 255
         Me.TextBox9.Name = "TextBox9"
@@ -283,15 +283,15 @@ Partial Class frm_device
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(420, 73)
+        Me.Label14.Location = New System.Drawing.Point(410, 73)
         Me.Label14.TabIndex = 54
         Me.Label14.Text = "DNS"
         Me.Label14.Name = "Label14"
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New System.Drawing.Point(540, 70)
-        Me.TextBox10.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox10.Location = New System.Drawing.Point(530, 70)
+        Me.TextBox10.Size = New System.Drawing.Size(240, 20)
         Me.TextBox10.TabIndex = 10
         Me.TextBox10.MaxLength = 255
         Me.TextBox10.Name = "TextBox10"
@@ -299,7 +299,7 @@ Partial Class frm_device
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(420, 101)
+        Me.Label15.Location = New System.Drawing.Point(410, 101)
         Me.Label15.TabIndex = 55
         Me.Label15.Text = "Fecha de Instalación"
         Me.Label15.Name = "Label15"
@@ -307,7 +307,7 @@ Partial Class frm_device
         'DateTimePicker1
         '
         Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        Me.DateTimePicker1.Location = New System.Drawing.Point(540, 98)
+        Me.DateTimePicker1.Location = New System.Drawing.Point(530, 98)
         Me.DateTimePicker1.Size = New System.Drawing.Size(120, 20)
         Me.DateTimePicker1.TabIndex = 11
         Me.DateTimePicker1.Name = "DateTimePicker1"
@@ -315,15 +315,15 @@ Partial Class frm_device
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(420, 129)
+        Me.Label16.Location = New System.Drawing.Point(410, 129)
         Me.Label16.TabIndex = 56
         Me.Label16.Text = "Código de Activo"
         Me.Label16.Name = "Label16"
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(540, 126)
-        Me.TextBox11.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox11.Location = New System.Drawing.Point(530, 126)
+        Me.TextBox11.Size = New System.Drawing.Size(240, 20)
         Me.TextBox11.TabIndex = 12
         Me.TextBox11.MaxLength = 255
         Me.TextBox11.Name = "TextBox11"
@@ -331,15 +331,15 @@ Partial Class frm_device
         'Label17
         '
         Me.Label17.AutoSize = True
-        Me.Label17.Location = New System.Drawing.Point(420, 157)
+        Me.Label17.Location = New System.Drawing.Point(410, 157)
         Me.Label17.TabIndex = 57
         Me.Label17.Text = "Usuario"
         Me.Label17.Name = "Label17"
         '
         'TextBox12
         '
-        Me.TextBox12.Location = New System.Drawing.Point(540, 154)
-        Me.TextBox12.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox12.Location = New System.Drawing.Point(530, 154)
+        Me.TextBox12.Size = New System.Drawing.Size(240, 20)
         Me.TextBox12.TabIndex = 13
         Me.TextBox12.MaxLength = 255
         Me.TextBox12.Name = "TextBox12"
@@ -347,15 +347,15 @@ Partial Class frm_device
         'Label18
         '
         Me.Label18.AutoSize = True
-        Me.Label18.Location = New System.Drawing.Point(420, 185)
+        Me.Label18.Location = New System.Drawing.Point(410, 185)
         Me.Label18.TabIndex = 58
         Me.Label18.Text = "Password"
         Me.Label18.Name = "Label18"
         '
         'TextBox13
         '
-        Me.TextBox13.Location = New System.Drawing.Point(540, 182)
-        Me.TextBox13.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox13.Location = New System.Drawing.Point(530, 182)
+        Me.TextBox13.Size = New System.Drawing.Size(240, 20)
         Me.TextBox13.TabIndex = 14
         Me.TextBox13.MaxLength = 255
         Me.TextBox13.Name = "TextBox13"
@@ -363,15 +363,15 @@ Partial Class frm_device
         'Label19
         '
         Me.Label19.AutoSize = True
-        Me.Label19.Location = New System.Drawing.Point(420, 213)
+        Me.Label19.Location = New System.Drawing.Point(410, 213)
         Me.Label19.TabIndex = 59
         Me.Label19.Text = "Ubicación"
         Me.Label19.Name = "Label19"
         '
         'TextBox14
         '
-        Me.TextBox14.Location = New System.Drawing.Point(540, 210)
-        Me.TextBox14.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox14.Location = New System.Drawing.Point(530, 210)
+        Me.TextBox14.Size = New System.Drawing.Size(240, 20)
         Me.TextBox14.TabIndex = 15
         Me.TextBox14.MaxLength = 255
         Me.TextBox14.Name = "TextBox14"
@@ -379,15 +379,15 @@ Partial Class frm_device
         'Label20
         '
         Me.Label20.AutoSize = True
-        Me.Label20.Location = New System.Drawing.Point(420, 241)
+        Me.Label20.Location = New System.Drawing.Point(410, 241)
         Me.Label20.TabIndex = 60
         Me.Label20.Text = "Detalles"
         Me.Label20.Name = "Label20"
         '
         'TextBox15
         '
-        Me.TextBox15.Location = New System.Drawing.Point(540, 238)
-        Me.TextBox15.Size = New System.Drawing.Size(260, 48)
+        Me.TextBox15.Location = New System.Drawing.Point(530, 238)
+        Me.TextBox15.Size = New System.Drawing.Size(240, 48)
         Me.TextBox15.TabIndex = 16
         Me.TextBox15.MaxLength = 2000
         Me.TextBox15.Multiline = True
@@ -397,15 +397,15 @@ Partial Class frm_device
         'Label21
         '
         Me.Label21.AutoSize = True
-        Me.Label21.Location = New System.Drawing.Point(420, 297)
+        Me.Label21.Location = New System.Drawing.Point(410, 297)
         Me.Label21.TabIndex = 61
         Me.Label21.Text = "Estado"
         Me.Label21.Name = "Label21"
         '
         'TextBox16
         '
-        Me.TextBox16.Location = New System.Drawing.Point(540, 294)
-        Me.TextBox16.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox16.Location = New System.Drawing.Point(530, 294)
+        Me.TextBox16.Size = New System.Drawing.Size(240, 20)
         Me.TextBox16.TabIndex = 17
         Me.TextBox16.MaxLength = 255
         Me.TextBox16.Name = "TextBox16"
