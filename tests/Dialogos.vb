@@ -19,6 +19,7 @@ Friend Class Dialogos
     End Sub
 
     Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
+        vistos.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse vistos.Contains(f) Then Continue For
             vistos.Add(f)
@@ -26,10 +27,10 @@ Friend Class Dialogos
             If texto IsNot Nothing Then
                 Mensajes.Add(CStr(texto.GetValue(f)))
                 f.DialogResult = DialogResult.OK
-            ElseIf f.GetType().Assembly Is GetType(Interaction).Assembly Then
-                Dim caja = Todos(f).OfType(Of TextBox)().First()
-                caja.Text = If(Respuestas.Count > 0, Respuestas.Dequeue(), "")
-                f.DialogResult = DialogResult.OK
+            ElseIf f.GetType() Is GetType(Form) AndAlso Todos(f).OfType(Of TextBox)().Any() Then
+                ' Mono's InputBox: a plain form with a text box; its OK button hands the text back.
+                Todos(f).OfType(Of TextBox)().First().Text = If(Respuestas.Count > 0, Respuestas.Dequeue(), "")
+                Todos(f).OfType(Of Button)().First().PerformClick()
             ElseIf AlAbrir IsNot Nothing Then
                 AlAbrir(f)
             Else
