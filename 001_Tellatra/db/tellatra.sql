@@ -201,7 +201,8 @@ CREATE TABLE IF NOT EXISTS gps_reg (
 
 CREATE TABLE IF NOT EXISTS grupos (
   id INT AUTO_INCREMENT PRIMARY KEY,
-  nombre VARCHAR(255) NULL
+  nombre VARCHAR(255) NULL,
+  descripcion VARCHAR(255) NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE IF NOT EXISTS grupos1 (
@@ -357,6 +358,9 @@ CREATE TABLE IF NOT EXISTS panel (
   numero VARCHAR(255) NULL,
   bkp_numero VARCHAR(255) NULL,
   fecha_inst VARCHAR(25) NULL,
+  holdup VARCHAR(255) NULL,
+  instalador VARCHAR(255) NULL,
+  tecnico VARCHAR(255) NULL,
   observaciones TEXT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
@@ -556,7 +560,10 @@ CREATE TABLE IF NOT EXISTS tablas (
 CREATE TABLE IF NOT EXISTS tecnicos (
   id INT AUTO_INCREMENT PRIMARY KEY,
   nombre VARCHAR(255) NULL,
-  estacion VARCHAR(15) NULL
+  estacion VARCHAR(15) NULL,
+  telefono VARCHAR(255) NULL,
+  correo VARCHAR(255) NULL,
+  empresa VARCHAR(255) NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 -- Live event queue; color holds the station number. NULL atencion_tmp means "not attended yet"

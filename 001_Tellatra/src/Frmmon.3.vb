@@ -115,8 +115,8 @@ Partial Public Class Frmmon
             Case mi9
                 matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, 2, 1)
                 If matrix.EOF = False Then
-                    Frm_lst_IP.carga_IP(ListView1.FocusedItem.SubItems(2).Text, ListView1.FocusedItem.SubItems(5).Text, Boolean.Parse("False"))
-                    Frm_lst_IP.ShowDialog()
+                    ' carga_IP shows the list itself (modally) when status is False.
+                    Frm_lst_IP.carga_IP(ListView1.FocusedItem.SubItems(2).Text, matrix.Fields("nom_cuenta").Value.ToString(), Boolean.Parse("False"))
                 End If
                 matrix.Close()
             Case mi10

@@ -413,7 +413,7 @@ Partial Public Class Frmmon
         Dim Proceso1 As Process
         For Each Proceso1 In System.Diagnostics.Process.GetProcesses
             If Not Proceso1 Is Nothing Then
-                If Proceso1.ProcessName.ToString = proceso Then
+                If es_proceso(Proceso1, proceso) Then
                     Try
                         Proceso1.Kill()
                     Catch ex As Exception

@@ -433,9 +433,9 @@ Partial Public Class Frmmon
                 Dim rst_gps_reg As New ADODB.RecordsetClass
                 rst_gps_reg.Open("select cuenta_mst from gps_reg", dbs, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockReadOnly)
 
-                ' GetProcessesByName takes the process name without ".exe". The tracker is started
-                ' only when gps_reg has at least one row and no copy is already running.
-                If rst_gps_reg.EOF = False AndAlso (Process.GetProcessesByName("Rastreador_GPS_Gmap_Tellatra").Length) = 0 Then
+                ' The process name is taken without ".exe" (es_proceso also finds it under Mono). The
+                ' tracker is started only when gps_reg has at least one row and no copy is already running.
+                If rst_gps_reg.EOF = False AndAlso (Process.GetProcesses().Count(Function(p) es_proceso(p, "Rastreador_GPS_Gmap_Tellatra"))) = 0 Then
                     Process.Start(Environ("appdata") & "\tellatra\Rastreador_GPS_Gmap_Tellatra.exe")
                 End If
                 rst_gps_reg.Close()

@@ -48,17 +48,17 @@ Partial Public Class Frmmon
             ' empty list, plays nothing, but the pending count below is still refreshed.
             If ListView1.Items.Count > 0 Then
                 If ListView1.Items(0).Text = "1" Then
-                    My.Computer.Audio.Play(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\tellatra\s1.wav")
+                    My.Computer.Audio.Play(Environ("appdata") & "\tellatra\s1.wav")
                 ElseIf ListView1.Items(0).Text = "2" Then
-                    My.Computer.Audio.Play(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\tellatra\s2.wav")
+                    My.Computer.Audio.Play(Environ("appdata") & "\tellatra\s2.wav")
                 ElseIf ListView1.Items(0).Text = "3" Then
-                    My.Computer.Audio.Play(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\tellatra\s3.wav")
+                    My.Computer.Audio.Play(Environ("appdata") & "\tellatra\s3.wav")
                 ElseIf ListView1.Items(0).Text = "4" Then
-                    My.Computer.Audio.Play(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\tellatra\s4.wav")
+                    My.Computer.Audio.Play(Environ("appdata") & "\tellatra\s4.wav")
                 ElseIf ListView1.Items(0).Text = "5" Then
-                    My.Computer.Audio.Play(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\tellatra\s5.wav")
+                    My.Computer.Audio.Play(Environ("appdata") & "\tellatra\s5.wav")
                 ElseIf ListView1.Items(0).Text = "6" Then
-                    My.Computer.Audio.Play(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\tellatra\s6.wav")
+                    My.Computer.Audio.Play(Environ("appdata") & "\tellatra\s6.wav")
                 End If
                 
             End If
@@ -78,8 +78,13 @@ Partial Public Class Frmmon
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
         ' NET TIME sets this machine's clock from the server named in campo_srv, with its window
         ' hidden. Shell returns without waiting by default, so registro() and the insert below can
-        ' run before the clock has been set.
-        Shell("NET TIME \\" & server_rst.Fields("campo_srv").Value.ToString & " /set /yes", AppWinStyle.Hide)
+        ' run before the clock has been set. Where NET is missing the failure is ignored, so Load
+        ' still goes on to start the list threads and timers.
+        Try
+            Shell("NET TIME \\" & server_rst.Fields("campo_srv").Value.ToString & " /set /yes", AppWinStyle.Hide)
+        Catch ex As Exception
+            Err.Clear()
+        End Try
 
         registro()
 
@@ -356,7 +361,8 @@ Partial Public Class Frmmon
         If CheckBox2.Checked = False Then
             Dim rst2 As New Recordset
             Try
-                For Each frm As Form In Application.OpenForms
+                ' A copy of the list: closing a pop-up takes it out of OpenForms.
+                For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
                     If InStr(frm.Name, "pop_up_frm") > 0 Then
                         rst2 = New Recordset
                         ' Only forms whose index is found in vt_pop_up are passed on. The

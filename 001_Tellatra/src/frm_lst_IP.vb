@@ -285,6 +285,8 @@ Public Class Frm_lst_IP
                                         If rst("password").Value.ToString <> "" Then
                                             form_web1.cargar_web("http://" & rst("usuario").Value.ToString & ":" & rst("password").Value.ToString & "@" & rst("direccion_ip").Value.ToString, Me.Label2.Text, Me.Label4.Text, rst("area").Value.ToString)
                                             form_web1.Show()
+                                            ' Otherwise the bare address below would replace the page with credentials.
+                                            Exit Select
                                         Else
                                             form_web1.cargar_web(rst("direccion_ip").Value.ToString, Me.Label2.Text, Me.Label4.Text, rst("area").Value.ToString)
                                             form_web1.Show()

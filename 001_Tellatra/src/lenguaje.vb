@@ -282,8 +282,8 @@ Public Class lenguaje
             frm_correos_group.Button2.Text = "Delete"
             frm_correos_group.ListView1.Columns(1).Text = "Mail"
             frm_correos_group.ListView2.Columns(0).Text = "Type"
-            frm_correos.Label3.Text = "Email Address"
-            frm_correos.Label4.Text = "Reference"
+            frm_correos_group.Label3.Text = "Email Address"
+            frm_correos_group.Label4.Text = "Reference"
         End If
     End Sub
     Public Sub lgj_frm_correos_tag_gprs()
@@ -293,8 +293,8 @@ Public Class lenguaje
             frm_correos_tag_gprs.Button2.Text = "Delete"
             frm_correos_tag_gprs.ListView1.Columns(1).Text = "Mail"
             frm_correos_tag_gprs.ListView2.Columns(0).Text = "Type"
-            frm_correos.Label3.Text = "Email Address"
-            frm_correos.Label4.Text = "Reference"
+            frm_correos_tag_gprs.Label3.Text = "Email Address"
+            frm_correos_tag_gprs.Label4.Text = "Reference"
         End If
     End Sub
     ''' <summary>
@@ -863,12 +863,12 @@ Public Class lenguaje
             frm_sms_group.Button2.Text = "Delete"
             frm_sms_group.ListView1.Columns(0).Text = "Id"
             frm_sms_group.ListView1.Columns(1).Text = "Number"
-            frm_sms.ListView1.Columns(2).Text = "Reference"
+            frm_sms_group.ListView1.Columns(2).Text = "Reference"
             frm_sms_group.ListView2.Columns(0).Text = "Type"
             frm_sms_group.SalirToolStripMenuItem.Text = "Exit"
 
-            frm_sms.Label3.Text = "SMS Number"
-            frm_sms.Label4.Text = "Reference"
+            frm_sms_group.Label3.Text = "SMS Number"
+            frm_sms_group.Label4.Text = "Reference"
         End If
     End Sub
 
@@ -887,12 +887,12 @@ Public Class lenguaje
             frm_sms_tag_gprs.Button2.Text = "Delete"
             frm_sms_tag_gprs.ListView1.Columns(0).Text = "Id"
             frm_sms_tag_gprs.ListView1.Columns(1).Text = "Number"
-            frm_sms.ListView1.Columns(2).Text = "Reference"
+            frm_sms_tag_gprs.ListView1.Columns(2).Text = "Reference"
             frm_sms_tag_gprs.ListView2.Columns(0).Text = "Type"
             frm_sms_tag_gprs.SalirToolStripMenuItem.Text = "Exit"
 
-            frm_sms.Label3.Text = "SMS Number"
-            frm_sms.Label4.Text = "Reference"
+            frm_sms_tag_gprs.Label3.Text = "SMS Number"
+            frm_sms_tag_gprs.Label4.Text = "Reference"
         End If
     End Sub
     ''' <summary>

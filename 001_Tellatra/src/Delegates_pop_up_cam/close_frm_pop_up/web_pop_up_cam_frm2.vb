@@ -32,7 +32,8 @@ Module container_pop_up
                     ' Finds the player by the name it is given when the pop-up is built.
                     If con.Name = "AxVLCPlugin21" Then
                         Try
-                            Dim vlc = New axvlc_control(con)
+                            ' The pop-up's own player is stopped (not a new wrapper around it).
+                            Dim vlc As AxVLCPlugin2 = con
                             ' Stop has its own catch, so a failed stop still reaches Dispose.
                             Try
                                 vlc.CreateControl()

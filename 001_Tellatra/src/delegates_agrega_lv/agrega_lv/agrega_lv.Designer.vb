@@ -76,7 +76,9 @@ Public Module agrega_lv
                                     cnn_99 = Nothing
                                     Exit Sub
                                 Else
-                                    If lv1.FindItemWithText(Val(indice)) IsNot Nothing Then
+                                    ' Listed already when an item holds this indice in column 9; text
+                                    ' in another column that starts with it does not count.
+                                    If lv1.Items.Cast(Of ListViewItem)().Any(Function(x) x.SubItems(9).Text = indice) Then
                                         GoTo salta_grid
                                     End If
                                 End If

@@ -163,9 +163,9 @@ Namespace delegates_vigilancia.lv_ingreso
                         ' already in the list.
                         Do While Not rst_agr.EOF()
                             indice = rst_agr.Fields("id").Value.ToString()
-                            ' A row is added only when no list item already shows its id. An empty
-                            ' list skips the search.
-                            If lv.Items.Count <= 0 OrElse lv.FindItemWithText(Val(indice)) Is Nothing Then
+                            ' A row is added only when no list item holds its id in the id column.
+                            ' An empty list skips the search.
+                            If lv.Items.Count <= 0 OrElse Not lv.Items.Cast(Of ListViewItem)().Any(Function(x) x.SubItems(6).Text = indice) Then
                                 ' Green on AliceBlue marks check-in rows.
                                 color1 = Color.Green
                                 color2 = Color.AliceBlue
@@ -321,8 +321,8 @@ Namespace delegates_vigilancia.lv_faltos
                         Do While Not rst_agr.EOF()
                             indice = rst_agr.Fields("id").Value.ToString()
                             ' An empty list skips the search. Otherwise a row is added only when
-                            ' no item already shows its id.
-                            If lv.Items.Count <= 0 OrElse lv.FindItemWithText(Val(indice)) Is Nothing Then
+                            ' no item holds its id in the id column.
+                            If lv.Items.Count <= 0 OrElse Not lv.Items.Cast(Of ListViewItem)().Any(Function(x) x.SubItems(5).Text = indice) Then
                                 ' Cyan on AliceBlue marks missed check-ins.
                                 color1 = Color.Cyan
                                 color2 = Color.AliceBlue
@@ -466,7 +466,7 @@ Namespace delegates_vigilancia.lv_reportes
                         End If
                         Do While Not rst_agr.EOF()
                             indice = rst_agr.Fields("id").Value.ToString()
-                            If lv.Items.Count <= 0 OrElse lv.FindItemWithText(Val(indice)) Is Nothing Then
+                            If lv.Items.Count <= 0 OrElse Not lv.Items.Cast(Of ListViewItem)().Any(Function(x) x.SubItems(3).Text = indice) Then
                                 ' Same colours as missed check-ins.
                                 color1 = Color.Cyan
                                 color2 = Color.AliceBlue

@@ -37,8 +37,8 @@ Module elimina_lv
                             End If
                             rst_eli = New Recordset()
                             ' With a client chosen, rows are matched on the last four characters
-                            ' of the combo text against dbs_vigilancia, so "Client 0123" gives
-                            ' cuenta_mst '0123'. Without one, only the id is matched, against dbs.
+                            ' of the combo text, so "Client 0123" gives cuenta_mst '0123'. Without
+                            ' one, only the id is matched. Every branch reads dbs_vigilancia.
                             If cliente.Text <> "" Then
                                 ' A positive est_num_opr also limits the match to that station.
                                 If est_num_opr > 0 Then
