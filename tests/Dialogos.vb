@@ -23,6 +23,7 @@ Friend Class Dialogos
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse vistos.Contains(f) Then Continue For
             vistos.Add(f)
+            AddHandler f.VisibleChanged, Sub(o, a) If Not f.Visible Then vistos.Remove(f)
             Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If texto IsNot Nothing Then
                 Mensajes.Add(CStr(texto.GetValue(f)))

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Issue 10: the guard-vigilance window (Frmmon menu Control Vigilancia → Frm_Vig_Registros) with the
 ''' forms it opens, and the equipment register (Frmmon menu Registro Equipos → frm_equipos → Frm_system
-''' → frm_device). Accounts 1071…1079.
+''' → frm_device). Accounts 1071…1083.
 ''' </summary>
 Public Class VigilanciaTests
 
@@ -31,7 +31,7 @@ Public Class VigilanciaTests
     End Sub
 
     <Fact>
-    Public Sub ControlVigilanciaAbreLaVentanaConSusListasYSusCincoEntradas()
+    Public Sub ControlVigilanciaAbreLaVentanaConSusListasYLosFormulariosDeSuMenu()
         Sql("insert into vigilancia.siglas (cuenta_mst, cliente, sigla, estacion) values (?, ?, ?, ?)", "1071", "VIG UNO - 1071", "VU1", "")
         Sql("insert into vigilancia.ingreso (id, cuenta_mst, cliente, vigilante, empresa, turno, puestos, evento, fecha, estacion) values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
             "7101", "1071", "VIG UNO - 1071", "JUAN", "EMP - 1", "DIA", "PUERTA", "INGRESO", "2024-05-01 08:00:00", "0")
@@ -39,8 +39,11 @@ Public Class VigilanciaTests
             "7102", "1071", "VIG UNO - 1071", "EMP - 1", "NOCHE", "PUERTA", "2024-05-01 20:00:00", "0")
         Sql("insert into vigilancia.no_reportes (id, cuenta_mst, cliente, empresa, puesto, estacion) values (?, ?, ?, ?, ?, ?)",
             "7103", "1071", "VIG UNO - 1071", "EMP - 1", "PUERTA", "0")
+        ' As at the program's start: the window opens the vigilance connection itself.
+        If dbs_vigilancia IsNot Nothing AndAlso dbs_vigilancia.State > 0 Then dbs_vigilancia.Close()
+        dbs_vigilancia = Nothing
         Formas.Frmmon.ControlVigilanciaToolStripMenuItem.PerformClick()
-        Dim v = Formas.Frm_Vig_Registros
+        Dim v = Ventana
         Try
             Assert.True(v.Visible)
             Assert.Equal(1, CInt(dbs_vigilancia.State))
@@ -74,7 +77,7 @@ Public Class VigilanciaTests
             Sql("insert into vigilancia.ingreso (id, cuenta_mst, cliente, vigilante, empresa, turno, puestos, evento, fecha, estacion) values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
                 fila(0), "1072", "VIG DOS - 1072", "ANA", "EMP - 1", "DIA", "PUERTA", "INGRESO", fila(1), "0")
         Next
-        Dim v = Formas.Frm_Vig_Registros
+        Dim v = Ventana
         v.Show()
         Try
             v.ComboBox1.Text = "VIG DOS - 1072"
@@ -106,6 +109,11 @@ Public Class VigilanciaTests
                 f.TextBox1.Text = "VS4"
                 f.Button1.PerformClick()
                 Assert.Equal("VS4", Valor("select group_concat(sigla) from vigilancia.siglas where cuenta_mst = ?", "1073"))
+                ' Closing, it has the window list the client of the new sigla.
+                f.Close()
+                Assert.Contains("VIG SIGLA - 1073", Ventana.ComboBox1.Items.Cast(Of Object)().Select(Function(x) x.ToString()))
+                f = Formas.Frm_Siglas
+                f.Show()
                 Elegir(f.ListView1, "VS4")
                 f.Button2.PerformClick()
                 Assert.Equal("0", Valor("select count(*) from vigilancia.siglas where cuenta_mst = ?", "1073"))
@@ -175,19 +183,20 @@ Public Class VigilanciaTests
         Try
             Using d As New Dialogos
                 f.Button1.PerformClick()
-                For Each hora In {7, 7, 9}
+                ' Hour and Tuesday: the second save differs from the first only in its days, which
+                ' are not part of the key.
+                For Each vez In {({7, 0}), ({7, 1}), ({9, 0})}
                     f.ComboBox1.Text = "VIG DUP - 1076"
                     f.ComboBox2.Text = "NOCHE"
                     f.ComboBox3.Text = "PUERTA NORTE"
                     f.ComboBox4.Text = empresa
-                    f.DateTimePicker1.Value = Today.AddHours(hora)
-                    ' Days are not part of the key: the second save differs only there.
-                    f.CheckBox2.Checked = (hora = 7 AndAlso d.Mensajes.Count = 1)
+                    f.DateTimePicker1.Value = Today.AddHours(vez(0))
+                    f.CheckBox2.Checked = (vez(1) = 1)
                     f.Button1.PerformClick()
                 Next
                 Assert.Equal({"Seleccione Cliente", "El Registro ya Existe"}, d.Mensajes)
             End Using
-            Assert.Equal("07:00:00,09:00:00", Valor("select group_concat(hora order by hora) from vigilancia.control_ingreso where cuenta_mst = ?", "1076"))
+            Assert.Equal("07:00:00 False,09:00:00 False", Valor("select group_concat(concat(hora, ' ', martes) order by hora) from vigilancia.control_ingreso where cuenta_mst = ?", "1076"))
         Finally
             f.Close()
             Ventana.Close()
@@ -320,37 +329,39 @@ Public Class VigilanciaTests
         Dim r = Formas.Frm_rep_vig
         r.Show()
         Try
+            ' Each search with a Dialogos of its own: the report window, the same form each time,
+            ' opens again before a Dialogos in use could see it closed.
             Dim vistas As New List(Of String)
-            Using d As New Dialogos
-                d.AlAbrir = Sub(f)
-                                IO.File.AppendAllText("/tmp/i10.txt", "abre " & f.Name & vbLf)
-                                Try
-                                Dim t = Tabla(f, If(r.RadioButton1.Checked, "rpt_ctr_vig", "novedades"))
-                                vistas.Add(String.Join(" ", t.Rows.Cast(Of DataRow)().Select(Function(x) x("fecha") & If(r.RadioButton1.Checked, "", " " & x("hora"))).OrderBy(Function(x) x)))
-                                Catch ex As Exception
-                                IO.File.AppendAllText("/tmp/i10.txt", ex.ToString() & vbLf)
-                                End Try
-                                f.Close()
-                            End Sub
-                r.DateTimePicker1.Value = #2/12/2030#
-                r.DateTimePicker2.Value = #2/10/2030#
-                r.Button1.PerformClick()
-                r.DateTimePicker1.Value = #2/10/2030#
-                r.DateTimePicker2.Value = #2/12/2030#
-                r.Button1.PerformClick()
-                r.RadioButton1.Checked = True
-                r.ComboBox1.Text = "VIG FILTRO - 1081"
-                r.Button1.PerformClick()
-                r.ComboBox1.Text = ""
-                r.Button1.PerformClick()
-                est_num_opr = 7
-                r.Button1.PerformClick()
-                est_num_opr = estacion
-                r.RadioButton3.Checked = True
-                r.ComboBox1.Text = "VIG FILTRO - 1081"
-                r.Button1.PerformClick()
-                Assert.Equal({"Corrija el Intervalo de Fechas", "Elija un Tipo de Reporte"}, d.Mensajes)
-            End Using
+            Dim mensajes As New List(Of String)
+            Dim buscar = Sub()
+                             Using d As New Dialogos
+                                 d.AlAbrir = Sub(f)
+                                                 Dim t = Tabla(f, If(r.RadioButton1.Checked, "rpt_ctr_vig", "novedades"))
+                                                 vistas.Add(String.Join(" ", t.Rows.Cast(Of DataRow)().Select(Function(x) x("fecha") & If(r.RadioButton1.Checked, "", " " & x("hora"))).OrderBy(Function(x) x)))
+                                                 f.Close()
+                                             End Sub
+                                 r.Button1.PerformClick()
+                                 mensajes.AddRange(d.Mensajes)
+                             End Using
+                         End Sub
+            r.DateTimePicker1.Value = #2/12/2030#
+            r.DateTimePicker2.Value = #2/10/2030#
+            buscar()
+            r.DateTimePicker1.Value = #2/10/2030#
+            r.DateTimePicker2.Value = #2/12/2030#
+            buscar()
+            r.RadioButton1.Checked = True
+            r.ComboBox1.Text = "VIG FILTRO - 1081"
+            buscar()
+            r.ComboBox1.Text = ""
+            buscar()
+            est_num_opr = 7
+            buscar()
+            est_num_opr = estacion
+            r.RadioButton3.Checked = True
+            r.ComboBox1.Text = "VIG FILTRO - 1081"
+            buscar()
+            Assert.Equal({"Corrija el Intervalo de Fechas", "Elija un Tipo de Reporte"}, mensajes)
             Assert.Equal({"2030-02-10 08:00:00 2030-02-12 23:59:59",
                           "2030-02-10 08:00:00 2030-02-11 12:00:00 2030-02-12 23:59:59",
                           "2030-02-11 12:00:00 2030-02-12 23:59:59",
@@ -369,8 +380,9 @@ Public Class VigilanciaTests
             Sql("insert into vigilancia.registros_repo (cuenta_mst, cliente, empresa, puesto, latitud, longitud, id_disp, fecha, estacion) values (?, ?, ?, ?, ?, ?, ?, ?, ?)",
                 "1080", "VIG XLS - 1080", "EMP - 1", "PUERTA", "-0.18", "-78.47", "D1080", fecha, "")
         Next
-        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "vigilancia_1080.xls")
-        IO.File.Delete(archivo)
+        ' In a folder of its own: the save dialog lists the folder on a thread of its own.
+        Dim carpeta = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "vig_" & Guid.NewGuid().ToString("N"))).FullName
+        Dim archivo = IO.Path.Combine(carpeta, "vigilancia_1080.xls")
         Dim v = Ventana
         v.Show()
         Formas.Frm_rep_vig = Nothing
@@ -379,10 +391,16 @@ Public Class VigilanciaTests
         Try
             Dim abiertos As New List(Of String)
             Using d As New Dialogos
-                ' The save dialog shows the name already chosen; closing it keeps that name.
+                ' The save dialog shows the name already chosen; closing it keeps that name. It is
+                ' closed once it has listed the folder, which its own thread does.
                 d.AlAbrir = Sub(f)
                                 abiertos.Add(f.Text)
-                                f.Close()
+                                Dim espera As New Timer With {.Interval = 1500}
+                                AddHandler espera.Tick, Sub()
+                                                            espera.Dispose()
+                                                            f.Close()
+                                                        End Sub
+                                espera.Start()
                             End Sub
                 r.DateTimePicker1.Value = #3/10/2030#
                 r.DateTimePicker2.Value = #3/10/2030#
@@ -402,7 +420,52 @@ Public Class VigilanciaTests
         Finally
             r.Close()
             v.Close()
+            IO.Directory.Delete(carpeta, True)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub RegistroDeEquiposGuardaElSistemaYElDispositivoDeUnaCuenta()
+        Cliente("1083", "EQUIPOS DIEZ")
+        Dim valores = {"CAMARA 1", "HIKVISION", "SN1083", "DS-2CD", "V5.4", "192.168.10.83", "255.255.255.0", "192.168.10.1", "AA:BB:CC:DD:EE:83", "8.8.8.8", "ACT-1083", "admin", "clave", "PUERTA", "EXTERIOR", "ACTIVO"}
+        Dim lista As String = ""
+        Dim sistemas As String = ""
+        Using d As New Dialogos
+            d.AlAbrir = Sub(f)
+                            f.BeginInvoke(Sub()
+                                              If TypeOf f Is frm_equipos Then
+                                                  Dim e = CType(f, frm_equipos)
+                                                  e.ComboBox2.Text = "EQUIPOS DIEZ - 1083"
+                                                  e.Button1.PerformClick()
+                                                  sistemas = String.Join(",", e.ComboBox1.Items.Cast(Of Object)())
+                                                  e.ComboBox1.Text = e.ComboBox1.Items(1).ToString()
+                                                  lista = String.Join("|", e.ListView1.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(17).Select(Function(x) x.Text))
+                                              ElseIf TypeOf f Is Frm_system Then
+                                                  Dim s = CType(f, Frm_system)
+                                                  s.TextBox1.Text = "CCTV"
+                                                  s.Button1.PerformClick()
+                                                  Elegir(s.ListView1, "CCTV")
+                                                  LlamarPrivado(s, "ContextMenuStrip1_ItemClicked", s.ContextMenuStrip1, New ToolStripItemClickedEventArgs(New ToolStripMenuItem("Dispositivos")))
+                                              Else
+                                                  Dim dv = CType(f, frm_device)
+                                                  Dim cajas = {dv.TextBox1, dv.TextBox2, dv.TextBox3, dv.TextBox4, dv.TextBox5, dv.TextBox6, dv.TextBox7, dv.TextBox8, dv.TextBox9, dv.TextBox10, dv.TextBox11, dv.TextBox12, dv.TextBox13, dv.TextBox14, dv.TextBox15, dv.TextBox16}
+                                                  For i = 0 To 15
+                                                      cajas(i).Text = valores(i)
+                                                  Next
+                                                  dv.DateTimePicker1.Value = #3/15/2024#
+                                                  dv.Button1.PerformClick()
+                                              End If
+                                              f.Close()
+                                          End Sub)
+                        End Sub
+            Formas.Frmmon.RegistroEquiposToolStripMenuItem.PerformClick()
+            Assert.Empty(d.Mensajes)
+        End Using
+        Dim sistema = Valor("select id from reg_equipos.sistemas where cuenta_mst = ? and equipo = ? and nom_cuenta = ?", "1083", "CCTV", "EQUIPOS DIEZ")
+        Assert.Equal(",CCTV(" & sistema & ")", sistemas)
+        Assert.Equal(String.Join("|", valores.Take(10)) & "|15/03/2024|" & String.Join("|", valores.Skip(10)),
+                     Valor("select concat_ws('|', nombre, marca, serie, modelo, version, direccion_ip, mask, gateway, direccion_mac, dns, fecha_install, cod_activo, usuario, password, ubicacion, detalles, estado) from reg_equipos.dispositivos where id_sistema = ?", sistema))
+        Assert.Equal(String.Join("|", valores.Take(10)) & "|15/03/2024|" & String.Join("|", valores.Skip(10)), lista)
     End Sub
 
     ''' <summary>A guard check-in of registros (vigilancia) at fecha ('yyyy-MM-dd HH:mm:ss').</summary>
@@ -411,7 +474,7 @@ Public Class VigilanciaTests
             cuenta, cliente, "EMP - 1", "JUAN", "DIA", "PUERTA", "INGRESO", "-0.18", "-78.47", "D" & cuenta, fecha, estacion)
     End Sub
 
-    ''' <summary>The table named of the DataSet that the report window (Frm_reportes) was handed.</summary>
+    ''' <summary>The table of that name in the DataSet that the report window (Frm_reportes) was handed.</summary>
     Private Shared Function Tabla(f As Form, nombre As String) As DataTable
         Return CType(CType(f, Frm_reportes).CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSet.Tables(nombre)
     End Function
