@@ -18,7 +18,9 @@ Public Class frm_desh
                 ' CDate throws on a null or non-date fecha or hora. The catch then shows the
                 ' message, and the list keeps only the rows added before the bad one.
                 With ListView1.Items.Add(FormatDateTime(CDate(rst80.Fields("fecha").Value.ToString), DateFormat.ShortDate))
-                    .SubItems.Add(1).Text = FormatDateTime(CDate(rst80.Fields("hora").Value.ToString), DateFormat.LongTime)
+                    ' The time is shown as HH:mm:ss, the form hora_mon stores, so Eliminar's delete
+                    ' finds the row (the long-time pattern drops the hour's leading zero).
+                    .SubItems.Add(1).Text = Format(CDate(rst80.Fields("hora").Value.ToString), "HH:mm:ss")
                     .SubItems.Add(2).Text = rst80.Fields("cuenta_mst").Value.ToString
                     .SubItems.Add(3).Text = rst80.Fields("nom_cuenta").Value.ToString
                     .SubItems.Add(4).Text = rst80.Fields("opr").Value.ToString
@@ -169,8 +171,7 @@ Public Class frm_desh
                         If Not rst93.EOF Then
 
                             ' The delete matches fecha, hora and cuenta_mst against the text shown
-                            ' in the list. That text is the formatted date and time, not the raw
-                            ' stored value.
+                            ' in the list, which actualiza_lv1 formats as they are stored.
                             dbs.Execute("DELETE from deshabilitada where fecha = '" & sql_txt(ListView1.FocusedItem.Text) & "' and hora = '" & sql_txt(ListView1.FocusedItem.SubItems(1).Text) & "' and cuenta_mst = '" & sql_txt(ListView1.FocusedItem.SubItems(2).Text) & "'")
                             If idioma = "English" Then
                                 Call hist_dat_id(ListView1.FocusedItem.SubItems(2).Text, "001", "CTDH", "ENABLED ACCOUNT", "9", "ENABLED ACCOUNT", ListView1.FocusedItem.SubItems(3).Text, rst93.Fields("particion").Value.ToString, hora_mon, fecha_mon, "", "0", "0", "")
