@@ -27,7 +27,7 @@ runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.conso
 out=$(mktemp)
 bin=tests/bin
 [ -n "${BUILDROOT:-}" ] && bin="$BUILDROOT/Tellatra.Tests/bin"
-timeout -k 10 2400 xvfb-run -a mono "$runner" "$bin/Debug/net48/Tellatra.Tests.dll" -parallel none -noshadow "$@" 2>&1 | tee "$out"
+timeout -k 10 2400 xvfb-run -a mono "$runner" "$bin/Debug/net48/Tellatra.Tests.dll" -parallel none -noshadow -noappdomain "$@" 2>&1 | tee "$out"
 total=$(grep -oE "Total: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+")
 failed=$(( $(grep -oE "Failed: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0) + $(grep -oE "Errors: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0) ))
 skipped=$(grep -oE "Skipped: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0)

@@ -121,8 +121,10 @@ Public Class Frm_mantenimiento
                 ' graba_datos saves ComboBox2.Text, which is the whole "nombre - id" item string.
                 ' A value saved from this form therefore reselects the same item here.
                 ComboBox2.Text = rss_reg.Fields("tecnico").Value.ToString
-                DateTimePicker1.Text = rss_reg.Fields("fecha_ini").Value.ToString
-                DateTimePicker2.Text = rss_reg.Fields("fecha_fin").Value.ToString
+                ' graba_datos stores the dates as yyyy-MM-dd text, which is read back as a date; a
+                ' visit not saved yet has none, and the pickers keep today from limpia_crt.
+                If IsDate(rss_reg.Fields("fecha_ini").Value.ToString) Then DateTimePicker1.Value = CDate(rss_reg.Fields("fecha_ini").Value.ToString)
+                If IsDate(rss_reg.Fields("fecha_fin").Value.ToString) Then DateTimePicker2.Value = CDate(rss_reg.Fields("fecha_fin").Value.ToString)
                 TextBox2.Text = rss_reg.Fields("observaciones").Value.ToString
                 ' Each flag follows the same rule: a DB null becomes unchecked, and any other
                 ' value is converted to Boolean. graba_datos writes these columns as the text

@@ -160,19 +160,20 @@ Module Module1
         Return txt_clean
     End function
     ''' <summary>
-    ''' Removes only the &lt; and &gt; characters (codes 60 and 62) so a cell value cannot open or
-    ''' close an XML element in the spreadsheet files built by reporte_excel and reporte_excel_dat;
-    ''' "a&lt;b&gt;c" becomes "abc".
+    ''' Removes the &lt; and &gt; characters (codes 60 and 62) so a cell value cannot open or
+    ''' close an XML element in the spreadsheet files built by reporte_excel and reporte_excel_dat,
+    ''' and writes &amp; as its XML entity so the file stays well-formed; "a&lt;b&gt;&amp;c" becomes
+    ''' "ab&amp;amp;c".
     ''' </summary>
     Public function valida_textbox_excel(text As String)
         Dim index As Integer
         Dim txt_clean As String = ""
         ' Each kept character is appended in its original order; all other characters, including
-        ' quotes and ampersands, pass through unchanged.
+        ' quotes, pass through unchanged.
         For index = 1 To Len(text)
             If Mid(text, index, 1) <> Chr(60) And Mid(text, index, 1) <> Chr(62) Then txt_clean += Mid(text, index, 1)
         Next
-        Return txt_clean
+        Return txt_clean.Replace("&", "&amp;")
     End function
 
     ''' <summary>

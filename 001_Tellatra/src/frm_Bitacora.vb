@@ -197,10 +197,10 @@ Public Class frm_Bitacora
             rst60.Requery(-1)
             rst60.MoveLast()
 
-            ' Unlike the other navigation routines, the raw field text goes straight into the
-            ' pickers without FormatDateTime.
-            DateTimePicker2.Text = rst60.Fields("fecha").Value.ToString
-            DateTimePicker3.Text = rst60.Fields("hora").Value.ToString
+            ' The stored yyyy-MM-dd text goes through CDate and back out in the pickers' own
+            ' format, as in the other navigation routines.
+            DateTimePicker2.Text = FormatDateTime(CDate(rst60.Fields("fecha").Value.ToString), DateFormat.ShortDate)
+            DateTimePicker3.Text = FormatDateTime(CDate(rst60.Fields("hora").Value.ToString), DateFormat.LongTime)
             cuenta7 = rst60.Fields("cuenta_mst").Value.ToString
             ComboBox2.Text = rst60.Fields("num_part").Value.ToString & " - " & rst60.Fields("particion").Value.ToString
             ComboBox3.Text = rst60.Fields("tipo").Value.ToString
@@ -769,6 +769,9 @@ Public Class frm_Bitacora
                 ' change, so the row is not left half-edited.
                 rst60.Update()
                 GroupBox3.Enabled = False
+                ' The navigation box is disabled while the account has no entries; a saved entry
+                ' gives it one.
+                GroupBox1.Enabled = True
             Else
                 If idioma = "English" Then
                     MsgBox("Fill in the required fields for Registration Binnacle", MsgBoxStyle.Exclamation)

@@ -614,14 +614,19 @@ Partial Public Class frm_opclient
     End Sub
 
     ''' <summary>
-    ''' List tab: runs the listing chosen with the option buttons. Only the SMS and Telegram
-    ''' listings exist in this form (list_mensajes, list_telegram).
+    ''' List tab: runs the listing chosen with the option buttons: general data (list_datos), the
+    ''' account, label, mail and panel lists (list_cuentas), SMS (list_mensajes) and Telegram
+    ''' (list_telegram).
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         If RadioButton7.Checked = True Then
             list_mensajes()
         ElseIf RadioButton8.Checked = True Then
             list_telegram()
+        ElseIf RadioButton1.Checked = True Then
+            list_datos()
+        ElseIf RadioButton2.Checked Or RadioButton3.Checked Or RadioButton6.Checked Or RadioButton9.Checked Then
+            list_cuentas()
         End If
     End Sub
 

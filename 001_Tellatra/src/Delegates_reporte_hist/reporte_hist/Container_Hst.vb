@@ -575,7 +575,7 @@ Module Container_hst
                     Frm.Cursor = Cursors.Default
                     rs = New ADODB.Recordset
                     ' A client-side cursor fetches the whole result, so it can be walked by
-                    ' reporte_excel or loaded into a DataSet by OleDbDataAdapter.Fill.
+                    ' reporte_excel or copied row by row into the report's DataSet.
                     rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
                     rs.CursorType = ADODB.CursorTypeEnum.adOpenDynamic
                     rs.LockType = ADODB.LockTypeEnum.adLockReadOnly
@@ -619,7 +619,6 @@ Module Container_hst
                                 ' rpt_historia, each row's fields going into the columns of the
                                 ' same name. carga_logo runs first on the same
                                 ' DataSet.
-                                Dim da As New OleDb.OleDbDataAdapter
                                 Dim reportviewerds As New reportviewer
                                 carga_logo(reportviewerds)
                                 Do Until rs.EOF : Dim fila As DataRow = reportviewerds.Tables("rpt_historia").NewRow() : For Each campo As ADODB.Field In rs.Fields.Cast(Of ADODB.Field)().Where(Function(c) fila.Table.Columns.Contains(c.Name)) : fila(campo.Name) = campo.Value : Next : fila.Table.Rows.Add(fila) : rs.MoveNext() : Loop
