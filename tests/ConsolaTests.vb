@@ -32,30 +32,18 @@ Public Class ConsolaTests
     End Sub
 
     ''' <summary>
-    ''' Presses frmpass.Button1 with the operator's number and password. The console's station
-    ''' InputBox gets "44" (on Mono an InputBox is a plain Form, which Dialogos hands to AlAbrir);
-    ''' other modal forms go to otros. The console's threads start without the test's execution
-    ''' context, so that the run can unload them at its end.
+    ''' Presses frmpass.Button1 with the operator's number and password; the console's station
+    ''' InputBox gets "44" and other modal forms go to otros. The console's threads start without
+    ''' the test's execution context, so that the run can unload them at its end.
     ''' </summary>
     Private Shared Sub Entrar(d As Dialogos, n As String, clave As String, Optional otros As Action(Of Form) = Nothing)
-        d.AlAbrir = Sub(f)
-                        IO.File.AppendAllText("/tmp/i4/dbg.txt", "abre " & f.Name & " " & f.GetType().FullName & vbLf)
-                        If f.GetType() Is GetType(Form) Then
-                            Dialogos.Todos(f).OfType(Of TextBox)().First().Text = "44"
-                            f.DialogResult = DialogResult.OK
-                        ElseIf otros IsNot Nothing Then
-                            otros(f)
-                        Else
-                            f.Close()
-                        End If
-                    End Sub
+        d.Respuestas.Enqueue("44")
+        d.AlAbrir = otros
         ' The console opens these shared recordsets once per program run; a new run starts with them closed.
         If rst_est.State > 0 Then rst_est.Close()
         If rst_recordatorio2.State > 0 Then rst_recordatorio2.Close()
         Formas.frmpass.TextBox1.Text = n
         Formas.frmpass.TextBox2.Text = clave
-        IO.File.AppendAllText("/tmp/i4/dbg.txt", "entrar" & vbLf)
-        AddHandler Formas.frmpass.HandleCreated, Sub() IO.File.AppendAllText("/tmp/i4/dbg.txt", "HANDLE frmpass " & Environment.StackTrace & vbLf)
         Using Threading.ExecutionContext.SuppressFlow()
             LlamarPrivado(Formas.frmpass, "Button1_Click", Nothing, EventArgs.Empty)
         End Using
@@ -104,26 +92,26 @@ Public Class ConsolaTests
     ''' path (which ends the process); camera pop-ups off; the form closed, after which its list and
     ''' clock threads only idle. The tracker watchdog thread is ended: Abort lands in its loop's or
     ''' its Catch's 60 s sleep; from the loop it goes on into the Catch, where Interrupt ends it
-    ''' before it starts another.
+    ''' before it starts another. Then the program's default form instances are disposed: a form
+    ''' shown modally keeps an owner, and Mono finalizes every form when the run unloads the tests,
+    ''' where an owned form finalized after its owner's font fails.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         enable_monitoreo = False
-        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            IO.File.AppendAllText("/tmp/i4/dbg.txt", "cerrar " & f.Name & " " & f.GetType().FullName & vbLf)
-            Dim m = TryCast(f, Frmmon)
-            If m IsNot Nothing Then
-                GetType(Frmmon).GetField("NotClose", Privado).SetValue(m, True)
-                m.CheckBox2.Checked = False
-                Dim sms = CType(GetType(Frmmon).GetField("thread_sms_msj", Privado).GetValue(m), Threading.Thread)
-                m.Close()
-                If sms IsNot Nothing AndAlso sms.IsAlive Then
-                    sms.Abort()
-                    Threading.Thread.Sleep(300)
-                    If sms.IsAlive Then sms.Interrupt()
-                End If
-            ElseIf Not f.Modal Then
-                f.Close()
+        For Each m In Application.OpenForms.OfType(Of Frmmon)().ToList()
+            GetType(Frmmon).GetField("NotClose", Privado).SetValue(m, True)
+            m.CheckBox2.Checked = False
+            Dim sms = CType(GetType(Frmmon).GetField("thread_sms_msj", Privado).GetValue(m), Threading.Thread)
+            m.Close()
+            If sms IsNot Nothing AndAlso sms.IsAlive Then
+                sms.Abort()
+                Threading.Thread.Sleep(300)
+                If sms.IsAlive Then sms.Interrupt()
             End If
+        Next
+        Dim tipo = GetType(Tellatra.My.MyProject.MyForms)
+        For Each campo In tipo.GetFields(BindingFlags.Public Or BindingFlags.Instance).Where(Function(c) c.Name.StartsWith("m_"))
+            If campo.GetValue(Formas) IsNot Nothing Then tipo.GetProperty(campo.Name.Substring(2)).SetValue(Formas, Nothing)
         Next
     End Sub
 
@@ -184,7 +172,8 @@ Public Class ConsolaTests
                             End Sub
                 LlamarPrivado(New frmpass, "base_dat")
                 Assert.Equal({"No ha Habilitado el Servidor SQL, campo Usuario y Contraseña"}, d.Mensajes)
-                Assert.Equal({"Frm_server"}, abiertos)
+                LlamarPrivado(Formas.frmpass, "ConfiguraciónToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+                Assert.Equal({"Frm_server", "Frm_server"}, abiertos)
                 ' A full row with a port where no server answers: the login cannot open the database.
                 cn.Execute("update serv_com set campo_usr = 'tellatra'")
                 d.Mensajes.Clear()
@@ -459,7 +448,8 @@ Public Class ConsolaTests
             Dim indice = Evento("4007", "1", "44")
             Assert.True(Esperar(Function() Fila(m.ListView1, indice) IsNot Nothing, 10))
             Fila(m.ListView1, indice).Focused = True
-            LlamarPrivado(m, "ListView1_DoubleClick", m.ListView1, EventArgs.Empty)
+            Fila(m.ListView1, indice).Selected = True
+            LlamarPrivado(m, "Frmmon_KeyDown", m, New KeyEventArgs(Keys.Enter))
             Assert.Empty(d.Mensajes)
         End Using
         Assert.Equal("9|1|EN CURSO", Valor("select concat(prioridad, '|', com, '|', comentario) from temporales where cuenta_mst = ?", "4007"))

@@ -383,14 +383,15 @@ Public Class Frm_ctr_aper_cie
                                     .Fields("nom_cuenta").Value = ""
 
                                 End If
-                                If ListView1.Items(x).SubItems(2).Text <> "" Then
-                                    .Fields("particion").Value = ListView1.Items(x).SubItems(2).Text
+                                ' Sub-item 2 is the partition number and 3 its name, as the views fill them.
+                                If ListView1.Items(x).SubItems(3).Text <> "" Then
+                                    .Fields("particion").Value = ListView1.Items(x).SubItems(3).Text
                                 Else
                                     .Fields("particion").Value = ""
 
                                 End If
-                                If ListView1.Items(x).SubItems(3).Text <> "" Then
-                                    .Fields("num_part").Value = ListView1.Items(x).SubItems(3).Text
+                                If ListView1.Items(x).SubItems(2).Text <> "" Then
+                                    .Fields("num_part").Value = ListView1.Items(x).SubItems(2).Text
                                 Else
                                     .Fields("num_part").Value = ""
 

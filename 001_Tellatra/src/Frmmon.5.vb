@@ -195,13 +195,14 @@ Partial Public Class Frmmon
                 cmd.Parameters.Append(cmd.CreateParameter("cuenta_mst", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, 255, If(cuenta, "")))
                 registros.Open(cmd, , CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic, -1)
                 If Not registros.EOF Then
+                    ' Cleared once per account, so every reminder of today is listed and none of an
+                    ' earlier account's stays.
+                    Frm_Recordatorios1.TextBox1.Text = ""
                     Do While Not registros.EOF
-                        ' Only the start date is compared with fecha_mon; fecha_fin is only shown
-                        ' in the message.
-                        If CDate(registros.Fields("fecha_ini").Value.ToString) <= CDate(fecha_mon) Then
+                        ' A reminder is for today when fecha_mon lies from its start to its end date.
+                        If CDate(registros.Fields("fecha_ini").Value.ToString) <= CDate(fecha_mon) And CDate(registros.Fields("fecha_fin").Value.ToString) >= CDate(fecha_mon) Then
                             Dim tx_mensaje As String = "Fecha Inicio : " & registros.Fields("fecha_ini").Value.ToString & "      -   Fecha Fin : " & registros.Fields("fecha_fin").Value.ToString & vbCrLf & " Mensaje : " & registros.Fields("mensaje").Value.ToString & vbCrLf + vbCrLf
                             Frm_Recordatorios1.Text = "Recordatorio " + nom_cuenta
-                            Frm_Recordatorios1.TextBox1.Text = ""
                             Frm_Recordatorios1.TextBox1.Text = Frm_Recordatorios1.TextBox1.Text + tx_mensaje
                         End If
                         registros.MoveNext()

@@ -360,6 +360,8 @@ Partial Public Class Frmmon
             string_crear_instancia(4) = indice
             ' With a zone, the window opens only when the zone equals what Valor_usr returns for
             ' the alarm description. Without a zone, it opens only when grabador is "True".
+            ' Web pages are handed the console (Me), so they open on its thread, which pumps their
+            ' messages; a page made on this thread would freeze, and so would closing it.
             If Num_vt <> "" Then
                 ' Val returns 0 for text that is not numeric, so such a zone compares as 0.
                 Select Case CInt(Val(Num_vt))
@@ -379,14 +381,14 @@ Partial Public Class Frmmon
                                         string_instancia(2) = nom_cuenta
                                         string_instancia(3) = area
                                         string_instancia(4) = indice
-                                        Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(New Frm_web1, string_instancia)
+                                        Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(Me, string_instancia)
                                         Return True
                                     Else
-                                        Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(New Frm_web1, string_crear_instancia)
+                                        Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(Me, string_crear_instancia)
                                         Return True
                                     End If
                                 Else
-                                    Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(New Frm_web1, string_crear_instancia)
+                                    Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(Me, string_crear_instancia)
                                     Return True
                                 End If
                         End Select
@@ -408,14 +410,14 @@ Partial Public Class Frmmon
                                     string_instancia(2) = nom_cuenta
                                     string_instancia(3) = area
                                     string_instancia(4) = indice
-                                    Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(New Frm_web1, string_instancia)
+                                    Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(Me, string_instancia)
                                     Return True
                                 Else
-                                    Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(New Frm_web1, string_crear_instancia)
+                                    Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(Me, string_crear_instancia)
                                     Return True
                                 End If
                             Else
-                                Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(New Frm_web1, string_crear_instancia)
+                                Delegates_pop_up_cam.pop_up_cam_frm1.Container_pop_up.appendtext(Me, string_crear_instancia)
                                 Return True
                             End If
                     End Select

@@ -1053,7 +1053,7 @@ Public Class frm_dat_ev
                 Me.ListView1.Columns.Add("INTALL DATE", 90, HorizontalAlignment.Left)
                 Me.ListView1.Columns.Add("OBSERVATIONS", 500, HorizontalAlignment.Left)
             Else
-                Me.Text = "RECORDATORIOS - CUENTA " & ": " & cuenta & " - " & nom_cuenta
+                Me.Text = "DATOS DE PANEL - CUENTA " & ": " & cuenta & " - " & nom_cuenta
                 Me.ListView1.Columns.Clear()
                 Me.ListView1.Columns.Add("MARCA", 150, HorizontalAlignment.Left)
                 Me.ListView1.Columns.Add("MODELO", 150, HorizontalAlignment.Left)
@@ -1204,12 +1204,12 @@ Public Class frm_dat_ev
     ''' when the remote phone is not ready or any exception occurs, and it never waits for the call
     ''' to be answered. The value of telefono chooses the route. True uses the JustRemotePhone
     ''' application named "JustPhone". Otherwise a TAPI3 RequestMakeCall receives the number,
-    ''' application name, called party and comment. Both objects are created before the choice is
-    ''' made.
+    ''' application name, called party and comment. The TAPI object is created only on its route,
+    ''' inside the Try, so where telephony (COM) is missing that route just returns False.
     ''' </summary>
     Private Function marcar_telef(ByVal numero As String, ByVal appname As String, ByVal callparty As String, ByVal coment As String) As Boolean
         Dim Obj As JustRemotePhone.RemotePhoneService.Application = New JustRemotePhone.RemotePhoneService.Application("JustPhone")
-        Dim mkcall As TAPI3Lib.RequestMakeCall = New TAPI3Lib.RequestMakeCall
+        Dim mkcall As TAPI3Lib.RequestMakeCall
         Try
             If telefono = True Then
 
@@ -1241,6 +1241,7 @@ Public Class frm_dat_ev
                 Return True
             Else
                 ' On this path, True is returned as soon as MakeCall returns without throwing.
+                mkcall = New TAPI3Lib.RequestMakeCall
                 mkcall.MakeCall(numero, appname, callparty, coment)
                 mkcall = Nothing
                 Return True

@@ -280,13 +280,14 @@ Public Class frm_events
     ''' <summary>
     ''' Dials the number shown in Label14; Label15 and Label16 below follow the same steps for their
     ''' own numbers. The global telefono picks the remote-phone application when True and a TAPI
-    ''' operator-assisted call request otherwise. idioma only changes the text passed with the TAPI
-    ''' request.
+    ''' operator-assisted call request otherwise; the TAPI object is created only for that route, so
+    ''' where telephony (COM) is missing the remote phone still dials. idioma only changes the text
+    ''' passed with the TAPI request.
     ''' </summary>
     Private Sub Label14_Click(sender As Object, e As EventArgs) Handles Label14.Click
         Try
             If Not Label14.Text = "" Then
-                Dim objCall As New TAPI3Lib.RequestMakeCall
+                Dim objCall As TAPI3Lib.RequestMakeCall = If(telefono, Nothing, New TAPI3Lib.RequestMakeCall)
                 Dim Aplication As New JustRemotePhone.RemotePhoneService.Application("JustPhone")
                 ' In English mode the remote phone is used only if it already reports Connected;
                 ' otherwise nothing is dialed. The Spanish branch connects without that check.
@@ -341,7 +342,7 @@ Public Class frm_events
     Private Sub Label15_Click(sender As Object, e As EventArgs) Handles Label15.Click
         Try
             If Not Label15.Text = "" Then
-                Dim objCall As New TAPI3Lib.RequestMakeCall
+                Dim objCall As TAPI3Lib.RequestMakeCall = If(telefono, Nothing, New TAPI3Lib.RequestMakeCall)
                 Dim Aplication As New JustRemotePhone.RemotePhoneService.Application("JustPhone")
                 If idioma = "English" Then
                     If telefono = True Then
@@ -391,7 +392,7 @@ Public Class frm_events
     Private Sub Label16_Click(sender As Object, e As EventArgs) Handles Label16.Click
         Try
             If Not Label16.Text = "" Then
-                Dim objCall As New TAPI3Lib.RequestMakeCall
+                Dim objCall As TAPI3Lib.RequestMakeCall = If(telefono, Nothing, New TAPI3Lib.RequestMakeCall)
                 Dim Aplication As New JustRemotePhone.RemotePhoneService.Application("JustPhone")
                 If idioma = "English" Then
                     If telefono = True Then

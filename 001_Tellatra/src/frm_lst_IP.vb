@@ -315,8 +315,8 @@ Public Class Frm_lst_IP
 
     ''' <summary>
     ''' Load fires when the form is first shown. If carga_IP already opened a viewer (frm_value_wb 1
-    ''' or 2), this form hides itself and shows that viewer instead, so carga_IP must run before the
-    ''' form is shown.
+    ''' or 2), this form closes itself and shows that viewer instead, so carga_IP must run before the
+    ''' form is shown. Closed (not hidden), the next event gets a new list whose Load runs again.
     ''' </summary>
     Private Sub Frm_lst_IP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         lengua.lgj_frm_lst_ip()
@@ -326,7 +326,7 @@ Public Class Frm_lst_IP
         rst_cam = New Recordset
 
         If frm_value_wb > 0 Then
-            Me.Hide()
+            Me.Close()
             If frm_value_wb = 1 Then
                 form_web1.Show()
             ElseIf frm_value_wb = 2 Then
