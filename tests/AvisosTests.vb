@@ -464,6 +464,7 @@ Public Class AvisosTests
             LlamarPrivado(ev, "Button10_Click", Nothing, EventArgs.Empty)
             Assert.Empty(d.Mensajes)
         End Using
+        Assert.False(Application.OpenForms.OfType(Of Frm_lst_IP)().Any(Function(f) f.Visible))
         Assert.Equal("PUERTA 003,PATIO 005", lista)
         Assert.Equal("CUENTA = 9005 - CLIENTE = CLIENTE 9005 - PATIO", pagina)
     End Sub

@@ -34,7 +34,7 @@ Public Class ConsolaTests
     ''' <summary>
     ''' Presses frmpass.Button1 with the operator's number and password; the console's station
     ''' InputBox gets "44" and other modal forms go to otros. The console's threads start without
-    ''' the test's execution context, so that the run can unload them at its end.
+    ''' the test's execution context, which Dispose would otherwise abort them through.
     ''' </summary>
     Private Shared Sub Entrar(d As Dialogos, n As String, clave As String, Optional otros As Action(Of Form) = Nothing)
         d.Respuestas.Enqueue("44")
@@ -88,27 +88,41 @@ Public Class ConsolaTests
     End Sub
 
     ''' <summary>
-    ''' Stops what a test's console started. NotClose goes back to True, so closing is not the Salir
-    ''' path (which ends the process); camera pop-ups off; the form closed, after which its list and
-    ''' clock threads only idle. The tracker watchdog thread is ended: Abort lands in its loop's or
-    ''' its Catch's 60 s sleep; from the loop it goes on into the Catch, where Interrupt ends it
-    ''' before it starts another. Then the program's default form instances are disposed: a form
-    ''' shown modally keeps an owner, and Mono finalizes every form when the run unloads the tests,
-    ''' where an owned form finalized after its owner's font fails.
+    ''' Stops what a test's console started, so that the run can end: NotClose back to True, so
+    ''' closing is not the Salir path (which ends the process); camera pop-ups off; the form closed,
+    ''' after which its clock, list and pop-up loops only idle, as background threads. The list
+    ''' cleaner starts a new thread every 2 s: aborted in its sleep it starts no other. The tracker
+    ''' watchdog's Catch sleeps 60 s and starts another: Abort sends it from its loop into the Catch,
+    ''' where Interrupt ends it (or, already in the Catch, Abort ends it). Then the shared
+    ''' recordsets that Load opens without renewing them are closed, and the program's default form
+    ''' instances are disposed: a form shown modally keeps an owner, and Mono may finalize an owned
+    ''' form after its owner's font and fail.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         enable_monitoreo = False
         For Each m In Application.OpenForms.OfType(Of Frmmon)().ToList()
+            Dim hilo = Function(nombre As String) CType(GetType(Frmmon).GetField(nombre, Privado).GetValue(m), Threading.Thread)
             GetType(Frmmon).GetField("NotClose", Privado).SetValue(m, True)
             m.CheckBox2.Checked = False
-            Dim sms = CType(GetType(Frmmon).GetField("thread_sms_msj", Privado).GetValue(m), Threading.Thread)
             m.Close()
+            For Each nombre In {"fecha_hora_thread", "thread_agrega_lv", "thread_pop_up"}
+                If hilo(nombre) IsNot Nothing AndAlso hilo(nombre).IsAlive Then hilo(nombre).IsBackground = True
+            Next
+            For vuelta = 1 To 5
+                Dim limpia = hilo("thread_elimina_lv")
+                If limpia Is Nothing OrElse Not limpia.IsAlive Then Exit For
+                limpia.Abort()
+                limpia.Join(3000)
+            Next
+            Dim sms = hilo("thread_sms_msj")
             If sms IsNot Nothing AndAlso sms.IsAlive Then
                 sms.Abort()
                 Threading.Thread.Sleep(300)
                 If sms.IsAlive Then sms.Interrupt()
             End If
         Next
+        If rst_est.State > 0 Then rst_est.Close()
+        If rst_recordatorio2.State > 0 Then rst_recordatorio2.Close()
         Dim tipo = GetType(Tellatra.My.MyProject.MyForms)
         For Each campo In tipo.GetFields(BindingFlags.Public Or BindingFlags.Instance).Where(Function(c) c.Name.StartsWith("m_"))
             If campo.GetValue(Formas) IsNot Nothing Then tipo.GetProperty(campo.Name.Substring(2)).SetValue(Formas, Nothing)
@@ -149,6 +163,7 @@ Public Class ConsolaTests
         Finally
             Environment.SetEnvironmentVariable("appdata", antes)
             LlamarPrivado(New frmpass, "base_dat")
+            IO.Directory.Delete(carpeta, True)
         End Try
     End Sub
 
@@ -191,6 +206,7 @@ Public Class ConsolaTests
             dbs = dbsAntes
             Environment.SetEnvironmentVariable("appdata", antes)
             LlamarPrivado(New frmpass, "base_dat")
+            IO.Directory.Delete(carpeta, True)
         End Try
     End Sub
 

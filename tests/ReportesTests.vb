@@ -6,10 +6,27 @@ Imports System.Xml.Linq
 ''' viewer of Frm_reportes; an "Excel" output is a SpreadsheetML file. Accounts 8001…8099.
 ''' </summary>
 Public Class ReportesTests
+    Implements IDisposable
 
+    Private ReadOnly estacionAntes As String, etiquetaAntes As String
+
+    ''' <summary>
+    ''' Works as a monitor of no particular station (var_estacion and Frmmon.Label12 at 0), so the
+    ''' forms list every account: another test's login may have left its station. Dispose puts the
+    ''' station back.
+    ''' </summary>
     Public Sub New()
         Preparar()
         If rst19 Is Nothing Then database()
+        estacionAntes = var_estacion
+        etiquetaAntes = Formas.Frmmon.Label12.Text
+        var_estacion = "0"
+        Formas.Frmmon.Label12.Text = "0"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        var_estacion = estacionAntes
+        Formas.Frmmon.Label12.Text = etiquetaAntes
     End Sub
 
     Private Shared ReadOnly Property Formas As Tellatra.My.MyProject.MyForms

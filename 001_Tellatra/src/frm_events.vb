@@ -459,7 +459,8 @@ Public Class frm_events
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Try
             Frm_lst_IP.carga_IP(Label2.Text, Label3.Text, "True")
-            Frm_lst_IP.Show()
+            ' Not again after carga_IP showed the list modally itself (another priority than 1).
+            If Frm_lst_IP.DialogResult = DialogResult.None Then Frm_lst_IP.Show()
         Catch ex As Exception
             Err.Clear()
         End Try

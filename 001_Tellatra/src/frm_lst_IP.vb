@@ -32,6 +32,8 @@ Public Class Frm_lst_IP
 
         Try
 
+            ' None until a modal showing below ends; frm_events then knows the list was already seen.
+            Me.DialogResult = DialogResult.None
             Label2.Text = cuenta_mst
             Label4.Text = nom_cuenta
 
