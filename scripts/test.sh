@@ -24,14 +24,33 @@ mkdir -p "$appdata/tellatra"
 cp 001_Tellatra/sonidos/*.wav "$appdata/tellatra/" 2>/dev/null || true
 
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
-out=$(mktemp)
 bin=tests/bin
 [ -n "${BUILDROOT:-}" ] && bin="$BUILDROOT/Tellatra.Tests/bin"
-timeout -k 10 2400 xvfb-run -a mono "$runner" "$bin/Debug/net48/Tellatra.Tests.dll" -parallel none -noshadow -noappdomain "$@" 2>&1 | tee "$out"
-total=$(grep -oE "Total: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+")
-failed=$(( $(grep -oE "Failed: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0) + $(grep -oE "Errors: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0) ))
-skipped=$(grep -oE "Skipped: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+" || echo 0)
-rm -f "$out"
-if [ -z "$total" ]; then echo "0 passed, 1 failed"; exit 1; fi
-echo "$((total - failed - skipped)) passed, $failed failed"
-[ "$failed" = 0 ] && [ "$total" -gt 0 ]
+
+# Each test class runs in a runner of its own on a freshly loaded schema, since the program keeps
+# its state in shared globals and default form instances; extra arguments run one selection instead.
+if [ $# -gt 0 ]; then
+  runs=("$*")
+else
+  runs=()
+  for c in $(grep -ohE "^Public Class [A-Za-z]+Tests" tests/*.vb | awk '{print $3}' | sort -u); do
+    runs+=("-class Tellatra.Tests.$c")
+  done
+fi
+passed=0; failed=0
+for sel in "${runs[@]}"; do
+  scripts/db.sh reset >/dev/null
+  out=$(mktemp)
+  timeout -k 10 1200 xvfb-run -a mono "$runner" "$bin/Debug/net48/Tellatra.Tests.dll" -parallel none -noshadow -noappdomain $sel 2>&1 | tee "$out"
+  total=$(grep -oE "Total: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+")
+  if [ -z "$total" ]; then
+    echo "no summary for: $sel"; failed=$((failed + 1))
+  else
+    f=$(( $(grep -oE "Failed: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+") + $(grep -oE "Errors: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+") ))
+    sk=$(grep -oE "Skipped: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+")
+    passed=$((passed + total - f - sk)); failed=$((failed + f))
+  fi
+  rm -f "$out"
+done
+echo "$passed passed, $failed failed"
+[ "$failed" = 0 ] && [ "$passed" -gt 0 ]

@@ -13,6 +13,7 @@ Public Class ArranqueTests
         Assert.True(carga_db(cn, "tellatra"))
         cn.Close()
         Assert.False(carga_db(New ADODB.Connection, "no_existe"))
+        If rst_est.State > 0 Then rst_est.Close()
         database()
         Assert.Equal(1, CInt(rst23.State))
         Assert.Equal("apertura", Valor("select table_name from information_schema.tables where table_schema = ? and table_name = ?", "tellatra", "apertura"))

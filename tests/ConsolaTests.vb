@@ -325,8 +325,6 @@ Public Class ConsolaTests
         Operador("41", "CLAVE41", "TTTTTTTTT")
         Cuenta("4001")
         Cuenta("4002")
-        Dim errores As New List(Of Object)
-        Dim anotar As UnhandledExceptionEventHandler = Sub(s, a) errores.Add(a.ExceptionObject)
         Using d As New Dialogos
             Entrar(d, "41", "CLAVE41")
             Dim lv = Formas.Frmmon.ListView1
@@ -335,15 +333,10 @@ Public Class ConsolaTests
             Assert.True(Esperar(Function() Fila(lv, propio) IsNot Nothing, 10))
             Assert.Equal(Color.Red, Fila(lv, propio).ForeColor)
             Assert.Equal("CLIENTE 4001", Fila(lv, propio).SubItems(3).Text)
-            ' The top row has priority 1: Timer3 plays s1.wav and counts temporales.
-            AddHandler AppDomain.CurrentDomain.UnhandledException, anotar
-            Try
-                LlamarPrivado(Formas.Frmmon, "Timer3_Tick", Nothing, EventArgs.Empty)
-                Esperar(Function() False, 2)
-            Finally
-                RemoveHandler AppDomain.CurrentDomain.UnhandledException, anotar
-            End Try
-            Assert.Empty(errores)
+            ' The top row has priority 1: Timer3 plays %appdata%\tellatra\s1.wav and counts temporales.
+            ' Mono plays on a pool thread, where a sound file that is not there ends the process.
+            LlamarPrivado(Formas.Frmmon, "Timer3_Tick", Nothing, EventArgs.Empty)
+            Esperar(Function() False, 2)
             Assert.Equal(Valor("select count(*) from temporales"), Formas.Frmmon.Label10.Text)
             Assert.Null(Fila(lv, otro))
             Sql("delete from temporales where indice = ?", propio)

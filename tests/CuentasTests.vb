@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Account administration (issue 5): the account manager, the client record, partitions, zones,
 ''' schedules, apply-to-many, users, emergency numbers, event code tables and the state forms, each
-''' from the menu or button that opens it. Accounts 5001 to 5099 belong to these tests.
+''' from the menu or button that opens it. Accounts 5001 to 5099, event tables 51 and 52 and station 55
+''' belong to these tests.
 ''' </summary>
 Public Class CuentasTests
     Implements IDisposable
@@ -605,6 +606,15 @@ Public Class CuentasTests
             Assert.True(st.Timer1.Enabled)
             st.CheckBox1.Checked = True
             Assert.Equal("5020|CLIENTE 5020|001|PRINCIPAL", String.Join(";", st.ListView1.Items.Cast(Of ListViewItem)().Where(Function(i) i.ImageIndex = 0 And i.SubItems(1).Text = "5020").Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Skip(1).Select(Function(s) s.Text)))))
+            ' The timer rebuilds the board: a partition opened since shows up on its next tick.
+            Sql("insert into apertura (cuenta_mst, num_part, apertura) values (?, ?, ?)", "5021", "001", "1")
+            st.Timer1.Interval = 100
+            Dim fin = Now.AddSeconds(1)
+            Do While Now < fin
+                Application.DoEvents()
+            Loop
+            Assert.Contains(st.ListView1.Items.Cast(Of ListViewItem)(), Function(i) i.SubItems(1).Text = "5021")
+            st.Timer1.Interval = 20000
             st.CheckBox1.Checked = False
             st.CheckBox2.Checked = True
             Dim cerrada = st.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "5020")

@@ -13,7 +13,7 @@ Public Class ReportesTests
     ''' <summary>
     ''' Works as a monitor of no particular station (var_estacion and Frmmon.Label12 at 0), so the
     ''' forms list every account: another test's login may have left its station. Dispose puts the
-    ''' station back.
+    ''' station back and disposes the default forms the tests opened, so a later test gets fresh ones.
     ''' </summary>
     Public Sub New()
         Preparar()
@@ -27,6 +27,20 @@ Public Class ReportesTests
     Public Sub Dispose() Implements IDisposable.Dispose
         var_estacion = estacionAntes
         Formas.Frmmon.Label12.Text = etiquetaAntes
+        Formas.Frm_reportes = Nothing
+        Formas.frm_report_eq = Nothing
+        Formas.frm_equipos = Nothing
+        Formas.Frm_rep_averia = Nothing
+        Formas.Frm_averia = Nothing
+        Formas.frm_opclient = Nothing
+        Formas.frm_rep_mant = Nothing
+        Formas.Frm_tecnicos = Nothing
+        Formas.frm_zonas = Nothing
+        Formas.Frm_mantenimiento = Nothing
+        Formas.Frm_mantenimiento_list = Nothing
+        Formas.frm_rep_bit = Nothing
+        Formas.frm_Bitacora = Nothing
+        Formas.frm_repf = Nothing
     End Sub
 
     Private Shared ReadOnly Property Formas As Tellatra.My.MyProject.MyForms
