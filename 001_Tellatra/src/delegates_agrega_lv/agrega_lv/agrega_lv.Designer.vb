@@ -78,7 +78,7 @@ Public Module agrega_lv
                                 Else
                                     ' Listed already when an item holds this indice in column 9; text
                                     ' in another column that starts with it does not count.
-                                    If lv1.FindItemWithText(Val(indice)) IsNot Nothing Then
+                                    If lv1.Items.Cast(Of ListViewItem)().Any(Function(x) x.SubItems(9).Text = indice) Then
                                         GoTo salta_grid
                                     End If
                                 End If
