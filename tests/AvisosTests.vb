@@ -749,7 +749,7 @@ Public Class AvisosTests
     Public Sub RastreadorArrancaConGpsRegYCerrarAppLoTermina()
         ' The tracker program where scripts/start.sh copies it.
         Dim salida = IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(AvisosTests).Assembly.Location), "../../../.."))
-        Dim exe = {"App/bin/Debug/net48", "../003_My/src/bin/Debug/net48"}.Select(Function(c) IO.Path.Combine(salida, c, "Rastreador_GPS_Gmap_Tellatra.exe")).First(Function(c) IO.File.Exists(c))
+        Dim exe = {"App/bin/Debug/net48", "003_My/src/bin/Debug/net48"}.Select(Function(c) IO.Path.Combine(salida, c, "Rastreador_GPS_Gmap_Tellatra.exe")).First(Function(c) IO.File.Exists(c))
         IO.File.Copy(exe, (Environ("appdata") & "/tellatra/Rastreador_GPS_Gmap_Tellatra.exe"), True)
         Assert.False(RastreadorCorre())
         Sql("delete from gps_reg where cuenta_mst = ?", "9013")
