@@ -23,7 +23,7 @@ export appdata="${appdata:-/tmp/tellatra-appdata}"
 mkdir -p "$appdata/tellatra"
 cp 001_Tellatra/sonidos/*.wav "$appdata/tellatra/" 2>/dev/null || true
 
-runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 bin=tests/bin
 [ -n "${BUILDROOT:-}" ] && bin="$BUILDROOT/Tellatra.Tests/bin"
 
