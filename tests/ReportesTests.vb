@@ -735,7 +735,8 @@ Public Class ReportesTests
     <Fact>
     Public Sub ElReporteDeEquiposMuestraLosDispositivosDeLaCuenta()
         Cliente("8006", "REP EQUIPOS")
-        Sql("insert into reg_equipos.sistemas (cuenta_mst, nom_cuenta, equipo, estacion) values (?, ?, ?, ?)", "8006", "REP EQUIPOS", "CCTV", "0")
+        ' A system name of its own: the program refuses a name that any account already uses.
+        Sql("insert into reg_equipos.sistemas (cuenta_mst, nom_cuenta, equipo, estacion) values (?, ?, ?, ?)", "8006", "REP EQUIPOS", "CCTV 8006", "0")
         Dim sistema = Valor("select max(id) from reg_equipos.sistemas where cuenta_mst = ?", "8006")
         Sql("insert into reg_equipos.dispositivos (id_sistema, estacion, nombre, marca, direccion_ip, estado) values (?, ?, ?, ?, ?, ?)", sistema, "0", "CAMARA 1", "HIK", "10.0.0.5", "ACTIVO")
         Using v As New Ventanas
@@ -747,7 +748,7 @@ Public Class ReportesTests
                     r.Button1.PerformClick()
                 End Sub
             Formas.Frmmon.RegistroEquiposToolStripMenuItem.PerformClick()
-            Assert.Equal({"8006|CCTV|CAMARA 1|HIK|10.0.0.5|ACTIVO"}, v.Reporte.Tables("rpt_equip").Rows.Cast(Of DataRow)().Select(Function(x) String.Join("|", {"cuenta_mst", "equipo", "nombre", "marca", "direccion_ip", "estado"}.Select(Function(c) x(c).ToString()))))
+            Assert.Equal({"8006|CCTV 8006|CAMARA 1|HIK|10.0.0.5|ACTIVO"}, v.Reporte.Tables("rpt_equip").Rows.Cast(Of DataRow)().Select(Function(x) String.Join("|", {"cuenta_mst", "equipo", "nombre", "marca", "direccion_ip", "estado"}.Select(Function(c) x(c).ToString()))))
             Assert.Empty(v.Mensajes)
         End Using
     End Sub
