@@ -49,31 +49,6 @@ Public Class AjustesTests
     End Sub
 
     ''' <summary>Answers Yes to the code's Yes/No questions while in use, keeping their text.</summary>
-    Private Class Si
-        Implements IDisposable
-        Public ReadOnly Mensajes As New List(Of String)
-        Private ReadOnly vistos As New HashSet(Of Form)
-        Private WithEvents reloj As New Timer With {.Interval = 50}
-
-        Public Sub New()
-            reloj.Start()
-        End Sub
-
-        Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                If f.Modal AndAlso texto IsNot Nothing AndAlso vistos.Add(f) Then
-                    Mensajes.Add(CStr(texto.GetValue(f)))
-                    f.DialogResult = DialogResult.Yes
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            reloj.Stop()
-            reloj.Dispose()
-        End Sub
-    End Class
 
     ' ---- job 1: miscellaneous settings ----
 
@@ -167,7 +142,7 @@ Public Class AjustesTests
         m.TextBox12.Text = "DESCRIPCION 7003"
         m.Button7.PerformClick()
         Assert.Equal("DESCRIPCION 7003|" & id, Valor("select concat(descripcion,'|',id) from grupos where nombre = ?", "GRUPO 7003"))
-        Using s As New Si
+        Using s As New DialogosSi
             m.TabControl1.SelectedIndex = 0
             Elegir(m.ListView1, "CIUDAD 7003 B")
             m.Button4.PerformClick()
@@ -369,7 +344,7 @@ Public Class AjustesTests
         r2.TextBox1.Text = "LLAMAR 7040"
         r2.Button1.PerformClick()
         Assert.Equal("1|LLAMAR 7040", Valor("select concat(count(*),'|',max(mensaje)) from recordatorio where cuenta_mst = ?", "7040"))
-        Using s As New Si
+        Using s As New DialogosSi
             Elegir(r2.ListView1, Valor("select indice from recordatorio where cuenta_mst = ?", "7040"))
             r2.Button2.PerformClick()
             Assert.Equal({"Desea Eliminar el Registro?"}, s.Mensajes)
@@ -460,7 +435,7 @@ Public Class AjustesTests
         ' Without a partition the account is listed as not found and no notice goes out.
         Assert.Equal("NO ENCONTRADO", Valor("select nom_cuenta from deshabilitada where cuenta_mst = ?", "7051"))
         Assert.Equal("0", Valor("select count(*) from correos where cuenta = ?", "7051"))
-        Using s As New Si
+        Using s As New DialogosSi
             For Each c In {"7052", "7051"}
                 Dim fila = f.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(2).Text = c)
                 fila.Focused = True

@@ -49,3 +49,33 @@ Friend Class Dialogos
         reloj.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' Answers Yes to each MsgBox (Dialogos answers OK, which a Yes/No question takes as No), keeping its
+''' text; other modal windows are left to the test.
+''' </summary>
+Friend Class DialogosSi
+    Implements IDisposable
+    Public ReadOnly Mensajes As New List(Of String)
+    Private ReadOnly vistos As New HashSet(Of Form)
+    Private WithEvents reloj As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        reloj.Start()
+    End Sub
+
+    Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Dim texto = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If f.Modal AndAlso texto IsNot Nothing AndAlso vistos.Add(f) Then
+                Mensajes.Add(CStr(texto.GetValue(f)))
+                f.DialogResult = DialogResult.Yes
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        reloj.Stop()
+        reloj.Dispose()
+    End Sub
+End Class

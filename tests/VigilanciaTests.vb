@@ -96,7 +96,7 @@ Public Class VigilanciaTests
         Cliente("1073", "VIG SIGLA")
         Formas.Frm_Siglas = Nothing
         Dim f = Formas.Frm_Siglas
-        Using si As New Si
+        Using si As New DialogosSi
             Ventana.Show()
             f.Show()
             Try
@@ -502,30 +502,5 @@ Public Class VigilanciaTests
     ''' Answers Yes to each message box shown while it is in use (the code's Yes/No questions), keeping
     ''' its text.
     ''' </summary>
-    Private Class Si
-        Implements IDisposable
-        Public ReadOnly Mensajes As New List(Of String)
-        Private ReadOnly vistos As New HashSet(Of Form)
-        Private WithEvents reloj As New Timer With {.Interval = 50}
-
-        Public Sub New()
-            reloj.Start()
-        End Sub
-
-        Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                Dim texto = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                If f.Modal AndAlso texto IsNot Nothing AndAlso vistos.Add(f) Then
-                    Mensajes.Add(CStr(texto.GetValue(f)))
-                    f.DialogResult = DialogResult.Yes
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            reloj.Stop()
-            reloj.Dispose()
-        End Sub
-    End Class
 
 End Class
