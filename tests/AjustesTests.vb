@@ -120,6 +120,8 @@ Public Class AjustesTests
     Public Sub MiscelaneasModificaYEliminaCiudadYGrupo()
         Sql("delete from ciudad where nombre like ?", "CIUDAD 7003%")
         Sql("insert into ciudad (nombre, telef_pol1) values (?, ?)", "CIUDAD 7003", "301")
+        Sql("delete from cliente where cuenta = ?", "7003")
+        Sql("insert into cliente (cuenta, ciudad) values (?, ?)", "7003", "CIUDAD 7003")
         Sql("delete from grupos where nombre like ?", "GRUPO 7003%")
         Sql("insert into grupos (nombre, descripcion) values (?, ?)", "GRUPO 7003", "D")
         Dim id = Valor("select id from grupos where nombre = ?", "GRUPO 7003")
@@ -136,6 +138,7 @@ Public Class AjustesTests
         m.Button2.PerformClick()
         Assert.Equal("302", Valor("select telef_pol1 from ciudad where nombre = ?", "CIUDAD 7003 B"))
         Assert.Equal("0", Valor("select count(*) from ciudad where nombre = ?", "CIUDAD 7003"))
+        Assert.Equal("CIUDAD 7003 B", Valor("select ciudad from cliente where cuenta = ?", "7003"))
         m.TabControl1.SelectedIndex = 1
         Elegir(m.ListView2, "GRUPO 7003")
         m.Button8.PerformClick()
@@ -298,19 +301,21 @@ Public Class AjustesTests
             Assert.Empty(d.Mensajes)
         End Using
         Assert.Equal("foto7030.png", Valor("select nombre3 from db_img.imagenes where cuenta_mst = ?", "7030"))
-        ' The event form's F9 shows them.
+        ' The event form's F9 shows them, again with the thumbnails after one was clicked to enlarge it.
         Dim vistas = ""
         Formas.frm_events.Label2.Text = "7030"
         Formas.frm_events.Label3.Text = "CLIENTE 7030"
         Using d As New Dialogos
             Al(Of frm_img)(d, Sub(i)
-                                  vistas = String.Join("|", {i.PictureBox2, i.PictureBox4}.Select(Function(p) If(p.Image Is Nothing, "-", p.Image.Width & "x" & p.Image.Height)))
+                                  vistas &= String.Join("|", {i.PictureBox2, i.PictureBox4}.Select(Function(p) If(p.Image Is Nothing, "-", p.Image.Width & "x" & p.Image.Height))) & "|" & i.PictureBox4.Visible & ";"
+                                  LlamarPrivado(i, "PictureBox4_Click", i.PictureBox4, EventArgs.Empty)
                                   i.Close()
                               End Sub)
             LlamarPrivado(Formas.frm_events, "Button5_Click", Nothing, EventArgs.Empty)
+            LlamarPrivado(Formas.frm_events, "Button5_Click", Nothing, EventArgs.Empty)
             Assert.Empty(d.Mensajes)
         End Using
-        Assert.Equal("-|1x1", vistas)
+        Assert.Equal("-|1x1|True;-|1x1|True;", vistas)
         IO.Directory.Delete(carpeta, True)
     End Sub
 

@@ -102,11 +102,13 @@ Public Class CuentasTests
     <Fact>
     Public Sub AdministrarCuentasAgregaBuscaYEliminaLaCuenta()
         NuevaCuenta("5009", "OTRA")
+        NuevaCuenta("05001", "CUENTA CON CERO")
         NuevaCuenta("5001", "X")
         Sql("delete from particiones where cuenta_mst = ?", "5001")
         Sql("delete from cliente where cuenta = ?", "5001")
+        Sql("insert into emergentes (cuenta_mst, numero) values (?, ?)", "5001", "0995001")
         Dim buscados As New List(Of String)
-        Dim abierta As String = "", siguiente As String = "", particiones As String = ""
+        Dim abierta As String = "", siguiente As String = "", particiones As String = "", cero As String = ""
         Using d As New ConSi
             d.AlAbrir = Sub(f As Form)
                             Dim op = TryCast(f, frm_opclient)
@@ -125,6 +127,12 @@ Public Class CuentasTests
                                                 op.Button6.PerformClick()
                                                 siguiente = op.ListView1.SelectedItems(0).Text
                                                 op.Button6.PerformClick()
+                                                ' A new search after the last one ended, for an account with a leading zero.
+                                                op.TextBox4.Text = "CUENTA CON CERO"
+                                                op.RadioButton4.Checked = True
+                                                op.Button5.PerformClick()
+                                                op.Button6.PerformClick()
+                                                cero = op.ListView1.SelectedItems(0).Text
                                                 op.ComboBox2.SelectedItem = op.ComboBox2.Items.Cast(Of String)().First(Function(t) t.EndsWith("5001"))
                                                 particiones = String.Join(";", op.ListView2.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
                                                 op.TabControl1.SelectedIndex = 1
@@ -152,12 +160,14 @@ Public Class CuentasTests
             Formas.Frmmon.AdministrarCuentasToolStripMenuItem.PerformClick()
             Assert.Equal({"Ingrese el número de Cuenta", "La Cuenta ya está Ingresada", "Ya no Existen más Registros", "Desea Eliminar la Cuenta"}, d.Mensajes)
         End Using
-        Assert.Equal({"5001"}, buscados)
-        Assert.Equal("5001;5001;5001;", abierta)
+        Assert.Equal({"5001", "05001"}, buscados)
+        Assert.Equal("5001;5001;05001;5001;", abierta)
         Assert.Equal("5001", siguiente)
+        Assert.Equal("05001", cero)
         Assert.Equal("001", particiones)
         Assert.Equal("0", Valor("select count(*) from cliente where cuenta = ?", "5001"))
         Assert.Equal("0", Valor("select count(*) from particiones where cuenta_mst = ?", "5001"))
+        Assert.Equal("0", Valor("select count(*) from emergentes where cuenta_mst = ?", "5001"))
         Assert.Equal("1", Auditoria("5001", "CREACION NUEVA CUENTA"))
         Assert.Equal("1", Auditoria("5001", "ELIMINA CUENTA"))
     End Sub

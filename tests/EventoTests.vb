@@ -87,7 +87,7 @@ Public Class EventoTests
         hist_dat(c, "001", "R401", "CIERRE", "3", "CIERRE USUARIO 1", "CLIENTE 6001", "CASA", "09:00:00", "04/03/2024", "cerrado", "1", "2", "Sin Clasificar", Nothing)
         Sql("insert into zonas (cuenta_mst, num_part, zona, descripcion) values (?,?,?,?)", c, "001", "1", "PUERTA")
         Sql("insert into usuarios (cuenta_mst, num_part, usr, nombre, telefono1) values (?,?,?,?,?)", c, "001", "1", "ANA", "555")
-        Sql("insert into horario (cuenta_mst, num_part, lun_ap1, lun_ci1) values (?,?,?,?)", c, "001", "08:00", "18:00")
+        Sql("insert into horario (cuenta_mst, num_part, lun_ap1, lun_ci1, vie_ap1, activo1) values (?,?,?,?,?,?)", c, "001", "08:00", "18:00", "09:00", "True")
         Dim ev = Evento(c, "001", "3")
         Dim vistas As New List(Of String)
         For Each k In {Keys.F2, Keys.F3, Keys.F6, Keys.F7, Keys.F9}
@@ -101,7 +101,7 @@ Public Class EventoTests
                       "frm_dat_ev: USUARIOS - CUENTA : 6001 - CLIENTE 6001 PARTICION: 001 - CASA",
                       "1|ANA|||555||||",
                       "frm_dat_ev: HORARIOS - CUENTA : 6001 - CLIENTE 6001 PARTICION: 001 - CASA",
-                      "HORARIO 1: |08:00", "|18:00", "HORARIO 2:", " ",
+                      "HORARIO 1: |08:00||||09:00|||True", "|18:00||||||", "HORARIO 2:|||||||", " |||||||",
                       "frm_img: Imágenes"}, vistas)
     End Sub
 
@@ -353,7 +353,7 @@ Public Class EventoTests
         Assert.Equal("04/03/2024|09:00:00|R401|CIERRE|CIERRE||2|1", vistas("option1")(1))
         Assert.Equal("3|VENTANA", vistas("option2")(1))
         Assert.StartsWith("4|EVA", vistas("option3")(1))
-        Assert.Equal("HORARIO 1: |07:00", vistas("option4")(1))
+        Assert.Equal("HORARIO 1: |07:00||||||", vistas("option4")(1))
         Assert.Equal({"Frm_lst_IP: Listado de Cámaras IP", Valor("select id from camaraIP where cuenta_mst = ?", c) & "|PATIO|3"}, vistas("RadioButton1"))
         Assert.Equal("01/03/2024|02/03/2024|PINTORES", vistas("RadioButton2")(1))
         Assert.Equal({"DIRECCION: |AV. CENTRAL", "Teléfono 1:|042222222"}, vistas("RadioButton3").Where(Function(v) v.Contains("|")))

@@ -463,6 +463,11 @@ Public Class ReportesTests
                 Assert.Equal("REP MANT|" & tecnico & "|True|False", Valor("select concat_ws('|', nombre, tecnico, falla_ac_r, falla_ac_v) from mantenimiento.registros where id = ?", id))
                 Assert.Equal("001:,002:True", Valor("select group_concat(concat(zona, ':', ifnull(prueba_r, '')) order by zona) from mantenimiento.zonas where id_cli = ?", id))
                 Assert.Equal("OPR MANT", Valor("select operador from mantenimiento.log_opr where id_cli = ?", id))
+                ' A second Nuevo leaves the first visit as it was saved.
+                v.Pasos.Remove(GetType(Frm_mantenimiento))
+                l.Button1.PerformClick()
+                Assert.Equal("REP MANT|" & tecnico & "|True|False", Valor("select concat_ws('|', nombre, tecnico, falla_ac_r, falla_ac_v) from mantenimiento.registros where id = ?", id))
+                Sql("delete from mantenimiento.registros where id > ?", id)
                 l.Button3.PerformClick()
                 Assert.Equal({id}, l.ListView1.Items.Cast(Of ListViewItem)().Select(Function(x) x.SubItems(5).Text))
                 l.ListView1.Items(0).Focused = True

@@ -18,7 +18,8 @@ Public Class Frm_mantenimiento
     Private db_mantenimiento As ADODB.Connection
     ''' <summary>
     ''' While False, every Leave and CheckedChanged handler that reaches graba_datos writes the
-    ''' whole form back to registros. Setting it to True stops those writes.
+    ''' whole form back to registros, and the zone ticks write their zone. Setting it to True stops
+    ''' those writes.
     ''' </summary>
     Friend cargar As Boolean = False
 
@@ -474,7 +475,7 @@ Public Class Frm_mantenimiento
         Try
             ' The zone id is taken from sub-item 3, the hidden id column that actualiza_lv_part
             ' fills.
-            If ListView2.Items.Count > 0 Then
+            If ListView2.Items.Count > 0 And cargar = False Then
                 If ListView2.SelectedItems.Count > 0 Then
                     Dim id_z As String = ListView2.FocusedItem.SubItems(3).Text
                     crea_comando(db_mantenimiento, "update zonas set prueba_r = '" & CheckBox1.Checked.ToString & "' where id = ?", id_z).Execute()
@@ -495,7 +496,7 @@ Public Class Frm_mantenimiento
     ''' </summary>
     Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
         Try
-            If ListView2.Items.Count > 0 Then
+            If ListView2.Items.Count > 0 And cargar = False Then
                 If ListView2.SelectedItems.Count > 0 Then
                     Dim id_z As String = ListView2.FocusedItem.SubItems(3).Text
                     crea_comando(db_mantenimiento, "update zonas set prueba_v = '" & CheckBox2.Checked.ToString & "' where id = ?", id_z).Execute()

@@ -176,6 +176,7 @@ Public Class Frm_mantenimiento_list
                     dbs_mantenimiento.Execute("Insert into registros (cuenta,nombre,estacion)values('" & Replace(cuenta_mant, "'", "''") & "','" & Replace(nombre_mant, "'", "''") & "','0')")
                 End If
 
+                Frm_mantenimiento.cargar = True
                 Frm_mantenimiento.limpia_crt()
                 Frm_mantenimiento.Label19.Text = cuenta_mant
                 Frm_mantenimiento.Label18.Text = nombre_mant

@@ -479,29 +479,30 @@ Public Class frm_dat_ev
             rst85 = New ADODB.Recordset
             abre_consulta(rst85, "select * from horario where cuenta_mst = ? and num_part = ?", dbs, 2, 3, cuenta, num_part)
             If Not rst85.EOF Then
-                ' Each day's value is added only when it is neither null nor blank.
+                ' Each day keeps its own column, left empty when its value is null or blank.
                 Dim lv1 As ListViewItem = ListView1.Items.Add(lbl1)
+                For i As Integer = 1 To 7 : lv1.SubItems.Add("") : Next
                 If Not (IsDBNull(rst85.Fields("lun_ap1").Value)) AndAlso rst85.Fields("lun_ap1").Value.ToString <> "" Then
-                    lv1.SubItems.Add(1).Text = rst85.Fields("lun_ap1").Value.ToString
+                    lv1.SubItems(1).Text = rst85.Fields("lun_ap1").Value.ToString
 
                 End If
                 If Not (IsDBNull(rst85.Fields("mar_ap1").Value)) AndAlso rst85.Fields("mar_ap1").Value.ToString <> "" Then
-                    lv1.SubItems.Add(2).Text = rst85.Fields("mar_ap1").Value.ToString
+                    lv1.SubItems(2).Text = rst85.Fields("mar_ap1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("mie_ap1").Value)) AndAlso rst85.Fields("mie_ap1").Value.ToString <> "" Then
-                    lv1.SubItems.Add(3).Text = rst85.Fields("mie_ap1").Value.ToString
+                    lv1.SubItems(3).Text = rst85.Fields("mie_ap1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("jue_ap1").Value)) AndAlso rst85.Fields("jue_ap1").Value.ToString <> "" Then
-                    lv1.SubItems.Add(4).Text = rst85.Fields("jue_ap1").Value.ToString
+                    lv1.SubItems(4).Text = rst85.Fields("jue_ap1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("vie_ap1").Value)) AndAlso rst85.Fields("vie_ap1").Value.ToString <> "" Then
-                    lv1.SubItems.Add(5).Text = rst85.Fields("vie_ap1").Value.ToString
+                    lv1.SubItems(5).Text = rst85.Fields("vie_ap1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("sab_ap1").Value)) AndAlso rst85.Fields("sab_ap1").Value.ToString <> "" Then
-                    lv1.SubItems.Add(6).Text = rst85.Fields("sab_ap1").Value.ToString
+                    lv1.SubItems(6).Text = rst85.Fields("sab_ap1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("dom_ap1").Value)) AndAlso rst85.Fields("dom_ap1").Value.ToString <> "" Then
-                    lv1.SubItems.Add(7).Text = rst85.Fields("dom_ap1").Value.ToString
+                    lv1.SubItems(7).Text = rst85.Fields("dom_ap1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("activo1").Value)) AndAlso rst85.Fields("activo1").Value.ToString <> "" Then
                     ' The active column gets text only when the field's string form is exactly
@@ -515,54 +516,56 @@ Public Class frm_dat_ev
                 ' The empty first-column text marks this row as the continuation of schedule 1.
                 ' The fourth row uses a single space for the same purpose with schedule 2.
                 Dim lv11 As ListViewItem = ListView1.Items.Add("")
+                For i As Integer = 1 To 7 : lv11.SubItems.Add("") : Next
 
                 If Not (IsDBNull(rst85.Fields("lun_ci1").Value)) AndAlso rst85.Fields("lun_ci1").Value.ToString <> "" Then
-                    lv11.SubItems.Add(1).Text = rst85.Fields("lun_ci1").Value.ToString
+                    lv11.SubItems(1).Text = rst85.Fields("lun_ci1").Value.ToString
 
                 End If
                 If Not (IsDBNull(rst85.Fields("mar_ci1").Value)) AndAlso rst85.Fields("mar_ci1").Value.ToString <> "" Then
-                    lv11.SubItems.Add(2).Text = rst85.Fields("mar_ci1").Value.ToString
+                    lv11.SubItems(2).Text = rst85.Fields("mar_ci1").Value.ToString
 
                 End If
                 If Not (IsDBNull(rst85.Fields("mie_ci1").Value)) AndAlso rst85.Fields("mie_ci1").Value.ToString <> "" Then
-                    lv11.SubItems.Add(3).Text = rst85.Fields("mie_ci1").Value.ToString
+                    lv11.SubItems(3).Text = rst85.Fields("mie_ci1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("jue_ci1").Value)) AndAlso rst85.Fields("jue_ci1").Value.ToString <> "" Then
-                    lv11.SubItems.Add(4).Text = rst85.Fields("jue_ci1").Value.ToString
+                    lv11.SubItems(4).Text = rst85.Fields("jue_ci1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("vie_ci1").Value)) AndAlso rst85.Fields("vie_ci1").Value.ToString <> "" Then
-                    lv11.SubItems.Add(5).Text = rst85.Fields("vie_ci1").Value.ToString
+                    lv11.SubItems(5).Text = rst85.Fields("vie_ci1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("sab_ci1").Value)) AndAlso rst85.Fields("sab_ci1").Value.ToString <> "" Then
-                    lv11.SubItems.Add(6).Text = rst85.Fields("sab_ci1").Value.ToString
+                    lv11.SubItems(6).Text = rst85.Fields("sab_ci1").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("dom_ci1").Value)) AndAlso rst85.Fields("dom_ci1").Value.ToString <> "" Then
-                    lv11.SubItems.Add(7).Text = rst85.Fields("dom_ci1").Value.ToString
+                    lv11.SubItems(7).Text = rst85.Fields("dom_ci1").Value.ToString
                 End If
                 lv11 = Nothing
                 ' lbl2 starts the second schedule, which follows the same layout as the first.
                 Dim lv2 As ListViewItem = ListView1.Items.Add(lbl2)
+                For i As Integer = 1 To 7 : lv2.SubItems.Add("") : Next
                 If Not (IsDBNull(rst85.Fields("lun_ap2").Value)) AndAlso rst85.Fields("lun_ap2").Value.ToString <> "" Then
-                    lv2.SubItems.Add(1).Text = rst85.Fields("lun_ap2").Value.ToString
+                    lv2.SubItems(1).Text = rst85.Fields("lun_ap2").Value.ToString
 
                 End If
                 If Not (IsDBNull(rst85.Fields("mar_ap2").Value)) AndAlso rst85.Fields("mar_ap2").Value.ToString <> "" Then
-                    lv2.SubItems.Add(2).Text = rst85.Fields("mar_ap2").Value.ToString
+                    lv2.SubItems(2).Text = rst85.Fields("mar_ap2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("mie_ap2").Value)) AndAlso rst85.Fields("mie_ap2").Value.ToString <> "" Then
-                    lv2.SubItems.Add(3).Text = rst85.Fields("mie_ap2").Value.ToString
+                    lv2.SubItems(3).Text = rst85.Fields("mie_ap2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("jue_ap2").Value)) AndAlso rst85.Fields("jue_ap2").Value.ToString <> "" Then
-                    lv2.SubItems.Add(4).Text = rst85.Fields("jue_ap2").Value.ToString
+                    lv2.SubItems(4).Text = rst85.Fields("jue_ap2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("vie_ap2").Value)) AndAlso rst85.Fields("vie_ap2").Value.ToString <> "" Then
-                    lv2.SubItems.Add(5).Text = rst85.Fields("vie_ap2").Value.ToString
+                    lv2.SubItems(5).Text = rst85.Fields("vie_ap2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("sab_ap2").Value)) AndAlso rst85.Fields("sab_ap2").Value.ToString <> "" Then
-                    lv2.SubItems.Add(6).Text = rst85.Fields("sab_ap2").Value.ToString
+                    lv2.SubItems(6).Text = rst85.Fields("sab_ap2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("dom_ap2").Value)) AndAlso rst85.Fields("dom_ap2").Value.ToString <> "" Then
-                    lv2.SubItems.Add(7).Text = rst85.Fields("dom_ap2").Value.ToString
+                    lv2.SubItems(7).Text = rst85.Fields("dom_ap2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("activo2").Value)) AndAlso rst85.Fields("activo2").Value.ToString <> "" Then
                     If rst85.Fields("activo2").Value.ToString = "True" Then
@@ -571,29 +574,30 @@ Public Class frm_dat_ev
                 End If
                 lv2 = Nothing
                 Dim lv22 As ListViewItem = ListView1.Items.Add(" ")
+                For i As Integer = 1 To 7 : lv22.SubItems.Add("") : Next
 
                 If Not (IsDBNull(rst85.Fields("lun_ci2").Value)) AndAlso rst85.Fields("lun_ci2").Value.ToString <> "" Then
-                    lv22.SubItems.Add(1).Text = rst85.Fields("lun_ci2").Value.ToString
+                    lv22.SubItems(1).Text = rst85.Fields("lun_ci2").Value.ToString
 
                 End If
                 If Not (IsDBNull(rst85.Fields("mar_ci2").Value)) AndAlso rst85.Fields("mar_ci2").Value.ToString <> "" Then
-                    lv22.SubItems.Add(2).Text = rst85.Fields("mar_ci2").Value.ToString
+                    lv22.SubItems(2).Text = rst85.Fields("mar_ci2").Value.ToString
 
                 End If
                 If Not (IsDBNull(rst85.Fields("mie_ci2").Value)) AndAlso rst85.Fields("mie_ci2").Value.ToString <> "" Then
-                    lv22.SubItems.Add(3).Text = rst85.Fields("mie_ci2").Value.ToString
+                    lv22.SubItems(3).Text = rst85.Fields("mie_ci2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("jue_ci2").Value)) AndAlso rst85.Fields("jue_ci2").Value.ToString <> "" Then
-                    lv22.SubItems.Add(4).Text = rst85.Fields("jue_ci2").Value.ToString
+                    lv22.SubItems(4).Text = rst85.Fields("jue_ci2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("vie_ci2").Value)) AndAlso rst85.Fields("vie_ci2").Value.ToString <> "" Then
-                    lv22.SubItems.Add(5).Text = rst85.Fields("vie_ci2").Value.ToString
+                    lv22.SubItems(5).Text = rst85.Fields("vie_ci2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("sab_ci2").Value)) AndAlso rst85.Fields("sab_ci2").Value.ToString <> "" Then
-                    lv22.SubItems.Add(6).Text = rst85.Fields("sab_ci2").Value.ToString
+                    lv22.SubItems(6).Text = rst85.Fields("sab_ci2").Value.ToString
                 End If
                 If Not (IsDBNull(rst85.Fields("dom_ci2").Value)) AndAlso rst85.Fields("dom_ci2").Value.ToString <> "" Then
-                    lv22.SubItems.Add(7).Text = rst85.Fields("dom_ci2").Value.ToString
+                    lv22.SubItems(7).Text = rst85.Fields("dom_ci2").Value.ToString
                 End If
                 lv22 = Nothing
             End If

@@ -49,7 +49,8 @@ Public Class frm_img
         cuenta_img = cuenta
         nom_cuenta_img = nom_cuenta
         Try
-            ' Clears every box so a reused form never shows the previous account's photos.
+            ' Clears every box so a reused form never shows the previous account's photos, and
+            ' shows the thumbnails again that a click on one of them hid.
             PictureBox1.Image = Nothing
             PictureBox2.Image = Nothing
             PictureBox3.Image = Nothing
@@ -59,6 +60,7 @@ Public Class frm_img
             PictureBox7.Image = Nothing
             PictureBox8.Image = Nothing
             PictureBox9.Image = Nothing
+            PictureBox1_Click1(PictureBox1, EventArgs.Empty)
             ' FormClosed sets both objects to Nothing, so they are recreated on every load.
             rst_img = New ADODB.Recordset
             dbs_i = New ADODB.Connection

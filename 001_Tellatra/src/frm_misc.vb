@@ -165,6 +165,7 @@ Public Class frm_misc
                     Exit Sub
                 End If
                 comando_sql("update ciudad set nombre = ?, telef_pol1 = ?, telef_pol2 = ?, telef_pol3 = ?, telef_bomb1 = ?, telef_bomb2 = ?, telef_bomb3 = ?, telef_hosp1 = ?, telef_hosp2 = ?, telef_hosp3 = ? where nombre = ?", TextBox1.Text, TextBox2.Text, TextBox3.Text, TextBox4.Text, TextBox5.Text, TextBox6.Text, TextBox7.Text, TextBox8.Text, TextBox9.Text, TextBox10.Text, ciudad_mod).Execute()
+                comando_sql("update cliente set ciudad = ? where ciudad = ?", TextBox1.Text, ciudad_mod).Execute()
             Else
                 If existe("select nombre from ciudad where nombre = ?", TextBox1.Text) Then
                     mensaje_existe()

@@ -48,6 +48,8 @@ Partial Public Class frm_opclient
         Try
             If TextBox4.Text <> "" Then
                 If RadioButton4.Checked = True Or RadioButton5.Checked = True Then
+                    Button6.Enabled = True
+                    Button7.Enabled = True
                     ' The search runs only when exactly one of the two options is checked.
                     If RadioButton4.Checked = True And RadioButton5.Checked = False Then
                         rst_clientes.Requery()
@@ -114,9 +116,8 @@ Partial Public Class frm_opclient
                         rst_clientes.Find("nombre like " & "'" & "*" & TextBox4.Text & "*'", 1, SearchDirectionEnum.adSearchForward)
                         If rst_clientes.EOF = False Then
                             Dim cuenta As String = rst_clientes.Fields("cuenta").Value.ToString
-                            ' Val drops leading zeros before the list is searched, so account
-                            ' "0123" is looked up as "123".
-                            Dim item As ListViewItem = ListView1.FindItemWithText(Val(cuenta))
+                            ' The account is looked up by its text as stored, leading zeros kept.
+                            Dim item As ListViewItem = ListView1.FindItemWithText(cuenta)
                             If Not item Is Nothing Then
                                 ListView1.Focus()
                                 ListView1.Items(item.Index).Focused = True
@@ -143,7 +144,7 @@ Partial Public Class frm_opclient
                         rst_clientes.Find("direccion like " & "'" & "*" & TextBox4.Text & "*'", 1, SearchDirectionEnum.adSearchForward)
                         If rst_clientes.EOF = False Then
                             Dim cuenta As String = rst_clientes.Fields("cuenta").Value.ToString
-                            Dim item As ListViewItem = ListView1.FindItemWithText(Val(cuenta))
+                            Dim item As ListViewItem = ListView1.FindItemWithText(cuenta)
                             If Not item Is Nothing Then
                                 ListView1.Focus()
                                 ListView1.Items(item.Index).Focused = True

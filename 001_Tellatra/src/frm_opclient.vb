@@ -563,7 +563,7 @@ Partial Public Class frm_opclient
 
     ''' <summary>
     ''' Remove: after a Yes/No prompt, deletes the account typed in TextBox3 from cliente and its
-    ''' partitions, users, zones, schedules, autotest, opening and closing rows.
+    ''' partitions, users, zones, schedules, autotest, opening, closing and emergency number rows.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim rst_cli As New ADODB.Recordset
@@ -595,7 +595,7 @@ Partial Public Class frm_opclient
             End If
             If borra = 6 Then
                 comando_sql("delete from cliente where cuenta = ?", TextBox3.Text).Execute()
-                For Each tabla As String In New String() {"particiones", "usuarios", "zonas", "horario", "autotest", "apertura", "cierre"}
+                For Each tabla As String In New String() {"particiones", "usuarios", "zonas", "horario", "autotest", "apertura", "cierre", "emergentes"}
                     comando_sql("delete from " & tabla & " where cuenta_mst = ?", TextBox3.Text).Execute()
                 Next
                 If idioma = "English" Then
