@@ -2,6 +2,7 @@
 ' them over HTTP; frm_cam_list loads http://<server>:8031/images/<file> from it. This one serves the
 ' files of a folder on this machine: GET /images/<file> answers the file <folder>/<file>, anything
 ' else 404. Start it with New ServidorImagenes(folder, "127.0.0.1", 8031) and Iniciar; Detener ends it.
+' As a program (`scripts/start.sh images FOLDER`), Main serves FOLDER on 127.0.0.1:8031 until stopped.
 Imports System.Net
 
 Public Class ServidorImagenes
@@ -14,6 +15,12 @@ Public Class ServidorImagenes
     Public Sub New(ByVal carpeta As String, Optional ByVal host As String = "127.0.0.1", Optional ByVal puerto As Integer = 8031)
         _carpeta = carpeta
         _oyente.Prefixes.Add("http://" & host & ":" & puerto & "/")
+    End Sub
+
+    Public Shared Sub Main(ByVal args As String())
+        Dim servidor As New ServidorImagenes(args(0))
+        servidor.Iniciar()
+        Threading.Thread.Sleep(Threading.Timeout.Infinite)
     End Sub
 
     Public Sub Iniciar()

@@ -545,6 +545,8 @@ Public Class AvisosTests
         Next
         Dim m As New Frmmon
         Dim consola = m.Handle
+        ' Among the open forms, as the shown console is: under Mono a modal window disables those.
+        GetType(Application).GetMethod("AddForm", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {m})
         m.CheckBox2.Checked = True
         ' The console's pop-up loop; it idles once CheckBox2 is unticked. When the run ends, its Catch
         ' cannot start another loop, which ends the thread here.
@@ -568,9 +570,12 @@ Public Class AvisosTests
         Assert.Equal("CUENTA = 9007 - CLIENTE = CLIENTE 9007 - POP", video.Text)
         Assert.Equal("VLC: rtsp://127.0.0.1:8554/pop", vlc.Pantalla)
         Assert.Equal("2", Valor("select count(*) from vt_pop_up v join pop_up_cam p on p.id = v.id_pop_up_vt where p.cuenta_mst = ? and v.indice_vt in (?, ?)", "9007", pagina.Name.Substring(0, 4), video.Name.Substring(0, 4)))
+        ' The console stays usable while the VLC pop-up shows and after it has closed.
+        Assert.True(m.Enabled AndAlso m.MenuStrip1.Enabled)
         m.CheckBox2.Checked = False
         Assert.True(Esperar(Function() pagina.IsDisposed AndAlso video.IsDisposed, 10))
         Assert.Equal("VLC: stop", vlc.Pantalla)
+        Assert.True(m.Enabled AndAlso m.MenuStrip1.Enabled)
         Sql("delete from temporales where cuenta_mst = ?", "9007")
         Sql("delete from pop_up_cam where cuenta_mst = ?", "9007")
     End Sub

@@ -360,15 +360,16 @@ Partial Public Class Frmmon
             string_crear_instancia(4) = indice
             ' With a zone, the window opens only when the zone equals what Valor_usr returns for
             ' the alarm description. Without a zone, it opens only when grabador is "True".
-            ' Web pages are handed the console (Me), so they open on its thread, which pumps their
-            ' messages; a page made on this thread would freeze, and so would closing it.
+            ' Web pages and VLC windows are handed the console (Me), so they open on its thread,
+            ' which pumps their messages, and leave it usable; a window made on this thread would
+            ' freeze, or, shown modally, disable the console.
             If Num_vt <> "" Then
                 ' Val returns 0 for text that is not numeric, so such a zone compares as 0.
                 Select Case CInt(Val(Num_vt))
                     Case Valor_usr(descripcion)
                         Select Case True
                             Case id_pop = "vlc_player"
-                                Delegates_pop_up_cam.pop_up_cam_frm2.Container_pop_up.appendtext(Frm_pop_web2, string_crear_instancia)
+                                Delegates_pop_up_cam.pop_up_cam_frm2.Container_pop_up.appendtext(Me, string_crear_instancia)
                                 Return True
                             Case id_pop = "iexplorer"
                                 ' Credentials go into the URL only when both user and password are
@@ -399,7 +400,7 @@ Partial Public Class Frmmon
                 If grabador = "True" Then
                     Select Case True
                         Case id_pop = "vlc_player"
-                            Delegates_pop_up_cam.pop_up_cam_frm2.Container_pop_up.appendtext(New Frm_web2, string_crear_instancia)
+                            Delegates_pop_up_cam.pop_up_cam_frm2.Container_pop_up.appendtext(Me, string_crear_instancia)
                             Return True
                         Case id_pop = "iexplorer"
                             If usuario <> "" Then

@@ -39,8 +39,8 @@ Module Container_pop_up
 
     Private Delegate Sub delappendtext(ByVal frm2 As Form, ByVal variables() As String)
     ''' <summary>
-    ''' Builds a pop-up that streams variables(0) in a VLC player and shows it modally. It uses the
-    ''' same five-entry array as the web pop-up.
+    ''' Builds a pop-up that streams variables(0) in a VLC player and shows it on frm2's thread,
+    ''' leaving the other windows usable. It uses the same five-entry array as the web pop-up.
     ''' </summary>
     Public Sub appendtext(ByVal frm2 As Form, ByVal variables() As String)
         Try
@@ -91,9 +91,7 @@ Module Container_pop_up
                     Err.Clear()
                 End Try
                 slipappen.Name = nom_form
-                ' ShowDialog blocks this thread, and any Invoke caller, until the window closes.
-                ' Only then is the cursor reset.
-                slipappen.ShowDialog()
+                slipappen.Show()
                 slipappen.Cursor = Cursors.Default
             End If
         Catch ex As Exception

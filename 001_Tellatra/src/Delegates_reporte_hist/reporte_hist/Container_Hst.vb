@@ -621,8 +621,15 @@ Module Container_hst
                                 ' DataSet.
                                 Dim reportviewerds As New reportviewer
                                 carga_logo(reportviewerds)
-                                Do Until rs.EOF : Dim fila As DataRow = reportviewerds.Tables("rpt_historia").NewRow() : For Each campo As ADODB.Field In rs.Fields.Cast(Of ADODB.Field)().Where(Function(c) fila.Table.Columns.Contains(c.Name)) : fila(campo.Name) = campo.Value : Next : fila.Table.Rows.Add(fila) : rs.MoveNext() : Loop
                                 Dim dt As DataTable = reportviewerds.Tables("rpt_historia")
+                                Do Until rs.EOF
+                                    Dim fila As DataRow = dt.NewRow()
+                                    For Each campo As ADODB.Field In rs.Fields
+                                        If dt.Columns.Contains(campo.Name) Then fila(campo.Name) = campo.Value
+                                    Next
+                                    dt.Rows.Add(fila)
+                                    rs.MoveNext()
+                                Loop
                                 ' The DataTable is passed along with its DataSet, so DataReport
                                 ' can check the row count and hand the whole DataSet to the report
                                 ' form.
