@@ -20,6 +20,7 @@ Module Container_pop_up
                 ' The wait cursor on the calling form covers loading the page and stays until Show
                 ' returns.
                 frm1.Cursor = Cursors.WaitCursor
+                Try
                 Dim mm As New Frm_web1
                 Dim web As String = variables(0)
                 Dim cta_mst As String = variables(1)
@@ -29,9 +30,12 @@ Module Container_pop_up
                 mm.cargar_web(web, cta_mst, clie_mnsj, tÝtulo)
                 mm.Name = nom_form
                 mm.Show()
+                Finally
                 frm1.Cursor = Cursors.Default
+                End Try
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Module
