@@ -18,13 +18,13 @@ Public Class CustomBorderlessForm
         _form = form
     End Sub
     ''' <summary>
-    ''' Runs after the window has closed, disposing a wrapper for each player control.
+    ''' Runs after the window has closed, disposing each player control.
     ''' </summary>
     Public Sub CloseOwnerFormButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Me.FormClosed
         For Each con As Control In Me.Controls
             If con.Name = "AxVLCPlugin21" Then
                 Try
-                    Dim vlc = New axvlc_control(con)
+                    Dim vlc = con
                     vlc.Dispose()
                     vlc = Nothing
                 Catch ex As Exception
