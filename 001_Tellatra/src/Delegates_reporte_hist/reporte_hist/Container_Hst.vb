@@ -37,8 +37,8 @@ Module Container_hst
     ''' database. It then walks the chosen accounts and partitions, which it reads through dbs, and
     ''' calls one db_reports helper per partition, or per partition and event type when types are
     ''' selected in ListBox2. Last, it reads the table back and either writes it to Excel
-    ''' (checkbox2) or shows it through DataReport. Every error is cleared, so a failure leaves a
-    ''' partial or empty report and shows no message.
+    ''' (checkbox2) or shows it through DataReport. Most errors are cleared, so a failure can leave
+    ''' a partial or empty report and show no message.
     ''' </summary>
     Public Sub appendText(ByRef Frm As Form, ByVal ComboBox1 As ComboBox, ByVal ComboBox2 As ComboBox, _
                       ByVal ListBox1 As ListBox, ByVal ListBox2 As ListBox, _
@@ -55,6 +55,7 @@ Module Container_hst
         ' branch of the checked-list path assigns it, so there it reaches DataReport as Nothing.
         Dim tipo_cliente As String
         Dim rs As ADODB.Recordset
+        Dim dbs_hist As ADODB.Connection = Nothing
         Try
             ' A missing or disposed form ends the call quietly. These checks come before
             ' InvokeRequired, so the code never tries to invoke on a control that is already gone.
@@ -85,7 +86,7 @@ Module Container_hst
                 ' Two connections are involved. dbs is opened elsewhere and holds cliente,
                 ' particiones and the group tables. dbs_hist holds the per-account history tables
                 ' and the scratch table reporte_hst.
-                Dim dbs_hist As New ADODB.Connection
+                dbs_hist = New ADODB.Connection
                 ' All reading and writing of history depends on this connection. When carga_db
                 ' returns False, no table is touched and control goes straight to closing
                 ' dbs_hist.
@@ -266,9 +267,19 @@ Module Container_hst
 
                                 Catch ex As Exception
                                     ' An error in the count or the client list ends the
-                                    ' all-clients walk at that point. Rows already inserted stay
-                                    ' in reporte_hst and still reach the report.
+                                    ' all-clients walk at that point. The client list is closed,
+                                    ' a message is shown and no partial report is produced.
+                                    If Rset IsNot Nothing AndAlso Rset.State > 0 Then
+                                        Rset.Close()
+                                    End If
+                                    Rset = Nothing
                                     Err.Clear()
+                                    If idioma = "English" Then
+                                        MsgBox("Error reading the clients, the report is incomplete", MsgBoxStyle.Exclamation)
+                                    Else
+                                        MsgBox("Error al leer los clientes, el reporte está incompleto", MsgBoxStyle.Exclamation)
+                                    End If
+                                    GoTo final
                                 End Try
 
                             ' Group path. The bar's Maximum is the count of all clients, with no
@@ -597,11 +608,9 @@ Module Container_hst
                                     SaveFileDialog1.Filter = "Archivo de Exel xls|*.xls"
                                     SaveFileDialog1.Title = "Guardar Como"
                                 End If
-                                ' The dialog's return value is not read. The branch below depends
-                                ' only on FileName: an empty name gives a warning, and any other
-                                ' name goes to reporte_excel with the open recordset.
-                                SaveFileDialog1.ShowDialog()
-                                If SaveFileDialog1.FileName <> "" Then
+                                ' A cancelled dialog or an empty name gives a warning, and any
+                                ' other name goes to reporte_excel with the open recordset.
+                                If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                                     reporte_excel(rs, SaveFileDialog1.FileName)
                                 Else
                                     If idioma = "English" Then
@@ -657,6 +666,13 @@ final:
                 dbs_hist = Nothing
             End If
         Catch ex As Exception
+            If dbs_hist IsNot Nothing Then
+                If dbs_hist.State > 0 Then
+                    dbs_hist.Close()
+                End If
+                dbs_hist = Nothing
+                Frm.Cursor = Cursors.Default
+            End If
             Err.Clear()
         End Try
     End Sub
@@ -777,9 +793,9 @@ final:
 
             'Guardar los datos 
             dbs_ado.Execute("insert into reporte_hst " & _
-                            "(fecha, hora, fecha_d, hora_d, nombre, particion, tipo, codigo, descripcion, comentario, num_part, cuenta_mst, prioridad,fecha_organizacion,hora_organizacion,fecha_recepcion,hora_recepcion,fecha_despacho,hora_despacho, hora_apertura1, hora_apertura2, hora_cierre1, hora_cierre2, opr,linea,receptor,centro_costos) " & _
+                            "(fecha, hora, fecha_d, hora_d, nombre, particion, tipo, codigo, descripcion, comentario, num_part, cuenta_mst, prioridad,fecha_organizacion,hora_organizacion,fecha_recepcion,hora_recepcion,fecha_despacho,hora_despacho, hora_apertura1, hora_apertura2, hora_cierre1, hora_cierre2, opr,linea,receptor,centro_costos,grupo) " & _
                             "Select fecha,hora,fecha_d,hora_d,nombre,particion,tipo,codigo,descripcion,comentario,num_part,cuenta_mst,prioridad, " & _
-                            "fecha, hora, fecha, hora, fecha_d, hora_d,hora_apertura1,hora_apertura2,hora_cierre1,hora_cierre2,opr,linea,receptor,centro_costos " & _
+                            "fecha, hora, fecha, hora, fecha_d, hora_d,hora_apertura1,hora_apertura2,hora_cierre1,hora_cierre2,opr,linea,receptor,centro_costos,'" & texto_sql(grupo) & "' " & _
                             " from t_" & cuenta_mst & "historia where cuenta_mst = '" & texto_sql(cuenta_mst) & "' and num_part = '" & texto_sql(num_part) & _
                             "' and tipo = '" & texto_sql(seleccion) & _
                             "' and concat(fecha,' ',hora) between concat('" & desde_fecha & "',' ','" & desde_hora & "') and concat('" & hasta_fecha & "',' ','" & hasta_hora & "') order by fecha, hora, cuenta_mst, num_part asc")
@@ -901,9 +917,9 @@ final:
             'Guardar los datos 
             dbs_ado.Execute("insert into reporte_hst(fecha,hora,fecha_d,hora_d,nombre,particion,tipo,codigo,descripcion," & _
                        "comentario,num_part,cuenta_mst,prioridad,fecha_organizacion,hora_organizacion,fecha_recepcion,hora_recepcion,fecha_despacho," & _
-                            "hora_despacho,hora_apertura1,hora_apertura2,hora_cierre1,hora_cierre2,opr) " & _
+                            "hora_despacho,hora_apertura1,hora_apertura2,hora_cierre1,hora_cierre2,opr,grupo) " & _
                             "select fecha,hora,fecha_d,hora_d,nombre,particion,tipo,codigo,descripcion,comentario,num_part,cuenta_mst,prioridad, " & _
-                            "fecha, hora, fecha, hora, fecha_d, hora_d,hora_apertura1,hora_apertura2,hora_cierre1,hora_cierre2,opr" & _
+                            "fecha, hora, fecha, hora, fecha_d, hora_d,hora_apertura1,hora_apertura2,hora_cierre1,hora_cierre2,opr,'" & texto_sql(grupo) & "'" & _
                             " from t_" & cuenta_mst & "historia where cuenta_mst = '" & texto_sql(cuenta_mst) & "' and num_part ='" & texto_sql(num_part) & _
                       "' and concat(fecha,' ',hora) between concat('" & desde_fecha & "',' ','" & desde_hora & "') and concat('" & hasta_fecha & "',' ','" & hasta_hora & "') order by fecha, hora, cuenta_mst, num_part asc")
 
