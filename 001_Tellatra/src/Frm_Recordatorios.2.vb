@@ -43,12 +43,16 @@ Public Class Frm_Recordatorios
                         ' reminder instead.
                         If ListView1.FocusedItem.SubItems(1).Text = dia1 And ListView1.FocusedItem.SubItems(2).Text = dia2 Then
 
-                            ' The match is by account and date pair, not by indice, so every
-                            ' reminder of this account with the same two dates gets the new
-                            ' message.
-                            comando_sql("update recordatorio set mensaje = ? where cuenta_mst = ? and fecha_ini = ? and fecha_fin = ?", TextBox1.Text, Label5.Text, dia1, dia2).Execute()
+                            ' The match is by account and indice, so only the focused reminder
+                            ' gets the new message.
+                            comando_sql("update recordatorio set mensaje = ? where cuenta_mst = ? and indice = ?", TextBox1.Text, Label5.Text, CInt(ListView1.FocusedItem.Text)).Execute()
 
                             actualiza_lv1()
+                            If idioma = "English" Then
+                                hist_aud(frm_client.Label1.Text, frm_client.ComboBox3.Text, "CONFIGURATION CHANGED", "ADD / EDIT REMINDER", hora_mon + " - " + operador_trn + " - Automatic Registration System", Frmmon.Label3.Text + " - " + Frmmon.Label4.Text)
+                            Else
+                                hist_aud(frm_client.Label1.Text, frm_client.ComboBox3.Text, "CAMBIA CONFIGURACION", "AGREGA / MODIFICA RECORDATORIO", hora_mon + " - " + operador_trn + " - Registro Automático del Sistema", Frmmon.Label3.Text + " - " + Frmmon.Label4.Text)
+                            End If
                             DateTimePicker1.Value = CDate(FormatDateTime(fecha_mon, DateFormat.ShortDate))
                             DateTimePicker2.Value = CDate(FormatDateTime(fecha_mon, DateFormat.ShortDate))
                             TextBox1.Text = ""
@@ -63,8 +67,7 @@ Public Class Frm_Recordatorios
 
                 actualiza_lv1()
 
-                ' The update path exits earlier, so this audit entry is written only after an
-                ' insert.
+                ' The update path writes its own audit entry and exits earlier.
                 If idioma = "English" Then
                     hist_aud(frm_client.Label1.Text, frm_client.ComboBox3.Text, "CONFIGURATION CHANGED", "ADD / EDIT REMINDER", hora_mon + " - " + operador_trn + " - Automatic Registration System", Frmmon.Label3.Text + " - " + Frmmon.Label4.Text)
                 Else
@@ -262,12 +265,12 @@ Public Class Frm_Recordatorios
 
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox1.KeyDown
-        Dim objWr As Object = New Object
+        Dim objWr As Object = Nothing
 
 
         Try
-            Select Case e.Handled
-                Case vbKeyF7
+            Select Case e.KeyCode
+                Case Keys.F7
                     ' Crea una intancia de la Aplicacion Word 
                     objWr = CreateObject("Word.Application")
 
@@ -294,9 +297,9 @@ Public Class Frm_Recordatorios
 
                     sText = CType(objWr.WordBasic.GetDocumentVar("MyVar"), String)
 
-                    sCorregido = sCorregido.Substring(8, 9)
+                    sCorregido = Strings.Left(sText, Len(sText) - 1)
 
-                    TextBox1.Text = sCorregido.Chars(Strings.Left(sText, Len(sText) - 1))
+                    TextBox1.Text = sCorregido
 
                     objWr.Documents.Close(0)
                     objWr.Quit()
@@ -310,6 +313,14 @@ Public Class Frm_Recordatorios
         Catch ex As Exception
             MsgBox(ex.Message)
             Err.Clear()
+        Finally
+            If objWr IsNot Nothing Then
+                Try
+                    objWr.Quit(0)
+                Catch
+                End Try
+                objWr = Nothing
+            End If
         End Try
     End Sub
 
