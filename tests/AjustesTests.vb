@@ -341,14 +341,17 @@ Public Class AjustesTests
         End Using
         Assert.Equal(Format(inicio, "dd/MM/yyyy") & "|" & Format(fin, "dd/MM/yyyy") & "|REVISAR 7040|CLIENTE 7040",
                      Valor("select concat(fecha_ini,'|',fecha_fin,'|',mensaje,'|',nom_cuenta) from recordatorio where cuenta_mst = ?", "7040"))
+        ' Another reminder of the account with the same dates keeps its own message.
+        Sql("insert into recordatorio (cuenta_mst, nom_cuenta, fecha_ini, fecha_fin, mensaje) values (?, ?, ?, ?, ?)", "7040", "CLIENTE 7040", Format(inicio, "dd/MM/yyyy"), Format(fin, "dd/MM/yyyy"), "OTRO 7040")
         Formas.Frm_Recordatorios.Dispose()
         Dim r2 = Formas.Frm_Recordatorios
         r2.Show()
-        Elegir(r2.ListView1, Valor("select indice from recordatorio where cuenta_mst = ?", "7040"))
+        Elegir(r2.ListView1, Valor("select min(indice) from recordatorio where cuenta_mst = ?", "7040"))
         Assert.Equal("REVISAR 7040", r2.TextBox1.Text)
         r2.TextBox1.Text = "LLAMAR 7040"
         r2.Button1.PerformClick()
-        Assert.Equal("1|LLAMAR 7040", Valor("select concat(count(*),'|',max(mensaje)) from recordatorio where cuenta_mst = ?", "7040"))
+        Assert.Equal("LLAMAR 7040|OTRO 7040", Valor("select group_concat(mensaje order by indice separator '|') from recordatorio where cuenta_mst = ?", "7040"))
+        Sql("delete from recordatorio where mensaje = ?", "OTRO 7040")
         Using s As New DialogosSi
             Elegir(r2.ListView1, Valor("select indice from recordatorio where cuenta_mst = ?", "7040"))
             r2.Button2.PerformClick()

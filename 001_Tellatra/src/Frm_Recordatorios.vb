@@ -72,13 +72,18 @@ Public Class Frm_Recordatorios
                     End If
 
 
-                    ' The update matches on account and both dates, not on indice, so every
-                    ' reminder of this account with that date pair gets the new message. This
-                    ' branch writes no audit entry.
+                    ' The update matches on account and the focused row's indice, so only that
+                    ' reminder gets the new message. This branch also writes an audit entry.
                     If registro = True Then
                         'si existe modifica
-                        ejecuta_sql("update recordatorio set mensaje = ? where cuenta_mst = ? and fecha_ini = ? and fecha_fin = ?", TextBox1.Text, Label5.Text, fecha_ini, fecha_fin)
+                        ejecuta_sql("update recordatorio set mensaje = ? where cuenta_mst = ? and indice = ?", TextBox1.Text, Label5.Text, ListView1.FocusedItem.Text)
                         actualiza_lv1()
+
+                        If idioma = "English" Then
+                            hist_aud(frm_client.Label1.Text, frm_client.ComboBox3.Text, "CONFIGURATION CHANGED", "ADD / EDIT REMINDER", hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+                        Else
+                            hist_aud(frm_client.Label1.Text, frm_client.ComboBox3.Text, "CAMBIA CONFIGURACION", "AGREGA / MODIFICA RECORDATORIO", hora_mon & " - " & operador_trn & " -  Registro Automático del Sistema", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+                        End If
                         ' After an edit the pickers go back to fecha_mon, passing through
                         ' short-date text that is converted back to a date.
                         DateTimePicker1.Value = FormatDateTime(fecha_mon, DateFormat.ShortDate)
@@ -282,11 +287,11 @@ Public Class Frm_Recordatorios
 
 
     Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
-        Dim Var_word As Object = New Object
+        Dim Var_word As Object = Nothing
         Dim word_spell As String
 
         Try
-            If CInt(e.Handled) = 118 Then
+            If e.KeyCode = Keys.F7 Then
                 Dim texto_word As String
                 ' Word is driven by late-bound COM automation: the message goes into a new
                 ' document, the spelling tool runs, and the document text is read back before Word
@@ -299,8 +304,8 @@ Public Class Frm_Recordatorios
                 Var_word.WordBasic.SetDocumentVar("MyVar", Var_word.WordBasic.Selection)
                 Var_word.Visible = False
                 texto_word = Var_word.WordBasic.GetDocumentVar("MyVar")
-                word_spell = word_spell.Substring(8, 9)
-                TextBox1.Text = word_spell(Strings.Left(texto_word, Len(texto_word) - 1))
+                word_spell = Strings.Left(texto_word, Len(texto_word) - 1)
+                TextBox1.Text = word_spell
                 Var_word.Documents.Close(0)
                 Var_word.Quit()
                 Var_word = Nothing 'vacio la variable
@@ -309,6 +314,13 @@ Public Class Frm_Recordatorios
             End If
 
         Catch ex As Exception
+            If Var_word IsNot Nothing Then
+                Try
+                    Var_word.Quit(0)
+                Catch
+                End Try
+                Var_word = Nothing
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
