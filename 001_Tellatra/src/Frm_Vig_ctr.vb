@@ -76,7 +76,7 @@ Public Class Frm_Vig_ctr
                 If Not IsDBNull(rec.Fields("miercoles").Value) Then
                     If rec.Fields("miercoles").Value.ToString = "True" Then
                         If idioma = "English" Then
-                            dias_t = dias_t & ",Weednesday"
+                            dias_t = dias_t & ",Wednesday"
                         Else
                             dias_t = dias_t & ",Miercoles"
                         End If
@@ -85,7 +85,7 @@ Public Class Frm_Vig_ctr
                 If Not IsDBNull(rec.Fields("jueves").Value) Then
                     If rec.Fields("jueves").Value.ToString = "True" Then
                         If idioma = "English" Then
-                            dias_t = dias_t & ",Thuesday"
+                            dias_t = dias_t & ",Thursday"
                         Else
                             dias_t = dias_t & ",Jueves"
                         End If
@@ -135,8 +135,9 @@ Public Class Frm_Vig_ctr
             rec.Close()
             rec = Nothing
         Catch ex As Exception
-            ' Any error ends the load quietly, leaving the rows added before it in the list.
+            ' Any error ends the load with a message, leaving the rows added before it in the list.
             Err.Clear()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -400,6 +401,7 @@ Public Class Frm_Vig_ctr
 
         Catch ex As Exception
             Err.Clear()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -421,6 +423,7 @@ Public Class Frm_Vig_ctr
                         ' Val turns an empty or bad id into 0, so the delete then matches no row.
                         dbs_vigilancia.Execute("delete from control_ingreso where id = " & Val(ListView1.FocusedItem.SubItems(6).Text))
                         carga_lv1("")
+                        ind_vig = 0
                     End If
 
                 Else
