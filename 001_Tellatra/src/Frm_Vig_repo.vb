@@ -285,6 +285,7 @@ Public Class Frm_vig_repo
 
                         carga_lv1("")
                         limpia_ctr()
+                        indice_vig = 0
                     End If
                 Else
                     If idioma = "English" Then
@@ -333,6 +334,8 @@ Public Class Frm_vig_repo
                         ' ComboBox1 handler has run.
                         ComboBox3.Text = carga.Fields("puesto").Value.ToString
                     End If
+                    carga.Close()
+                    carga = Nothing
 
 
                 End If
