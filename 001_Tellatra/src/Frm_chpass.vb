@@ -58,7 +58,7 @@ inicia:     TextBox2.Text = ""
         End Try
     End Sub
     Private Sub frm_chpass_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        rst_pass.Close()
+        If rst_pass.State <> ObjectStateEnum.adStateClosed Then rst_pass.Close()
     End Sub
     Private Sub frm_chpass_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lengua.lgj_frm_chpass()
