@@ -523,13 +523,14 @@ Public Class CuentasTests
         Sql("insert into hist_cuentas (cuenta_mst, nom_cuenta, num_part, particion, codigo, tipo, descripcion, fecha, hora) values (?, ?, ?, ?, ?, ?, ?, ?, ?)", "5021", "CLIENTE 5021", "002", "PARTE 002", "R401", "APERTURA", "ABRE", "01/02/2020", "08:00:00")
     End Sub
 
-    ''' <summary>Closes the save dialog once Mono's file dialog has listed its folder (closing it earlier
-    ''' makes its folder thread fail); the file name set before stays.</summary>
-    Private Shared Sub CerrarLuego(f As Form)
+    ''' <summary>Types archivo into Mono's save dialog and presses Save, once the dialog has listed its
+    ''' folder (answering it earlier makes its folder thread fail).</summary>
+    Private Shared Sub GuardarComo(f As Form, dialogo As SaveFileDialog, archivo As String)
         Dim reloj As New Timer With {.Interval = 1000}
         AddHandler reloj.Tick, Sub()
                                    reloj.Dispose()
-                                   f.Close()
+                                   GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialogo).Text = archivo
+                                   CType(f.AcceptButton, Button).PerformClick()
                                End Sub
         reloj.Start()
     End Sub
@@ -544,19 +545,19 @@ Public Class CuentasTests
         Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "issue5_estado.xls")
         IO.File.Delete(archivo)
         Dim vistas As New List(Of String)
+        Dim ec As Frm_ctr_aper_cie = Nothing
         Using d As New ConSi
             d.AlAbrir = Sub(f As Form)
-                            Dim ec = TryCast(f, Frm_ctr_aper_cie)
-                            If ec Is Nothing Then
-                                CerrarLuego(f)
+                            If TypeOf f IsNot Frm_ctr_aper_cie Then
+                                GuardarComo(f, ec.SaveFileDialog1, archivo)
                                 Exit Sub
                             End If
+                            ec = CType(f, Frm_ctr_aper_cie)
                             Despues(ec, Sub()
                                             For Each r In {ec.RadioButton3, ec.RadioButton4, ec.RadioButton2, ec.RadioButton1}
                                                 r.Checked = True
                                                 vistas.Add(Filas(ec.ListView1, "5020"))
                                             Next
-                                            ec.SaveFileDialog1.FileName = archivo
                                             ec.ExportarAExcelToolStripMenuItem.PerformClick()
                                             ec.Close()
                                         End Sub)
@@ -575,17 +576,17 @@ Public Class CuentasTests
         Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "issue5_historicos.xls")
         IO.File.Delete(archivo)
         Dim hoy As String = "", otras As String = ""
+        Dim eh As Frm_est_hst = Nothing
         Using d As New ConSi
             d.AlAbrir = Sub(f As Form)
-                            Dim eh = TryCast(f, Frm_est_hst)
-                            If eh Is Nothing Then
-                                CerrarLuego(f)
+                            If TypeOf f IsNot Frm_est_hst Then
+                                GuardarComo(f, eh.SaveFileDialog1, archivo)
                                 Exit Sub
                             End If
+                            eh = CType(f, Frm_est_hst)
                             Despues(eh, Sub()
                                             hoy = Filas(eh.ListView1, "5021")
                                             otras = Filas(eh.ListView2, "5021")
-                                            eh.SaveFileDialog1.FileName = archivo
                                             eh.ExportarAExcelToolStripMenuItem.PerformClick()
                                             eh.Close()
                                         End Sub)

@@ -209,10 +209,8 @@ Public Class Frm_est_hst
             If rs_tmp.EOF <> True Then
                 SaveFileDialog1.Filter = "Archivo de Exel xls|*.xls"
                 SaveFileDialog1.Title = "Guardar Como"
-                ' The dialog's result is not read; the export runs whenever FileName is non-empty
-                ' once the dialog closes.
-                SaveFileDialog1.ShowDialog()
-                If SaveFileDialog1.FileName <> "" Then
+                ' The export runs only when the dialog is confirmed and FileName is non-empty.
+                If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                     ' reporte_excel receives the still-open recordset; it is closed only after
                     ' this call returns.
                     reporte_excel(rs_tmp, SaveFileDialog1.FileName)
@@ -233,10 +231,15 @@ Public Class Frm_est_hst
                 End If
 
             End If
+            If rs_tmp.EditMode <> ADODB.EditModeEnum.adEditNone Then rs_tmp.Update()
             rs_tmp.Close()
             rs_tmp = Nothing
         Catch ex As Exception
-            rs_tmp.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            If rs_tmp IsNot Nothing AndAlso rs_tmp.State = ADODB.ObjectStateEnum.adStateOpen Then
+                If rs_tmp.EditMode <> ADODB.EditModeEnum.adEditNone Then rs_tmp.CancelUpdate()
+                rs_tmp.Close()
+            End If
             rs_tmp = Nothing
             Err.Clear()
         End Try
@@ -356,12 +359,11 @@ Public Class Frm_est_hst
         Dim fecha_sys As Date
         Dim fecha_part As Date
         Dim rs_dbs As New ADODB.Recordset
-        ' The UTC round trip gives back the local time. The "dd/MM/yyyy" text is then converted
-        ' back to a Date, which drops the time, so fecha_part is today at midnight. That implicit
-        ' String-to-Date conversion follows the current culture.
+        ' The UTC round trip gives back the local time. Taking its Date part drops the time, so
+        ' fecha_part is today at midnight.
         fecha_sys = Now()
         fecha_sys = fecha_sys.ToUniversalTime
-        fecha_part = Format(fecha_sys.ToLocalTime, "dd/MM/yyyy")
+        fecha_part = fecha_sys.ToLocalTime.Date
 
         ' Val reads the leading number of Frmmon's Label12 text. A positive value restricts
         ' customers to that station; zero, including non-numeric text, takes all customers. Str
