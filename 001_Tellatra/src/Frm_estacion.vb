@@ -71,11 +71,12 @@ Public Class Frm_estacion
     ''' insert the list is reloaded before the audit entry is written.
     ''' </summary>
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        Dim rs As Recordset = Nothing
         Try
             ' The blank first combo entry gives an empty Text, which is rejected with the message
             ' below.
             If Not ComboBox2.Text = "" Then
-                Dim rs As New Recordset
+                rs = New Recordset
                 rs.Open("select * from estaciones_cli where cuenta_mst = '" & Replace(Label10.Text, "'", "''") & "' and numero = '" & Replace(ComboBox2.Text, "'", "''") & "'", dbs, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
 
@@ -120,6 +121,10 @@ Public Class Frm_estacion
 
         Catch ex As Exception
             Err.Clear()
+            If Not rs Is Nothing Then
+                If rs.State > 0 Then rs.Close()
+                rs = Nothing
+            End If
             MsgBox(ex.Message)
         End Try
     End Sub
