@@ -193,9 +193,13 @@ Public Class Frm_lst_IP
             Me.ShowDialog()
 
         Catch ex As Exception
-            ' Any error is reported in a message box; an error before ShowDialog leaves the list
-            ' unshown.
+            ' Any error is reported in a message box and the recordset is released; an error before
+            ' ShowDialog leaves the list unshown.
             MsgBox(ex.Message)
+            If rst_cam IsNot Nothing Then
+                If rst_cam.State > 0 Then rst_cam.Close()
+                rst_cam = Nothing
+            End If
             Err.Clear()
         End Try
     End Sub
@@ -254,7 +258,7 @@ Public Class Frm_lst_IP
                                                 frm_Camaras1.cargar_web("http://" & rst_cam.Fields("usuario").Value.ToString & ":" & rst_cam.Fields("password").Value.ToString & "@" & rst_cam.Fields("direccion_ip").Value.ToString, Me.Label2.Text, Me.Label4.Text, rst_cam.Fields("area").Value.ToString)
                                                 frm_Camaras1.Show()
                                             Else
-                                                Frm_web1.cargar_web(rst_cam.Fields("direccion_ip").Value.ToString, Me.Label2.Text, Me.Label4.Text, rst_cam.Fields("area").Value.ToString)
+                                                frm_Camaras1.cargar_web(rst_cam.Fields("direccion_ip").Value.ToString, Me.Label2.Text, Me.Label4.Text, rst_cam.Fields("area").Value.ToString)
                                                 frm_Camaras1.Show()
                                             End If
                                         End If
@@ -263,8 +267,10 @@ Public Class Frm_lst_IP
                                         frm_Camaras1.Show()
                                     End If
                                 End If
-                                frm_Camaras1.cargar_web(rst_cam.Fields("direccion_ip").Value.ToString, Me.Label2.Text, Me.Label4.Text, rst_cam.Fields("area").Value.ToString)
-                                frm_Camaras1.Show()
+                                If Not frm_Camaras1.Visible Then
+                                    frm_Camaras1.cargar_web(rst_cam.Fields("direccion_ip").Value.ToString, Me.Label2.Text, Me.Label4.Text, rst_cam.Fields("area").Value.ToString)
+                                    frm_Camaras1.Show()
+                                End If
                         End Select
                     End If
                     rst_cam.Close()
