@@ -274,6 +274,8 @@ Public Class Frm_mantenimiento
                 item.SubItems.Add(2).Text = rs_back.Fields("operador").Value.ToString
                 rs_back.MoveNext()
             Loop
+            rs_back.Close()
+            rs_back = Nothing
         Catch ex As Exception
             Err.Clear()
             MsgBox(ex.Message)
@@ -880,6 +882,8 @@ Public Class Frm_mantenimiento
 
 
                     End If
+                    rs_base.Close()
+                    rs_base = Nothing
                 End If
             End If
         Catch ex As Exception
@@ -991,7 +995,7 @@ Public Class Frm_mantenimiento
                     rs_base_cli = Nothing
                     rs_base_mant.MoveNext()
                 Loop
-                rs_base_mant.Clone(ADODB.LockTypeEnum.adLockUnspecified)
+                rs_base_mant.Close()
                 rs_base_mant = Nothing
             Catch ex As Exception
                 Err.Clear()
