@@ -17,8 +17,8 @@ Public Class Frm_mantenimiento_list
     Private Sub Frm_mantenimiento_list_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Both pickers start on today, so an immediate Filtrar covers a single day.
-            DateTimePicker1.Value = Format((Now.ToUniversalTime.ToLocalTime), "dd/MM/yyyy")
-            DateTimePicker2.Value = Format((Now.ToUniversalTime.ToLocalTime), "dd/MM/yyyy")
+            DateTimePicker1.Value = Now.ToUniversalTime.ToLocalTime.Date
+            DateTimePicker2.Value = Now.ToUniversalTime.ToLocalTime.Date
 
             ' The client combo reads the shared `dbs` connection. The maintenance connection has
             ' to be opened before `actualiza_lv` queries it, which is why `carga_dbs_mant` runs in
@@ -87,6 +87,7 @@ Public Class Frm_mantenimiento_list
                     End With
                     .MoveNext()
                 Loop
+                .Close()
             End With
         Catch ex As Exception
             Err.Clear()
@@ -182,9 +183,8 @@ Public Class Frm_mantenimiento_list
                 Frm_mantenimiento.Label18.Text = nombre_mant
                 Dim rs As New ADODB.Recordset
                 With rs
-                    ' The new record's id is taken from the last row returned by an unfiltered,
-                    ' unordered select of all ids.
-                    .Open("select id from registros", dbs_mantenimiento, 2, 1)
+                    ' The new record's id is the highest id, taken from the last row of the ids in order.
+                    .Open("select id from registros order by id", dbs_mantenimiento, 2, 1)
                     If Not .EOF Then
                         .MoveLast()
                         Frm_mantenimiento.carga_estado(Val(.Fields("id").Value.ToString))
