@@ -413,6 +413,7 @@ Public Class Frm_ctr_aper_cie
                     If Not .EOF Then
                         SaveFileDialog1.Filter = "Archivo de Exel xls|*.xls"
                         SaveFileDialog1.Title = "Guardar Como"
+                        SaveFileDialog1.FileName = ""
                         SaveFileDialog1.ShowDialog()
                         If SaveFileDialog1.FileName <> "" Then
                             reporte_excel(reporte, SaveFileDialog1.FileName)

@@ -199,7 +199,7 @@ Partial Public Class frm_opclient
                         Loop
                         rst_clientes.Filter = ""
                 End Select
-                rst_telegram.Requery()
+                If Not (rst_telegram.BOF AndAlso rst_telegram.EOF) Then rst_telegram.MoveFirst()
                 If rst_telegram.EOF = False Then
                     If idioma = "English" Then
                         SaveFileDialog1.Filter = "Exel File xls|*.xls"
@@ -208,8 +208,7 @@ Partial Public Class frm_opclient
                         SaveFileDialog1.Filter = "Archivo de Exel xls|*.xls"
                         SaveFileDialog1.Title = "Guardar Como"
                     End If
-                    SaveFileDialog1.ShowDialog()
-                    If SaveFileDialog1.FileName <> "" Then
+                    If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                         reporte_excel(rst_telegram, SaveFileDialog1.FileName)
                     Else
                         If idioma = "English" Then
@@ -229,6 +228,7 @@ Partial Public Class frm_opclient
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Err.Clear()
+            If rst_clientes IsNot Nothing AndAlso rst_clientes.State > ADODB.ObjectStateEnum.adStateClosed Then rst_clientes.Filter = ""
         End Try
     End Sub
 
@@ -322,7 +322,7 @@ Partial Public Class frm_opclient
             SaveFileDialog1.Filter = "Archivo de Exel xls|*.xls"
             SaveFileDialog1.Title = "Guardar Como"
         End If
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then SaveFileDialog1.FileName = ""
         If SaveFileDialog1.FileName = "" Then
             If idioma = "English" Then
                 MsgBox("No File Selected", MsgBoxStyle.Exclamation)
