@@ -133,6 +133,7 @@ Public Class frm_rep_mant
                             End If
                             ' The dialog's return value is not checked; the branch relies on
                             ' FileName being non-empty to go ahead with the export.
+                            SaveFileDialog1.FileName = ""
                             SaveFileDialog1.ShowDialog()
                             If SaveFileDialog1.FileName <> "" Then
                                 ' False opens the file for overwrite, so an existing file of that
@@ -231,8 +232,8 @@ Public Class frm_rep_mant
                                         While rst_ado.EOF <> True
                                             a = 0
                                             ' The sheet name is the visit's account followed by
-                                            ' three spaces, taken straight from the cuenta field.
-                                            XlsWriter.WriteLine("<ss:Worksheet ss:Name=""" & rst_ado.Fields("cuenta").Value.ToString & "   """ & ">")
+                                            ' three spaces and the visit id, so each sheet is unique.
+                                            XlsWriter.WriteLine("<ss:Worksheet ss:Name=""" & rst_ado.Fields("cuenta").Value.ToString & "   " & rst_ado.Fields("id").Value.ToString & """" & ">")
                                             XlsWriter.WriteLine("  <ss:Table>")
                                             Dim rst_zonas As New ADODB.Recordset
                                             ' Zones are looked up by matching the visit's id
@@ -461,6 +462,7 @@ Public Class frm_rep_mant
                                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
                                     Err.Clear()
                                 Finally
+                                    XlsWriter.Close()
                                     XlsWriter = Nothing
                                 End Try
                             Else
@@ -517,11 +519,11 @@ Public Class frm_rep_mant
                                 End If
                                 ' As in the other branch, the dialog result is ignored and
                                 ' FileName alone decides whether a file is written.
+                                SaveFileDialog1.FileName = ""
                                 SaveFileDialog1.ShowDialog()
                                 If SaveFileDialog1.FileName <> "" Then
-                                    ' Opened for overwrite; the writer is only dropped, not
-                                    ' closed, in the Finally below, so Close in the Try is what
-                                    ' completes the file.
+                                    ' Opened for overwrite; the Finally below also closes the
+                                    ' writer, so the file is released even if writing stops early.
                                     Dim XlsWriter1 As New IO.StreamWriter(SaveFileDialog1.FileName, False)
                                     Dim a As Integer
                                     Try
@@ -600,8 +602,8 @@ Public Class frm_rep_mant
                                             While rst_ado.EOF <> True
                                                 a = 0
                                                 ' The sheet is named after the visit's account plus
-                                                ' three trailing spaces.
-                                                XlsWriter1.WriteLine("<ss:Worksheet ss:Name=""" & rst_ado.Fields("cuenta").Value.ToString & "   """ & ">")
+                                                ' three spaces and the visit id.
+                                                XlsWriter1.WriteLine("<ss:Worksheet ss:Name=""" & rst_ado.Fields("cuenta").Value.ToString & "   " & rst_ado.Fields("id").Value.ToString & """" & ">")
                                                 XlsWriter1.WriteLine("  <ss:Table>")
                                                 Dim rst_zonas As New ADODB.Recordset
                                                 ' Zones for this visit, matched by its id against
@@ -781,6 +783,7 @@ Public Class frm_rep_mant
                                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
                                         Err.Clear()
                                     Finally
+                                        XlsWriter1.Close()
                                         XlsWriter1 = Nothing
                                     End Try
                                 Else
@@ -815,13 +818,25 @@ Public Class frm_rep_mant
             MsgBox(ex.Message)
             Err.Clear()
             Me.Cursor = Cursors.Default
+            If rst_ado IsNot Nothing Then
+                If rst_ado.State > 0 Then
+                    rst_ado.Close()
+                End If
+                rst_ado = Nothing
+            End If
+            If dbs_ado IsNot Nothing Then
+                If dbs_ado.State > 0 Then
+                    dbs_ado.Close()
+                End If
+                dbs_ado = Nothing
+            End If
         End Try
     End Sub
     ''' <summary>
     ''' Fills the reportviewer object's DataTables from the visit recordset, one row per visit, and
     ''' adds zone, log and history rows per visit when the check boxes ask for them. It then hands
     ''' the object to Frm_reportes. The tables and columns named here must exist in reportviewer, or
-    ''' the assignment fails and the whole method ends silently in its Catch.
+    ''' the assignment fails and the whole method ends in its Catch, which shows the error.
     ''' </summary>
     Private Sub report(ByVal rst_ado As ADODB.Recordset, ByVal dbs_ado As ADODB.Connection)
         Try
@@ -1166,7 +1181,8 @@ Public Class frm_rep_mant
             End If
         Catch ex As Exception
             ' Any exception here, from a missing table or column to a failed query, ends the
-            ' method with no message and no report window.
+            ' method with its message shown and no report window.
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
             Err.Clear()
         End Try
     End Sub
@@ -1198,10 +1214,9 @@ Public Class frm_rep_mant
             ComboBox1.Text = CBool(False)
             CheckBox2.Checked = False
             CheckBox1.Checked = False
-            ' Both pickers start on today's local date; the dd/MM/yyyy text carries no time, so
-            ' the time part is dropped.
-            DateTimePicker1.Value = Format((Now.ToUniversalTime).ToLocalTime, "dd/MM/yyyy")
-            DateTimePicker2.Value = Format((Now.ToUniversalTime).ToLocalTime, "dd/MM/yyyy")
+            ' Both pickers start on today's local date; taking its Date part drops the time.
+            DateTimePicker1.Value = (Now.ToUniversalTime).ToLocalTime.Date
+            DateTimePicker2.Value = (Now.ToUniversalTime).ToLocalTime.Date
 
             ' The list is rebuilt on every load, so clients added since the last opening appear.
             ComboBox1.Items.Clear()
