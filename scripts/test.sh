@@ -41,7 +41,9 @@ passed=0; failed=0
 for sel in "${runs[@]}"; do
   scripts/db.sh reset >/dev/null
   out=$(mktemp)
-  timeout -k 10 1200 xvfb-run -a mono "$runner" "$bin/Debug/net48/Tellatra.Tests.dll" -parallel none -noshadow -noappdomain $sel 2>&1 | tee "$out"
+  # Mono keeps its file dialogs' last folder under $HOME/.mono; each run starts without one.
+  rm -rf "$appdata/home" && mkdir -p "$appdata/home"
+  HOME="$appdata/home" timeout -k 10 1200 xvfb-run -a mono "$runner" "$bin/Debug/net48/Tellatra.Tests.dll" -parallel none -noshadow -noappdomain $sel 2>&1 | tee "$out"
   total=$(grep -oE "Total: [0-9]+" "$out" | tail -1 | grep -oE "[0-9]+")
   if [ -z "$total" ]; then
     echo "no summary for: $sel"; failed=$((failed + 1))

@@ -391,14 +391,15 @@ Public Class VigilanciaTests
         Try
             Dim abiertos As New List(Of String)
             Using d As New Dialogos
-                ' The save dialog shows the name already chosen; closing it keeps that name. It is
-                ' closed once it has listed the folder, which its own thread does.
+                ' The file name is typed into the save dialog and accepted; closing it would cancel
+                ' the export. It is accepted once it has listed the folder, which its own thread does.
                 d.AlAbrir = Sub(f)
                                 abiertos.Add(f.Text)
                                 Dim espera As New Timer With {.Interval = 1500}
                                 AddHandler espera.Tick, Sub()
                                                             espera.Dispose()
-                                                            f.Close()
+                                                            Dialogos.Todos(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = archivo
+                                                            CType(f.AcceptButton, Button).PerformClick()
                                                         End Sub
                                 espera.Start()
                             End Sub

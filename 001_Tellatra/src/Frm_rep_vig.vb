@@ -105,10 +105,9 @@ Public Class Frm_rep_vig
             Cursor = Cursors.WaitCursor
 
             ' Both ends of the range are inclusive strings for BETWEEN. Picking the same day twice
-            ' covers that day from 00:00:01 through 23:59:59. A record stamped exactly 00:00:00 on
-            ' the first day falls outside the range.
+            ' covers that day from 00:00:00 through 23:59:59.
             Dim fecha_ini As String = Format(DateTimePicker1.Value, "yyyy-MM-dd")
-            fecha_ini = fecha_ini & " 00:00:01"
+            fecha_ini = fecha_ini & " 00:00:00"
             Dim fecha_fin As String = Format(DateTimePicker2.Value, "yyyy-MM-dd")
             fecha_fin = fecha_fin & " 23:59:59"
             Dim reporte As New reportviewer
@@ -138,8 +137,7 @@ Public Class Frm_rep_vig
                                 SaveFileDialog1.Title = "Guardar Como"
                             End If
 
-                            SaveFileDialog1.ShowDialog()
-                            If SaveFileDialog1.FileName <> "" Then
+                            If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                                 ' The open recordset is handed over at its first row. It is closed
                                 ' only after reporte_excel returns.
                                 reporte_excel(rs, SaveFileDialog1.FileName)
@@ -170,10 +168,10 @@ Public Class Frm_rep_vig
                                 rs.MoveNext()
                             Loop
                         End If
-
-                        rs.Close()
-                        rs = Nothing
                     End If
+
+                    rs.Close()
+                    rs = Nothing
                 Else
                     ' A positive est_num_opr limits the report to that estacion. Zero or less
                     ' returns every station in the range.
@@ -193,8 +191,7 @@ Public Class Frm_rep_vig
                                 SaveFileDialog1.Title = "Guardar Como"
                             End If
 
-                            SaveFileDialog1.ShowDialog()
-                            If SaveFileDialog1.FileName <> "" Then
+                            If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                                 reporte_excel(rs, SaveFileDialog1.FileName)
                             Else
                                 If idioma = "English" Then
@@ -222,10 +219,10 @@ Public Class Frm_rep_vig
                                 rs.MoveNext()
                             Loop
                         End If
-
-                        rs.Close()
-                        rs = Nothing
                     End If
+
+                    rs.Close()
+                    rs = Nothing
                 End If
                 ' The report window opens only when at least one row was loaded. The method called
                 ' must match the table that was filled.
@@ -254,8 +251,7 @@ Public Class Frm_rep_vig
                                 SaveFileDialog1.Title = "Guardar Como"
                             End If
 
-                            SaveFileDialog1.ShowDialog()
-                            If SaveFileDialog1.FileName <> "" Then
+                            If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                                 reporte_excel(rs, SaveFileDialog1.FileName)
                             Else
                                 If idioma = "English" Then
@@ -282,10 +278,10 @@ Public Class Frm_rep_vig
                                 rs.MoveNext()
                             Loop
                         End If
-
-                        rs.Close()
-                        rs = Nothing
                     End If
+
+                    rs.Close()
+                    rs = Nothing
                 Else
                     If est_num_opr > 0 Then
                         rs.Open("select * from registros_repo where fecha between '" & fecha_ini & "' AND '" & fecha_fin & "' and estacion = '" & est_num_opr & "'", dbs_vigilancia, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
@@ -304,8 +300,7 @@ Public Class Frm_rep_vig
                                 SaveFileDialog1.Title = "Guardar Como"
                             End If
 
-                            SaveFileDialog1.ShowDialog()
-                            If SaveFileDialog1.FileName <> "" Then
+                            If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                                 reporte_excel(rs, SaveFileDialog1.FileName)
                             Else
                                 If idioma = "English" Then
@@ -361,8 +356,7 @@ Public Class Frm_rep_vig
                                 SaveFileDialog1.Title = "Guardar Como"
                             End If
 
-                            SaveFileDialog1.ShowDialog()
-                            If SaveFileDialog1.FileName <> "" Then
+                            If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                                 reporte_excel(rs, SaveFileDialog1.FileName)
                             Else
                                 If idioma = "English" Then
@@ -388,10 +382,10 @@ Public Class Frm_rep_vig
                                 rs.MoveNext()
                             Loop
                         End If
-
-                        rs.Close()
-                        rs = Nothing
                     End If
+
+                    rs.Close()
+                    rs = Nothing
                 Else
                     rs = New ADODB.Recordset
                     If est_num_opr > 0 Then
@@ -410,8 +404,7 @@ Public Class Frm_rep_vig
                                 SaveFileDialog1.Title = "Guardar Como"
                             End If
 
-                            SaveFileDialog1.ShowDialog()
-                            If SaveFileDialog1.FileName <> "" Then
+                            If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                                 reporte_excel(rs, SaveFileDialog1.FileName)
                             Else
                                 If idioma = "English" Then
@@ -435,10 +428,10 @@ Public Class Frm_rep_vig
                                 rs.MoveNext()
                             Loop
                         End If
-
-                        rs.Close()
-                        rs = Nothing
                     End If
+
+                    rs.Close()
+                    rs = Nothing
                 End If
                 If table IsNot Nothing Then
                     If (table.Rows.Count > 0) Then
@@ -453,6 +446,7 @@ Public Class Frm_rep_vig
             ' The wait cursor is restored on both the normal path and the error path.
             Cursor = Cursors.Default
         Catch ex As Exception
+            If rs IsNot Nothing AndAlso rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
             MsgBox(ex.Message)
             Err.Clear()
             Cursor = Cursors.Default
