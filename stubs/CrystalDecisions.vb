@@ -15,6 +15,15 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 Return _datos
             End Get
         End Property
+
+        ' Closing or disposing a report lets go of its data.
+        Public Sub Close()
+            _datos = Nothing
+        End Sub
+
+        Public Sub Dispose()
+            Close()
+        End Sub
     End Class
 
     Public Class ReportClass

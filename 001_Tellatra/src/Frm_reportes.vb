@@ -3,8 +3,8 @@ Imports CrystalDecisions.CrystalReports.Engine
 ''' <summary>
 ''' Form that shows one Crystal report at a time in CrystalReportViewer1. Each cargar_ method picks
 ''' the English or Spanish report class from idioma, binds the given DataSet and makes that report
-''' the viewer's source, replacing whatever was shown before. Errors are swallowed in every loader,
-''' so a failed load leaves the previous report, or an empty viewer, on screen with no message.
+''' the viewer's source, replacing whatever was shown before. Every loader shows a failed load in a
+''' message.
 ''' </summary>
 Public Class Frm_reportes
     ''' <summary>
@@ -15,11 +15,12 @@ Public Class Frm_reportes
     ''' <summary>
     ''' Loads the Historicos or Historicos_eng report. dts must carry the tables and fields the
     ''' report was designed against. A DataSet that cannot be bound throws inside the Try and is
-    ''' discarded below.
+    ''' shown to the user below.
     ''' </summary>
     Sub cargar_reporte(ByVal dts As DataSet)
         Try
             Dim rpt As ReportDocument
+            Dim anterior As Object = Me.CrystalReportViewer1.ReportSource
             ' Only the exact value "English" selects the English report; any other value,
             ' including Nothing, selects the Spanish one. Every loader in this form follows the
             ' same rule.
@@ -33,6 +34,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.ReportSource = rpt
                 ' Makes the viewer render again with the newly assigned report.
                 Me.CrystalReportViewer1.Refresh()
+                liberar_reporte(anterior)
                 ' Clears only the local variable. The viewer still holds the report through
                 ' ReportSource, so the report stays alive and on screen.
                 rpt = Nothing
@@ -41,11 +43,12 @@ Public Class Frm_reportes
                 rptb.SetDataSource(dts)
                 Me.CrystalReportViewer1.ReportSource = rptb
                 Me.CrystalReportViewer1.Refresh()
+                liberar_reporte(anterior)
                 rptb = Nothing
             End If
         Catch ex As Exception
-            ' Drops the exception and resets the VB Err object. Callers get no sign that loading
-            ' failed.
+            ' Shows the error to the user and resets the VB Err object.
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -71,12 +74,13 @@ Public Class Frm_reportes
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
 
     ''' <summary>
-    ''' Loads the Reporte_Bitacora pair. A failure is swallowed the same way as in the other
+    ''' Loads the Reporte_Bitacora pair. A failure is shown the same way as in the other
     ''' loaders.
     ''' </summary>
     Friend Sub cargar_bitacora(ByVal dts As DataSet)
@@ -95,6 +99,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.ReportSource = rptb
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -119,6 +124,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -143,6 +149,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -167,6 +174,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -190,6 +198,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -215,6 +224,7 @@ Public Class Frm_reportes
                 rptb = Nothing
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -236,6 +246,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -257,6 +268,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -278,6 +290,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -300,6 +313,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -323,6 +337,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -346,6 +361,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -369,6 +385,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -392,6 +409,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -415,6 +433,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -438,6 +457,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -461,6 +481,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -484,6 +505,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -507,6 +529,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -529,6 +552,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -551,6 +575,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -573,6 +598,7 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -595,13 +621,14 @@ Public Class Frm_reportes
                 Me.CrystalReportViewer1.Refresh()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
 
     ''' <summary>
     ''' Loads the maintenance visits (mantenimientos, zonas_mant, log_opr_mant, report_mant_hst). There is no layout of its own for this report, Spanish or English, so a plain
-    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' report document carries the DataSet; errors are shown as in the other loaders.
     ''' </summary>
     Friend Sub cargar_mantenimientos(ByVal dts As DataSet)
         Try
@@ -610,13 +637,14 @@ Public Class Frm_reportes
             Me.CrystalReportViewer1.ReportSource = rpt
             Me.CrystalReportViewer1.Refresh()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
 
     ''' <summary>
     ''' Loads the equipment list (rpt_equip). There is no layout of its own for this report, Spanish or English, so a plain
-    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' report document carries the DataSet; errors are shown as in the other loaders.
     ''' </summary>
     Friend Sub cargar_reporte_equip(ByVal dts As DataSet)
         Try
@@ -625,13 +653,14 @@ Public Class Frm_reportes
             Me.CrystalReportViewer1.ReportSource = rpt
             Me.CrystalReportViewer1.Refresh()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
 
     ''' <summary>
     ''' Loads the guard check-ins (rpt_ctr_vig). There is no layout of its own for this report, Spanish or English, so a plain
-    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' report document carries the DataSet; errors are shown as in the other loaders.
     ''' </summary>
     Friend Sub cargar_reporte_vig_crt(ByVal dts As DataSet)
         Try
@@ -640,13 +669,14 @@ Public Class Frm_reportes
             Me.CrystalReportViewer1.ReportSource = rpt
             Me.CrystalReportViewer1.Refresh()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
 
     ''' <summary>
     ''' Loads the guards' periodic reports (rpt_vig_repo). There is no layout of its own for this report, Spanish or English, so a plain
-    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' report document carries the DataSet; errors are shown as in the other loaders.
     ''' </summary>
     Friend Sub cargar_reporte_vig_repo(ByVal dts As DataSet)
         Try
@@ -655,13 +685,14 @@ Public Class Frm_reportes
             Me.CrystalReportViewer1.ReportSource = rpt
             Me.CrystalReportViewer1.Refresh()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
 
     ''' <summary>
     ''' Loads the guards' incidents (novedades). There is no layout of its own for this report, Spanish or English, so a plain
-    ''' report document carries the DataSet; errors are swallowed as in the other loaders.
+    ''' report document carries the DataSet; errors are shown as in the other loaders.
     ''' </summary>
     Friend Sub cargar_reporte_vig_novedades(ByVal dts As DataSet)
         Try
@@ -670,6 +701,7 @@ Public Class Frm_reportes
             Me.CrystalReportViewer1.ReportSource = rpt
             Me.CrystalReportViewer1.Refresh()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -685,6 +717,9 @@ Public Class Frm_reportes
             If reporte_tipo = 1 Then
                 rep_hist = Nothing
             End If
+            Dim actual As Object = Me.CrystalReportViewer1.ReportSource
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            liberar_reporte(actual)
         Catch ex As Exception
             Err.Clear()
         End Try
@@ -697,6 +732,14 @@ Public Class Frm_reportes
     Private Sub Frm_reporte_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
+        End If
+    End Sub
+
+    Private Sub liberar_reporte(ByVal anterior As Object)
+        Dim doc As ReportDocument = TryCast(anterior, ReportDocument)
+        If doc IsNot Nothing Then
+            doc.Close()
+            doc.Dispose()
         End If
     End Sub
 
