@@ -146,6 +146,8 @@ Public Class Frm_state
                         Return True
                     End If
                 End If
+                rst1.Close()
+                rst1 = Nothing
             End If
             ' Reached when aper_1 is not 1, when the tolerance is midnight, when no apertura row
             ' is found, or when the deadline has not yet passed.
@@ -173,10 +175,9 @@ Public Class Frm_state
                 Err.Clear()
             End Try
             Try
-                ' Inside a Catch block VB fills Err from the caught exception. This therefore logs
-                ' the message of the original failure, tagged with the form and routine name,
-                ' through errors_log.
-                errors_log(Err.Description.ToString, "Frm_State - sin_apertura_ret_cierre")
+                ' Logs the message of the original failure, taken from ex, tagged with the form
+                ' and routine name, through errors_log.
+                errors_log(ex.Message, "Frm_State - sin_apertura_ret_cierre")
             Catch ex2 As Exception
                 ' A failure inside errors_log is swallowed too, so logging problems never reach
                 ' the caller.
@@ -1517,9 +1518,32 @@ paso1:
                 End If
                 rst_cierre = Nothing
             End If
+            If rst1 IsNot Nothing Then
+                If rst1.State > 0 Then
+                    rst1.Close()
+                End If
+                rst1 = Nothing
+            End If
+            If rst_grp IsNot Nothing Then
+                If rst_grp.State > 0 Then
+                    rst_grp.Close()
+                End If
+                rst_grp = Nothing
+            End If
+            If rst_clientes IsNot Nothing Then
+                If rst_clientes.State > 0 Then
+                    rst_clientes.Close()
+                End If
+                rst_clientes = Nothing
+            End If
 
-            ' Nothing is logged for a rebuild failure. The error is cleared, and the next tick
-            ' simply tries again from the start.
+            ' A rebuild failure is logged through errors_log. The error is then cleared, and the
+            ' next tick simply tries again from the start.
+            Try
+                errors_log(ex.Message, "Frm_State - act_lv1")
+            Catch ex2 As Exception
+                Err.Clear()
+            End Try
             Err.Clear()
         End Try
     End Sub
