@@ -172,12 +172,13 @@ Partial Public Class Frmmon
     End Sub
     Private Sub sms_msj()
 
+        Dim rd As ADODB.Recordset = Nothing
 
         Try
             While True
 
 
-                Dim rd As New ADODB.Recordset
+                rd = New ADODB.Recordset
 
                 ' The tracker is started only while at least one GPS account exists in gps_reg.
                 rd.Open("select cuenta_mst from gps_reg", dbs, 2, 1)
@@ -204,6 +205,7 @@ Partial Public Class Frmmon
             ' Any error ends this thread. After a one-minute pause a new thread is started to
             ' continue the checks.
             Err.Clear()
+            If rd IsNot Nothing AndAlso rd.State > 0 Then rd.Close()
             Thread.Sleep(60000)
             Call inicia_thread_sms_msj()
 
@@ -216,8 +218,8 @@ Partial Public Class Frmmon
     ''' </summary>
     Private Sub temp_bkp()
 
+        Dim rd_tmp As New ADODB.Recordset
         Try
-            Dim rd_tmp As New ADODB.Recordset
             ' Lock type 3 (optimistic) is required so rows can be deleted through this recordset.
             rd_tmp.Open("select * from temporales_bkp", dbs, 2, 3)
             While Not rd_tmp.EOF
@@ -234,6 +236,8 @@ Partial Public Class Frmmon
 
         Catch ex As Exception
 
+        Finally
+            If rd_tmp.State > 0 Then rd_tmp.Close()
         End Try
     End Sub
     Private Sub ContextMenuStrip1_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ContextMenuStrip1.ItemClicked

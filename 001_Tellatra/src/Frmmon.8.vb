@@ -430,10 +430,11 @@ Partial Public Class Frmmon
     End Function
 
     Private Sub sms_msj()
+        Dim rst_gps_reg As ADODB.RecordsetClass = Nothing
         Try
             Do While True
 
-                Dim rst_gps_reg As New ADODB.RecordsetClass
+                rst_gps_reg = New ADODB.RecordsetClass
                 rst_gps_reg.Open("select cuenta_mst from gps_reg", dbs, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockReadOnly)
 
                 ' The process name is taken without ".exe" (es_proceso also finds it under Mono). The
@@ -449,6 +450,7 @@ Partial Public Class Frmmon
             ' After an error, a new thread is started after 60 seconds and this one ends, so only
             ' one loop stays alive.
             Err.Clear()
+            If rst_gps_reg IsNot Nothing AndAlso rst_gps_reg.State > 0 Then rst_gps_reg.Close()
             Threading.Thread.Sleep(60000)
             inicia_thread_sms_msj()
         End Try
