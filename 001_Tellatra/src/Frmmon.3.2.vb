@@ -86,7 +86,7 @@ CDate(rs_temp.Fields("hora").Value.ToString), CDate(rs_temp.Fields("fecha").Valu
                         ' Looks the row up by the record's indice, which tipo_prio1 stores in the
                         ' tenth column. A row already gone from the list is skipped, but its
                         ' record is still deleted.
-                        item4 = ListView1.FindItemWithText(rs_temp.Fields("indice").Value.ToString)
+                        item4 = busca_indice(rs_temp.Fields("indice").Value.ToString)
                         If item4 IsNot Nothing Then
                             ListView1.Items.Remove(item4)
                             item4 = Nothing
@@ -96,7 +96,7 @@ CDate(rs_temp.Fields("hora").Value.ToString), CDate(rs_temp.Fields("fecha").Valu
                 ElseIf rs_temp.Fields("prioridad").Value.ToString() = 9 Then
                     If indice = rs_temp.Fields("indice").Value.ToString Then
                         If ListView1.Items.Count > 0 Then
-                            item4 = ListView1.FindItemWithText(rs_temp.Fields("indice").Value.ToString)
+                            item4 = busca_indice(rs_temp.Fields("indice").Value.ToString)
                             If item4 IsNot Nothing Then
                                 ListView1.Items.Remove(item4)
                                 item4 = Nothing
@@ -124,6 +124,13 @@ CDate(rs_temp.Fields("hora").Value.ToString), CDate(rs_temp.Fields("fecha").Valu
         End Try
     End Sub
 
+    Private Function busca_indice(ByVal indice As String) As ListViewItem
+        For Each it As ListViewItem In ListView1.Items
+            If it.SubItems.Count > 9 AndAlso it.SubItems(9).Text = indice Then Return it
+        Next
+        Return Nothing
+    End Function
+
     Private Sub cierra_sonidos()
         ' Only stops sound started through My.Computer.Audio.
         My.Computer.Audio.Stop()
@@ -136,9 +143,10 @@ CDate(rs_temp.Fields("hora").Value.ToString), CDate(rs_temp.Fields("fecha").Valu
     ''' </summary>
     Private Sub recordatorios(ByVal cuenta As String, ByVal nom_cuenta As String)
 
+        Dim rs_temp As Recordset = Nothing
         Try
             If Existe("recordatorio", "tellatra") = True Then
-                Dim rs_temp = New Recordset
+                rs_temp = New Recordset
                 rs_temp.Open("select * from recordatorio where cuenta_mst = '" & Replace(cuenta, "'", "''") & "'", dbs, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
                 If Not rs_temp.EOF Then
@@ -152,7 +160,7 @@ CDate(rs_temp.Fields("hora").Value.ToString), CDate(rs_temp.Fields("fecha").Valu
                     While Not rs_temp.EOF
 
                         x = rs_temp.Fields("fecha_ini").Value.ToString
-                        If x <= fecha_mon Then
+                        If x <= Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture) Then
                             cad = "Fecha Inicio : " & rs_temp.Fields("fecha_ini").Value.ToString & "      -   Fecha Fin : " & rs_temp.Fields("fecha_fin").Value.ToString & vbCrLf & " Mensaje : " & rs_temp.Fields("mensaje").Value.ToString & vbCrLf & vbCrLf
                             With Frm_Recordatorios1
                                 .Text = "Recordatorio " & nom_cuenta
@@ -183,6 +191,10 @@ CDate(rs_temp.Fields("hora").Value.ToString), CDate(rs_temp.Fields("fecha").Valu
 
             End If
         Catch ex As Exception
+            If rs_temp IsNot Nothing AndAlso rs_temp.State > 0 Then
+                rs_temp.Close()
+                rs_temp = Nothing
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
@@ -436,15 +448,14 @@ CDate(rs_temp.Fields("hora").Value.ToString), CDate(rs_temp.Fields("fecha").Valu
         suu = us_zn
 
         ' Every character must be numeric on its own, so signs and decimal points are rejected. An
-        ' empty string skips the loop and then fails in CInt. More digits than an Integer holds,
-        ' e.g. "9999999999", overflow there.
+        ' empty string, or more digits than an Integer holds such as "9999999999", returns False.
         nd = Len(suu)
         For i = 1 To nd
             If Not IsNumeric(Mid(suu, i, 1)) Then
                 Return False
             End If
         Next
-        nev = CInt(suu)
+        If Not Integer.TryParse(suu, nev) Then Return False
         ' The string is compared with the Integer as a number, so "007" matches 7.
         If us_zn = bus_uszn Then
 

@@ -92,9 +92,9 @@ Partial Public Class Frmmon
                         dbs.Execute("delete from temporales where indice = " & paso)
                         If ListView1.Items.Count > 0 Then
                             lvitems = New ListViewItem
-                            ' The list item is looked up by the indice text, so only an item
-                            ' showing that value is removed.
-                            lvitems = ListView1.FindItemWithText(paso.ToString)
+                            ' The list item is looked up by the indice in its tenth column, so
+                            ' only the item of that row is removed.
+                            lvitems = busca_indice(paso.ToString)
                             If lvitems IsNot Nothing Then
                                 ListView1.Items.Remove(lvitems)
                                 lvitems = Nothing
@@ -107,7 +107,7 @@ Partial Public Class Frmmon
                                 dbs.Execute("delete from temporales where indice = " & paso)
                                 If ListView1.Items.Count > 0 Then
                                     lvitems = New ListViewItem
-                                    lvitems = ListView1.FindItemWithText(paso.ToString)
+                                    lvitems = busca_indice(paso.ToString)
                                     If lvitems IsNot Nothing Then
                                         ListView1.Items.Remove(lvitems)
                                         lvitems = Nothing
@@ -132,6 +132,12 @@ Partial Public Class Frmmon
         End Try
     End Sub
 
+    Private Function busca_indice(ByVal indice As String) As ListViewItem
+        For Each it As ListViewItem In ListView1.Items
+            If it.SubItems.Count > 9 AndAlso it.SubItems(9).Text = indice Then Return it
+        Next
+        Return Nothing
+    End Function
 
     Private Sub cierra_sonidos()
         My.Computer.Audio.Stop()
@@ -185,10 +191,11 @@ Partial Public Class Frmmon
     End Sub
 
     Private Sub recordatorios(ByVal cuenta As String, ByVal nom_cuenta As String)
+        Dim registros As Recordset = Nothing
         Try
             ' Without the recordatorio table in tellatra, no query runs and frm_rec is 0.
             If Existe("recordatorio", "tellatra") = True Then
-                Dim registros As New Recordset
+                registros = New Recordset
                 Dim cmd As New Command
                 cmd.ActiveConnection = dbs
                 cmd.CommandText = "select * from recordatorio where cuenta_mst = ?"
@@ -224,6 +231,10 @@ Partial Public Class Frmmon
                 frm_rec = 0
             End If
         Catch ex As Exception
+            If registros IsNot Nothing AndAlso registros.State > 0 Then
+                registros.Close()
+                registros = Nothing
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
