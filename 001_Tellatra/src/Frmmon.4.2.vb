@@ -43,9 +43,9 @@ Partial Public Class Frmmon
     Public Sub reg_lv1_tmp(ByVal cuenta_mst As String, ByVal num_part As String, ByVal particion As String, ByVal nom_cuenta As String, ByVal codigo1 As String, ByVal codigo2 As String)
         Dim rst As New ADODB.Recordset
         On Error GoTo Salir
-        ' Rows are matched by code only. Any null field makes CInt or CDate fail and ends the copy
-        ' at Salir, while rows already copied stay in history.
-        rst.Open(cmd_param(dbs, "select * from temporales where codigo = ?", codigo1), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+        ' Rows are matched by account, partition and code. Any null field makes CInt or CDate fail
+        ' and ends the copy at Salir, while rows already copied stay in history.
+        rst.Open(cmd_param(dbs, "select * from temporales where cuenta_mst = ? and num_part = ? and codigo = ?", cuenta_mst, num_part, codigo1), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
         Do Until rst.EOF
             hist_dat(rst.Fields("cuenta_mst").Value.ToString, rst.Fields("num_part").Value.ToString, rst.Fields("codigo").Value.ToString, rst.Fields("tipo").Value.ToString, CInt(rst.Fields("prioridad").Value.ToString), rst.Fields("descripcion").Value.ToString, rst.Fields("nom_cuenta").Value.ToString, rst.Fields("particion").Value.ToString, CDate(rst.Fields("hora").Value.ToString), CDate(rst.Fields("fecha").Value.ToString), hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", rst.Fields("receptor").Value.ToString, rst.Fields("linea").Value.ToString)
@@ -61,7 +61,7 @@ Partial Public Class Frmmon
 
         Else
 
-            rst.Open(cmd_param(dbs, "select * from temporales where codigo = ?", codigo2), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst.Open(cmd_param(dbs, "select * from temporales where cuenta_mst = ? and num_part = ? and codigo = ?", cuenta_mst, num_part, codigo2), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
             Do Until rst.EOF
                 hist_dat(rst.Fields("cuenta_mst").Value.ToString, rst.Fields("num_part").Value.ToString, rst.Fields("codigo").Value.ToString, rst.Fields("tipo").Value.ToString, CInt(rst.Fields("prioridad").Value.ToString), rst.Fields("descripcion").Value.ToString, rst.Fields("nom_cuenta").Value.ToString, rst.Fields("particion").Value.ToString, CDate(rst.Fields("hora").Value.ToString), CDate(rst.Fields("fecha").Value.ToString), hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", rst.Fields("receptor").Value.ToString, rst.Fields("linea").Value.ToString)
@@ -76,8 +76,12 @@ Partial Public Class Frmmon
         rst = Nothing
         Exit Sub
 Salir:
+        Dim num_err As Integer = Err.Number
+        Dim fuente_err As String = Err.Source
+        Dim desc_err As String = Err.Description
         If rst.State > 0 Then rst.Close()
         Err.Clear()
+        Err.Raise(num_err, fuente_err, desc_err)
     End Sub
 
     Public Sub elim_lv1()
@@ -110,9 +114,9 @@ Salir:
         Dim i As Integer
         Dim codigo As Long
         Dim rst As New ADODB.Recordset
-        ' Only the first 300 pending rows are loaded. A list item whose indice is not among them
+        ' All pending rows are loaded. A list item whose indice is not among them
         ' is removed.
-        rst.Open("select * from temporales limit 0,300", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+        rst.Open("select * from temporales", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
 b:
         If ListView1.Items.Count > 0 Then
@@ -122,6 +126,7 @@ b:
                 ' Column 9 of each item holds the row's indice. Text that is not numeric raises an
                 ' error and ends the pass at Salir.
                 codigo = ListView1.Items(i).SubItems(9).Text
+                If Not (rst.BOF And rst.EOF) Then rst.MoveFirst()
                 rst.Find("indice = '" & codigo & "'", 0, ADODB.SearchDirectionEnum.adSearchForward)
 
                 If rst.EOF Then
@@ -311,14 +316,23 @@ b:
             ' On a single-line If, both statements after Then run only when the connection is
             ' open.
             If dbn.State > 0 Then dbn.Close() : dbn = Nothing
-            ' The retry runs before the message is shown, so each failed attempt nests another
-            ' hist_dat call.
-            re_hist_dat(cuenta, num_part, codigo, tipo, prioridad, descripcion, nom_cuenta, particion, hora_base, fecha_base, comentario, receptor, linea)
+            ' The retry runs once before the message is shown; a failed retry does not nest
+            ' another hist_dat call.
+            If Not hist_reintento Then
+                hist_reintento = True
+                Try
+                    re_hist_dat(cuenta, num_part, codigo, tipo, prioridad, descripcion, nom_cuenta, particion, hora_base, fecha_base, comentario, receptor, linea)
+                Finally
+                    hist_reintento = False
+                End Try
+            End If
             MsgBox(ex.Message + " - Hist_Dat")
             Err.Clear()
         End Try
 
     End Sub
+
+    <ThreadStatic()> Private Shared hist_reintento As Boolean
 
     Private Sub re_hist_dat(ByVal cuenta As String, ByVal num_part As String, ByVal codigo As String, ByVal tipo As String, ByVal prioridad As Integer, ByVal descripcion As String, ByVal nom_cuenta As String, ByVal particion As String, ByVal hora_d As Date, ByVal fecha_d As Date, ByVal comentario As String, ByVal receptor As String, ByVal linea As String)
         hist_dat(cuenta, num_part, codigo, tipo, prioridad, descripcion, nom_cuenta, particion, hora_d, fecha_d, comentario, receptor, linea)
@@ -336,11 +350,11 @@ b:
 
                 If idioma = "English" Then
 
-                    hist_dat("0000", "001", "INOP", "START OPERATOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, "MONITORING SYSTEM", "MAINTENANCE", hora_mon, fecha_mon, hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
+                    hist_dat("0000", "001", "INOP", "START OPERATOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, "MONITORING SYSTEM", "MAINTENANCE", hora_mon, Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
 
                 Else
 
-                    hist_dat("0000", "001", "INOP", "INICIO DE OPERADOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, "SISTEMA DE MONITOREO", "MANTENIMIENTO", hora_mon, fecha_mon, hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
+                    hist_dat("0000", "001", "INOP", "INICIO DE OPERADOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, "SISTEMA DE MONITOREO", "MANTENIMIENTO", hora_mon, Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
 
                 End If
 
@@ -348,11 +362,11 @@ b:
 
                 If idioma = "English" Then
 
-                    hist_dat(rst12.Fields("cuenta_mst").Value.ToString, rst12.Fields("num_part").Value.ToString, "INOP", "START OPERATOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, rst12.Fields("nom_cuenta").Value.ToString, rst12.Fields("particion").Value.ToString, hora_mon, fecha_mon, hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
+                    hist_dat(rst12.Fields("cuenta_mst").Value.ToString, rst12.Fields("num_part").Value.ToString, "INOP", "START OPERATOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, rst12.Fields("nom_cuenta").Value.ToString, rst12.Fields("particion").Value.ToString, hora_mon, Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
 
                 Else
 
-                    hist_dat(rst12.Fields("cuenta_mst").Value.ToString, rst12.Fields("num_part").Value.ToString, "INOP", "INICIO DE OPERADOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, rst12.Fields("nom_cuenta").Value.ToString, rst12.Fields("particion").Value.ToString, hora_mon, fecha_mon, hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
+                    hist_dat(rst12.Fields("cuenta_mst").Value.ToString, rst12.Fields("num_part").Value.ToString, "INOP", "INICIO DE OPERADOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, rst12.Fields("nom_cuenta").Value.ToString, rst12.Fields("particion").Value.ToString, hora_mon, Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
 
                 End If
 
@@ -419,9 +433,9 @@ b:
         Dim hora_ahora1 As Date
 
         Try
-            ' Parsing uses the current culture. An unparseable date or time shows a message, and
-            ' nothing is inserted.
-            fecha_ahora1 = FormatDateTime(CDate(fecha), DateFormat.ShortDate)
+            ' The date is read as dd/MM/yyyy and the time with the current culture. An unparseable
+            ' date or time shows a message, and nothing is inserted.
+            fecha_ahora1 = Date.ParseExact(fecha, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture)
             hora_ahora1 = FormatDateTime(CDate(hora), DateFormat.LongTime)
 
             ' num_est is stored in the color column.

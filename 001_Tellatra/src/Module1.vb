@@ -2017,11 +2017,20 @@ Module Module1
     ''' Forwards an event that hist_dat or hist_dat_id could not store to hist_dat_id. The values
     ''' pass through an Integer priority and DateTime time and date, so priority must convert to a
     ''' whole number and the time and date to dates; hist_dat_id then receives them back as their
-    ''' string forms and parses them again.
+    ''' string forms and parses them again. The retry runs once: a failure inside it does not
+    ''' call hist_dat_id again.
     ''' </summary>
     Private Sub re_hist_dat(cuenta As string, num_part As string, codigo As String, tipo As String, prioridad As Integer, descripcion As String, nom_cuenta As String, particion As String, hora_d As DateTime, fecha_d As DateTime, comentario As String, receptor As String, linea As String, clacificar As String)
-            hist_dat_id(cuenta,num_part,codigo,tipo,prioridad,descripcion,nom_cuenta,particion,hora_d,fecha_d,comentario,receptor,linea,clacificar)
+            If hist_reintento Then Exit Sub
+            hist_reintento = True
+            Try
+                hist_dat_id(cuenta,num_part,codigo,tipo,prioridad,descripcion,nom_cuenta,particion,hora_d,fecha_d,comentario,receptor,linea,clacificar)
+            Finally
+                hist_reintento = False
+            End Try
     End sub
+
+    <ThreadStatic()> Private hist_reintento As Boolean
 
     ''' <summary>
     ''' Same storage steps as hist_dat, taking the event fields as separate arguments instead of an
