@@ -58,7 +58,7 @@ Partial Public Class Frmmon
             End If
             ' A null com shows "0".
             If IsDBNull(rst104.Fields("com").Value) = False Then
-                If (rst104.Fields("com").Value.ToString <> "") Or (Val(rst104.Fields("com").Value.ToString) <= 0) Then
+                If (rst104.Fields("com").Value.ToString <> "") Or (Val(rst104.Fields("com").Value.ToString) > 0) Then
                     frm_events.Label46.Text = rst104.Fields("com").Value.ToString
                 Else
                     frm_events.Label46.Text = "0"
@@ -415,9 +415,9 @@ Partial Public Class Frmmon
                         ' Val turns a non-numeric usr into 0.
                         Dim usr As Integer = CInt(Val(RsT.Fields("usr").Value.ToString))
                         ' Each row is compared with Valor_usr of the event description. Every
-                        ' match overwrites Label48, so the last matching row in the recordset
-                        ' wins.
-                        If usr = Valor_usr(rst104.Fields("descripcion").Value.ToString) AndAlso (IsDBNull(RsT.Fields("cargo").Value) = False Or RsT.Fields("cargo").Value.ToString <> "") Then
+                        ' match with a role overwrites Label48, so the last such row in the
+                        ' recordset wins.
+                        If usr = Valor_usr(rst104.Fields("descripcion").Value.ToString) AndAlso (IsDBNull(RsT.Fields("cargo").Value) = False And RsT.Fields("cargo").Value.ToString <> "") Then
                             frm_events.Label48.Text = RsT.Fields("cargo").Value.ToString
                         End If
                         RsT.MoveNext()
