@@ -54,9 +54,9 @@ Partial Public Class Frmmon
                 If idioma = "English" Then
                     ' The history entry is stamped with hora_mon and fecha_mon, so it carries the
                     ' time of the last form activation, not the time this call runs.
-                    Call hist_dat(cuenta, num_part, codigo, tipo, prioridad, turno, nom_cuenta, particion, CDate(hora_mon), CDate(fecha_mon), hora_mon & " - " & operador_trn & " - Automatic Dispatch System - No Procedure Selected Event", receptor, linea)
+                    Call hist_dat(cuenta, num_part, codigo, tipo, prioridad, turno, nom_cuenta, particion, CDate(hora_mon), Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Automatic Dispatch System - No Procedure Selected Event", receptor, linea)
                 Else
-                    Call hist_dat(cuenta, num_part, codigo, tipo, prioridad, turno, nom_cuenta, particion, CDate(hora_mon), CDate(fecha_mon), hora_mon & " - " & operador_trn & " - Despacho Automático del Sistema - Sin Trámite de Evento Seleccionado", receptor, linea)
+                    Call hist_dat(cuenta, num_part, codigo, tipo, prioridad, turno, nom_cuenta, particion, CDate(hora_mon), Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Despacho Automático del Sistema - Sin Trámite de Evento Seleccionado", receptor, linea)
                 End If 'idioma
             End If
             rst_des_est.Close()
@@ -91,15 +91,15 @@ Partial Public Class Frmmon
                 ' names. Otherwise it takes them from that account's record.
                 If rst12.EOF = True Then
                     If idioma = "English" Then
-                        Call hist_dat("0000", "001", "CIOP", "CLOSE OPERATOR", "9", Label3.Text & " - " & Label4.Text, "MONITORING SYSTEM", "MAINTENANCE", CDate(hora_mon), CDate(fecha_mon), hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
+                        Call hist_dat("0000", "001", "CIOP", "CLOSE OPERATOR", "9", Label3.Text & " - " & Label4.Text, "MONITORING SYSTEM", "MAINTENANCE", CDate(hora_mon), Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
                     Else
-                        Call hist_dat("0000", "001", "CIOP", "CIERRE DE OPERADOR", "9", Label3.Text & " - " & Label4.Text, "SISTEMA DE MONITOREO", "MANTENIMIENTO", CDate(hora_mon), CDate(fecha_mon), hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
+                        Call hist_dat("0000", "001", "CIOP", "CIERRE DE OPERADOR", "9", Label3.Text & " - " & Label4.Text, "SISTEMA DE MONITOREO", "MANTENIMIENTO", CDate(hora_mon), Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
                     End If
                 Else
                     If idioma = "English" Then
-                        Call hist_dat(rst12.Fields("cuenta_mst").Value.ToString, rst12.Fields("num_part").Value.ToString, "CIOP", "CLOSE OPERATOR", "9", Label3.Text & " - " & Label4.Text, rst12.Fields("nom_cuenta").Value.ToString, rst12.Fields("particion").Value.ToString, CDate(hora_mon), CDate(fecha_mon), hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
+                        Call hist_dat(rst12.Fields("cuenta_mst").Value.ToString, rst12.Fields("num_part").Value.ToString, "CIOP", "CLOSE OPERATOR", "9", Label3.Text & " - " & Label4.Text, rst12.Fields("nom_cuenta").Value.ToString, rst12.Fields("particion").Value.ToString, CDate(hora_mon), Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
                     Else
-                        Call hist_dat(rst12.Fields("cuenta_mst").Value.ToString, rst12.Fields("num_part").Value.ToString, "CIOP", "CIERRE DE OPERADOR", "9", Label3.Text & " - " & Label4.Text, rst12.Fields("nom_cuenta").Value.ToString, rst12.Fields("particion").Value.ToString, CDate(hora_mon), CDate(fecha_mon), hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
+                        Call hist_dat(rst12.Fields("cuenta_mst").Value.ToString, rst12.Fields("num_part").Value.ToString, "CIOP", "CIERRE DE OPERADOR", "9", Label3.Text & " - " & Label4.Text, rst12.Fields("nom_cuenta").Value.ToString, rst12.Fields("particion").Value.ToString, CDate(hora_mon), Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
                     End If
                 End If
                 ' The history entry, this insert and the station delete all use dbs, so they must
@@ -327,6 +327,7 @@ Partial Public Class Frmmon
                     End If
                     Exit Sub
                 Else
+                    rst_evts.Close()
                     ListView1.Enabled = True
                     If idioma = "English" Then
                         MsgBox("The Event was Attended by Another User", MsgBoxStyle.Exclamation, )

@@ -207,7 +207,7 @@ Partial Public Class Frmmon
                     Frm_Recordatorios1.TextBox1.Text = ""
                     Do While Not registros.EOF
                         ' A reminder is for today when fecha_mon lies from its start to its end date.
-                        If CDate(registros.Fields("fecha_ini").Value.ToString) <= CDate(fecha_mon) And CDate(registros.Fields("fecha_fin").Value.ToString) >= CDate(fecha_mon) Then
+                        If CDate(registros.Fields("fecha_ini").Value.ToString) <= Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture) And CDate(registros.Fields("fecha_fin").Value.ToString) >= Date.ParseExact(fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture) Then
                             Dim tx_mensaje As String = "Fecha Inicio : " & registros.Fields("fecha_ini").Value.ToString & "      -   Fecha Fin : " & registros.Fields("fecha_fin").Value.ToString & vbCrLf & " Mensaje : " & registros.Fields("mensaje").Value.ToString & vbCrLf + vbCrLf
                             Frm_Recordatorios1.Text = "Recordatorio " + nom_cuenta
                             Frm_Recordatorios1.TextBox1.Text = Frm_Recordatorios1.TextBox1.Text + tx_mensaje

@@ -1010,9 +1010,9 @@ Module Module1
             ' serial column, so each row gets its own auto-increment id.
             bds.Execute("CREATE TABLE if not exists historia (fecha  VARCHAR(255)  NULL,hora  TIME  NULL,tipo  VARCHAR(255)  NULL,descripcion  TEXT  NULL,id serial,comentario  TEXT  NULL,num_part  VARCHAR(255)  NULL,cuenta_mst  VARCHAR(255)  NULL,opr  VARCHAR(255)  NULL)")
             ' Date and time come from the shared monitoring clock, reformatted to yyyy-MM-dd and
-            ' HH:mm:ss; for example "5/3/2021" and "14:07" become "2021-05-03" and "14:07:00"
-            ' under a month-first culture. All values are bound through comando_sql.
-            comando_sql(bds, "insert into historia (cuenta_mst,fecha,hora,tipo,descripcion,num_part,comentario,opr) VALUES (?,?,?,?,?,?,?,?)", cuenta, Format(Date.Parse(fecha_mon),"yyyy-MM-dd"), Format(Date.Parse(hora_mon),"HH:mm:ss"), tipo, descripcion, num_part, comentario, operador).Execute()
+            ' HH:mm:ss; fecha_mon is read as dd/MM/yyyy in any culture, so "05/03/2021" and "14:07"
+            ' become "2021-03-05" and "14:07:00". All values are bound through comando_sql.
+            comando_sql(bds, "insert into historia (cuenta_mst,fecha,hora,tipo,descripcion,num_part,comentario,opr) VALUES (?,?,?,?,?,?,?,?)", cuenta, Format(Date.ParseExact(fecha_mon, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture),"yyyy-MM-dd"), Format(Date.Parse(hora_mon),"HH:mm:ss"), tipo, descripcion, num_part, comentario, operador).Execute()
             bds.Close()
             bds = Nothing
         Catch ex As Exception
@@ -1837,8 +1837,11 @@ Module Module1
         Dim clacificar As String = CStr(array_hist_dat(13))
         ' These parses run outside the Try, so an unparseable event date or time throws to the
         ' caller; a valid pair such as "3/5/2021" and "7:05 PM" becomes "2021-03-05" (month-first
-        ' culture) and "19:05:00".
-        Dim fecha_hist As String = Format(DateTime.Parse(fecha_d) , "yyyy-MM-dd")
+        ' culture) and "19:05:00". A date in the monitor's dd/MM/yyyy form, such as fecha_mon, is
+        ' read day first in any culture.
+        Dim fecha_dia As DateTime
+        If Not DateTime.TryParseExact(fecha_d, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture, Globalization.DateTimeStyles.None, fecha_dia) Then fecha_dia = DateTime.Parse(fecha_d)
+        Dim fecha_hist As String = Format(fecha_dia , "yyyy-MM-dd")
         Dim hora_hist As String = Format(DateTime.Parse(hora_d) , "HH:mm:ss")
 
         
@@ -2042,7 +2045,9 @@ Module Module1
         ' result.
         If Not cuenta_tabla(cuenta) Then Exit Sub
     
-        Dim fecha_hist As String = Format(DateTime.Parse(fecha_d) , "yyyy-MM-dd")
+        Dim fecha_dia As DateTime
+        If Not DateTime.TryParseExact(fecha_d, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture, Globalization.DateTimeStyles.None, fecha_dia) Then fecha_dia = DateTime.Parse(fecha_d)
+        Dim fecha_hist As String = Format(fecha_dia , "yyyy-MM-dd")
         Dim hora_hist As String = Format(DateTime.Parse(hora_d) , "HH:mm:ss")
         
 
