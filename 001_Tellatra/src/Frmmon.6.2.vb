@@ -65,8 +65,8 @@ Partial Public Class Frmmon
             Timer4_Tick(Timer4, Nothing)
             fecha_mon = Format(Now, "dd/MM/yyyy")
             hora_mon = Format(Now, "HH:mm:ss")
-            Me.Label1.Text = FormatDateTime(fecha_mon, DateFormat.ShortDate)
-            Me.Label2.Text = FormatDateTime(hora_mon, DateFormat.LongTime)
+            Me.Label1.Text = FormatDateTime(Now, DateFormat.ShortDate)
+            Me.Label2.Text = FormatDateTime(Now, DateFormat.LongTime)
 
             If idioma = "English" Then
                 caption_mdi = "Integrated Security System - Station"
@@ -180,15 +180,15 @@ Partial Public Class Frmmon
             rst_p_m.Open("select * from particiones where cuenta_mst = '0000'", dbs, 2, 1)
             If rst_p_m.EOF Then
                 If Module1.idioma = "English" Then
-                    hist_dat("0000", "001", "CIOP", "CHANGE OF OPERATOR", "9", Label3.Text & " - " & Label4.Text, "MONITORING SYSTEM", "MAINTENANCE", Module1.hora_mon, Module1.fecha_mon, Module1.hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
+                    hist_dat("0000", "001", "CIOP", "CHANGE OF OPERATOR", "9", Label3.Text & " - " & Label4.Text, "MONITORING SYSTEM", "MAINTENANCE", Module1.hora_mon, Date.ParseExact(Module1.fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), Module1.hora_mon & " - " & operador_trn & " - Automatic Registration System", "0", "0")
                 Else
-                    hist_dat("0000", "001", "CIOP", "CAMBIO DE OPERADOR", "9", Label3.Text & " - " & Label4.Text, "SISTEMA DE MONITOREO", "MANTENIMIENTO", Module1.hora_mon, Module1.fecha_mon, Module1.hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
+                    hist_dat("0000", "001", "CIOP", "CAMBIO DE OPERADOR", "9", Label3.Text & " - " & Label4.Text, "SISTEMA DE MONITOREO", "MANTENIMIENTO", Module1.hora_mon, Date.ParseExact(Module1.fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), Module1.hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", "0", "0")
                 End If
             Else
                 If Module1.idioma = "English" Then
-                    hist_dat(rst_p_m.Fields("cuenta_mst").Value.ToString, rst_p_m.Fields("num_part").Value.ToString, "CIOP", "CHANGE OF OPERATOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, rst_p_m.Fields("nom_cuenta").Value.ToString, rst_p_m.Fields("particion").Value.ToString, Module1.hora_mon, Module1.fecha_mon, Module1.hora_mon & " - " & Module1.operador_trn & " - Automatic Registration System", "0", "0")
+                    hist_dat(rst_p_m.Fields("cuenta_mst").Value.ToString, rst_p_m.Fields("num_part").Value.ToString, "CIOP", "CHANGE OF OPERATOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, rst_p_m.Fields("nom_cuenta").Value.ToString, rst_p_m.Fields("particion").Value.ToString, Module1.hora_mon, Date.ParseExact(Module1.fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), Module1.hora_mon & " - " & Module1.operador_trn & " - Automatic Registration System", "0", "0")
                 Else
-                    hist_dat(rst_p_m.Fields("cuenta_mst").Value.ToString, rst_p_m.Fields("num_part").Value.ToString, "CIOP", "CAMBIO DE OPERADOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, rst_p_m.Fields("nom_cuenta").Value.ToString, rst_p_m.Fields("particion").Value.ToString, Module1.hora_mon, Module1.fecha_mon, Module1.hora_mon & " - " & Module1.operador_trn & " - Registro Automático del Sistema", "0", "0")
+                    hist_dat(rst_p_m.Fields("cuenta_mst").Value.ToString, rst_p_m.Fields("num_part").Value.ToString, "CIOP", "CAMBIO DE OPERADOR", "9", Me.Label3.Text & " - " & Me.Label4.Text, rst_p_m.Fields("nom_cuenta").Value.ToString, rst_p_m.Fields("particion").Value.ToString, Module1.hora_mon, Date.ParseExact(Module1.fecha_mon, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), Module1.hora_mon & " - " & Module1.operador_trn & " - Registro Automático del Sistema", "0", "0")
                 End If
             End If
 
