@@ -235,7 +235,9 @@ Partial Public Class Frmmon
                 Return False    'es posible que sea un activar o desactivar es decir un usuario
             End If
         Next
-        tmp = CInt(us_zn)
+        If Not Integer.TryParse(us_zn, tmp) Then
+            Return False
+        End If
         If tmp = bus_uszn Then
             Return True
         Else
@@ -245,7 +247,7 @@ Partial Public Class Frmmon
 
     ''' <summary>
     ''' prioridad, nom_cuenta and particion are not read here. The history copy looks up rows by
-    ''' code alone.
+    ''' account, partition and code.
     ''' </summary>
     Friend Sub elim_tmp(ByVal cuenta_mst As String, ByVal num_part As String, ByVal prioridad As Integer, ByVal nom_cuenta As String, _
                         ByVal particion As String, ByVal codigo1 As String, ByVal codigo2 As String)
@@ -283,9 +285,11 @@ Partial Public Class Frmmon
         'para el codigo 1
         On Error GoTo sali
         cmd_uszn.ActiveConnection = dbs
-        cmd_uszn.CommandText = "select * from temporales where codigo = ?"
+        cmd_uszn.CommandText = "select * from temporales where cuenta_mst = ? and num_part = ? and codigo = ?"
+        cmd_uszn.Parameters.Append(cmd_uszn.CreateParameter("", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, Math.Max(Len(cuenta_mst), 1), cuenta_mst & ""))
+        cmd_uszn.Parameters.Append(cmd_uszn.CreateParameter("", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, Math.Max(Len(num_part), 1), num_part & ""))
         cmd_uszn.Parameters.Append(cmd_uszn.CreateParameter("", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, Math.Max(Len(codigo1), 1), codigo1 & ""))
-        ' The command carries codigo1 as its single parameter. It is replaced in place for codigo2
+        ' The command carries codigo1 as its third parameter. It is replaced in place for codigo2
         ' further down.
         rs_uszn.Open(cmd_uszn, , CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
         Do While Not rs_uszn.EOF
@@ -303,8 +307,8 @@ Partial Public Class Frmmon
         ' string. Because of the check, the size set below is always at least 1.
         If codigo2 <> "" Then
             'para el codigo 2
-            cmd_uszn.Parameters(0).Size = Len(codigo2)
-            cmd_uszn.Parameters(0).Value = codigo2
+            cmd_uszn.Parameters(2).Size = Len(codigo2)
+            cmd_uszn.Parameters(2).Value = codigo2
             rs_uszn.Open(cmd_uszn, , CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
             Do While Not rs_uszn.EOF
                 'Resultado 2
@@ -321,8 +325,10 @@ Partial Public Class Frmmon
         rs_uszn = Nothing
         Exit Sub
 sali:
+        Dim errSali As Exception = Err.GetException()
         If rs_uszn.State > 0 Then rs_uszn.Close()
         Err.Clear()
+        Throw errSali
     End Sub
 
     ''' <summary>
@@ -361,9 +367,9 @@ sali:
         Dim rs_uszn As New ADODB.Recordset
         Dim indice As Long
         On Error GoTo sali
-        ' Only the first 300 rows of temporales are read, so a list row whose indice is not among
+        ' Every indice of temporales is read, so a list row whose indice is not among
         ' them is treated as no longer pending and removed.
-        rs_uszn.Open("select * from temporales limit 0,300", dbs, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+        rs_uszn.Open("select indice from temporales", dbs, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
 L0:
         If ListView1.Items.Count > 0 Then
