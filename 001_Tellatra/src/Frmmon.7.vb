@@ -119,7 +119,7 @@ Partial Public Class Frmmon
             dbs_bit = Nothing
 
         Catch ex As Exception
-            If dbs.State > 0 Then
+            If dbs_bit.State > 0 Then
                 dbs_bit.Close()
                 dbs_bit = Nothing
             End If
@@ -144,9 +144,9 @@ Partial Public Class Frmmon
         Try
             Dim fecha_de As Date
             Dim hora_de As Date
-            ' Date.Parse uses the current culture. Text it cannot parse raises an error, shows a
-            ' message and inserts no row.
-            fecha_de = Date.Parse(fecha)
+            ' The date is read as dd/MM/yyyy with the current culture's separator. Text it cannot
+            ' parse raises an error, shows a message and inserts no row.
+            fecha_de = Date.ParseExact(fecha, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture)
             hora_de = Date.Parse(hora)
 
             ' The date is stored as dd/MM/yyyy text, while the history table gets yyyy-MM-dd.
@@ -564,6 +564,7 @@ Partial Public Class Frmmon
                     End If
                     Exit Sub
                 Else
+                    rst.Close()
                     ListView1.Enabled = True
                     If idioma = "English" Then
                         MsgBox("The Event was Attended by Another User", MsgBoxStyle.Exclamation)
