@@ -270,7 +270,7 @@ Partial Public Class Frmmon
         Try
             Frm_mantenimiento_list.Show()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
