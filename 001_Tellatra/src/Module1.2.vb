@@ -156,8 +156,8 @@ proceso:
         valida_textbox = new_text
     End Function
 
-    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lParam As Long) As Long
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
     ''' <summary>
     ''' Writes one row to errors_hst and swallows every error, so logging can never raise to the
     ''' caller.
@@ -230,7 +230,7 @@ proceso:
     ''' the working tables. Some recordsets are created here but never opened.
     ''' </summary>
     Public Sub database()
-        ' Any error jumps to L0 and ends the routine silently. Every recordset after the failing
+        ' Any error jumps to L0 and is raised to the caller. Every recordset after the failing
         ' step stays unopened.
         On Error GoTo L0
         dbs = New ADODB.Connection
@@ -324,7 +324,7 @@ proceso:
         rst23.Open("select * from deshabilitada", dbs, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
         Exit Sub
 L0:
-        Err.Clear()
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
     ''' <summary>
     ''' Opens base_ver on information_schema. A failure is swallowed and leaves base_ver closed, and
@@ -565,9 +565,9 @@ L0:
             longitud = rst3_ado.Fields.Count
             objReader.WriteLine("    <ss:Row>")
             For i As Integer = 1 To rst3_ado.Fields.Count
-                ' Field names are written as they are, without passing through
-                ' valida_textbox_excel.
-                objReader.WriteLine(String.Format("      <ss:Cell ss:StyleID=""1""><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado.Fields.Item(i - 1).Name))
+                ' Field names do not pass through valida_textbox_excel; only
+                ' ampersands are escaped.
+                objReader.WriteLine(String.Format("      <ss:Cell ss:StyleID=""1""><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", Replace(rst3_ado.Fields.Item(i - 1).Name, "&", "&amp;")))
             Next i
             objReader.WriteLine("    </ss:Row>")
             size = rst3_ado.Fields.Count - 1
@@ -590,7 +590,7 @@ L0:
                         cadena = " "
                     End If
                     ' Every cell is typed String, so numbers and dates appear as text in Excel.
-                    objReader.WriteLine(String.Format("      <ss:Cell ss:StyleID=""2""><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", cadena.ToString))
+                    objReader.WriteLine(String.Format("      <ss:Cell ss:StyleID=""2""><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", Replace(cadena, "&", "&amp;")))
                 Next
                 objReader.WriteLine("    </ss:Row>")
                 rst3_ado.MoveNext()
@@ -606,6 +606,7 @@ L0:
             Err.Clear()
 
         Finally
+            objReader.Close()
             objReader = Nothing
         End Try
     End Sub
@@ -673,10 +674,10 @@ L0:
                             If rshorario.Fields("lun_ci2").Value.ToString <> "" Then
                                 retorno = rshorario.Fields("lun_ci2").Value.ToString
                             End If
-                            rshorario.Close()
-                            rshorario = Nothing
                         End If
                     End If
+                    rshorario.Close()
+                    rshorario = Nothing
                 End If
 
             Case 2
@@ -1003,7 +1004,7 @@ L0:
     ''' <summary>
     ''' Queues one SMS row for the given port only when that port's puertoN, num_bitsN, pariedadN,
     ''' velocidadN and bitsN settings are all non-null and non-empty. The number goes into num_sms1,
-    ''' and date and time come from fecha_mon and hora_mon. There is no Try, so database errors
+    ''' and date and time come from fecha_mon and hora_mon. There is no Catch, so database errors
     ''' reach the caller.
     ''' </summary>
     Public Function sms_msj(ByVal cuenta As String, ByVal nom_cuenta As String, ByVal particion As String, ByVal tipo As String, _
@@ -1017,6 +1018,7 @@ L0:
         ' Only the first row of sms_conf is read. Cursor type 2 is dynamic and lock type 1 is
         ' read-only.
         rs_sms.Open("select * from sms_conf", dbs, 2, 1)
+        Try
         If rs_sms.EOF = False Then
             ' puerto is a string compared with a number, so VB converts it. A non-numeric value
             ' throws. Any value other than 1 to 4 inserts nothing.
@@ -1100,8 +1102,10 @@ L0:
 
             End If
         End If
+        Finally
         rs_sms.Close()
         rs_sms = Nothing
+        End Try
     End Function
     ''' <summary>
     ''' Turns every backslash into a forward slash: "C:\a\b" gives "C:/a/b". An empty string returns

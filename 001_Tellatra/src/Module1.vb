@@ -11,11 +11,11 @@ Module Module1
     ''' <summary>
     ''' Win32 SendMessageA from user32, callable by any form to send a window message to a handle.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lParam As Long) As Long
+    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' Win32 Sleep from kernel32: blocks the calling thread for the given number of milliseconds.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
     Public rst_des_est As ADODB.Recordset
     'Variables de consulta de autorizacion
     Public var_estacion As String
@@ -241,10 +241,10 @@ Module Module1
                             If Not RST_horario.Fields("lun_ci2").Value.ToString = "" Then
                                 horario = RST_horario.Fields("lun_ci2").Value.ToString
                             End If
-                            RST_horario.Close()
-                            RST_horario = Nothing
                         End If
                     End If
+                    RST_horario.Close()
+                    RST_horario = Nothing
                 End If
             ' Tuesday: same four lookups against the mar_ columns.
             Case 2
@@ -1147,7 +1147,7 @@ Module Module1
                 ' Header cells use the field names in field order; Fields is 0-based, so the loop
                 ' runs 1 to Count and subtracts one.
                 For index_row = 1 To rst3_ado_cli.Fields.Count
-                    file.WriteLine(string.Format("      <ss:Cell><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado_cli.fields(index_row - 1).Name))
+                    file.WriteLine(string.Format("      <ss:Cell><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado_cli.fields(index_row - 1).Name.Replace("&", "&amp;")))
                 Next
                 file.WriteLine("    </ss:Row>")
                 ' Last field index, used as the column loop bound for every data row.
@@ -1193,7 +1193,7 @@ Module Module1
                 Dim index_column As Integer
                 
                 For index_row = 1 To rst3_ado_usr.Fields.Count
-                    file.WriteLine(string.Format("      <ss:Cell><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado_usr.fields(index_row - 1).Name))
+                    file.WriteLine(string.Format("      <ss:Cell><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado_usr.fields(index_row - 1).Name.Replace("&", "&amp;")))
                 Next
                 file.WriteLine("    </ss:Row>")
                 index_column = rst3_ado_usr.Fields.Count - 1
@@ -1231,7 +1231,7 @@ Module Module1
                 Dim index_column As Integer
                 
                 For index_row = 1 To rst3_ado_hor.Fields.Count
-                    file.WriteLine(string.Format("      <ss:Cell><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado_hor.fields(index_row - 1).Name))
+                    file.WriteLine(string.Format("      <ss:Cell><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado_hor.fields(index_row - 1).Name.Replace("&", "&amp;")))
                 Next
                 file.WriteLine("    </ss:Row>")
                 index_column = rst3_ado_hor.Fields.Count - 1
@@ -1269,7 +1269,7 @@ Module Module1
                 Dim index_column As Integer
                 
                 For index_row = 1 To rst3_ado_zon.Fields.Count
-                    file.WriteLine(string.Format("      <ss:Cell><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado_zon.fields(index_row - 1).Name))
+                    file.WriteLine(string.Format("      <ss:Cell><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado_zon.fields(index_row - 1).Name.Replace("&", "&amp;")))
                 Next
                 file.WriteLine("    </ss:Row>")
                 index_column = rst3_ado_zon.Fields.Count - 1
@@ -1304,7 +1304,8 @@ Module Module1
             MsgBox (ex.Message, MsgBoxStyle.Critical, "Error")
             Err.Clear()
         Finally
-            ' Only the reference is dropped; the file is closed earlier, on the normal path.
+            ' The file is closed on every path, so a failed export does not keep it locked.
+            file.Close()
             file = nothing
         End Try      
      
@@ -1353,7 +1354,7 @@ Module Module1
             
             For index_row = 1 To rst3_ado.Fields.Count
                 ' Header cell per field in field order, using style 1.
-                file.WriteLine(string.Format("      <ss:Cell ss:StyleID=""1""><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado.fields(index_row - 1).Name))
+                file.WriteLine(string.Format("      <ss:Cell ss:StyleID=""1""><ss:Data ss:Type=""String"">{0}</ss:Data></ss:Cell>", rst3_ado.fields(index_row - 1).Name.Replace("&", "&amp;")))
             Next
             file.WriteLine("    </ss:Row>")
             index_column = rst3_ado.Fields.Count - 1
@@ -1387,6 +1388,7 @@ Module Module1
             MsgBox (ex.Message, MsgBoxStyle.Critical, "Error")
             Err.Clear()
         Finally
+            file.Close()
             file = nothing
         End Try              
     End Sub
@@ -1423,6 +1425,7 @@ Module Module1
         ' Only the first row of sms_conf is read; it holds the settings for all four ports in
         ' numbered columns.
         RSt_Data.Open("select * from sms_conf",dbs,2,1)
+        Try
         ' With no configuration row nothing is queued and the recordset is still closed.
         If Not rst_data.EOF Then
             ' puerto is text but is compared with a number, so VB converts it: "1" matches 1, and
@@ -1560,10 +1563,11 @@ Module Module1
                 End If
             End If
         End If
-        ' Closed on every path that returns normally; an exception in a query or insert leaves the
-        ' function without reaching this.
+        ' Closed on every path; an exception in a query or insert still reaches the caller.
+        Finally
         RSt_Data.Close()
         RSt_Data = Nothing
+        End Try
             
     End Function
 
