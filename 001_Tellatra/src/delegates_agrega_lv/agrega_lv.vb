@@ -59,7 +59,10 @@ Public Module agrega_lv
                             End If
                             ' A row whose indice is already listed is skipped, which keeps
                             ' repeated refreshes from adding it twice.
-                            Dim lvit = lv1.FindItemWithText(Val(frst_temporal))
+                            Dim lvit As ListViewItem = Nothing
+                            For Each it As ListViewItem In lv1.Items
+                                If it.SubItems.Count > 9 AndAlso it.SubItems(9).Text = frst_temporal Then lvit = it : Exit For
+                            Next
                             If Not lvit Is Nothing Then
                                 GoTo l1 : Else : lvit = Nothing
                             End If
