@@ -36,7 +36,7 @@ Namespace delegates_elimina_lv.elimina_lv
                             If carga_db(cnn, "tellatra") Then
                                 Dim i As Integer = 0
                                 For i = 0 To lv1.Items.Count - 1
-                                    If lv1.Items.Count = i - 1 Then Exit For
+                                    If i >= lv1.Items.Count Then Exit For
                                     rst_eli = New ADODB.Recordset
                                     ' SubItems(9) must hold the indice value, so every row needs
                                     ' at least ten columns. Replace doubles single quotes so the
@@ -234,7 +234,7 @@ Namespace delegates_vigilancia.lv_ingreso
                         If lv1.Items.Count > 0 Then
                             Dim i As Integer = 0
                             For i = 0 To lv1.Items.Count - 1
-                                If lv1.Items.Count = i - 1 Then Exit For
+                                If i >= lv1.Items.Count Then Exit For
                                 rst_eli = New ADODB.Recordset
                                 ' The four query branches must stay in step with those in
                                 ' appendtext_agr_lv, or rows would be added and removed on
@@ -381,7 +381,7 @@ Namespace delegates_vigilancia.lv_faltos
                         If lv1.Items.Count > 0 Then
                             Dim i As Integer = 0
                             For i = 0 To lv1.Items.Count - 1
-                                If lv1.Items.Count = i - 1 Then Exit For
+                                If i >= lv1.Items.Count Then Exit For
                                 rst_eli = New ADODB.Recordset
                                 ' The query branches must mirror those in appendtext_agr_lv for
                                 ' no_ingreso.
