@@ -32,7 +32,7 @@ Module elimina_lv
                 Try
                     If lv1.Items.Count > 0 Then
                         For i = 0 To lv1.Items.Count - 1
-                            If lv1.Items.Count = i - 1 Then
+                            If i >= lv1.Items.Count Then
                                 Exit For
                             End If
                             rst_eli = New Recordset()
