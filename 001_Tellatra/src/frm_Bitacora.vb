@@ -320,6 +320,7 @@ Public Class frm_Bitacora
                 GroupBox3.Enabled = False
 
                 rst92.Requery(-1)
+                cuenta7 = ""
                 ' List items read "name - code", so the last four characters are the account code.
                 ' For "ACME - 0123" the filter becomes cuenta_mst = '0123'. This assumes
                 ' four-character account codes.
@@ -671,7 +672,7 @@ Public Class frm_Bitacora
                 intPregunta = MsgBox("Desea Borrar el Registro ?", MsgBoxStyle.YesNo, "Borrar")
             End If
 
-            If intPregunta = vbYes Then
+            If intPregunta = vbYes And Not rst60.BOF And Not rst60.EOF Then
                 ' With the optimistic lock used to open rst60, the row is removed at once, without
                 ' a separate Update call.
                 rst60.Delete()
@@ -837,7 +838,7 @@ Public Class frm_Bitacora
             ComboBox2.Text = ""
         End If
         If ComboBox3.Text <> "" Then
-            ComboBox3.Items.Add("")
+            If Not ComboBox3.Items.Contains("") Then ComboBox3.Items.Add("")
             ComboBox3.Text = ""
         End If
         If ComboBox1.Text <> "" Then
@@ -878,7 +879,7 @@ Public Class frm_Bitacora
     ''' focus.
     ''' </summary>
     Private Sub frm_Bitacora_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.F2 Then
+        If e.KeyCode = Keys.F2 AndAlso Button2.Enabled Then
             Me.Button2_Click(Button2, Nothing)
         End If
     End Sub
@@ -988,21 +989,21 @@ Public Class frm_Bitacora
         Dim wordapp As New Object
         Dim strWord As String
         Try
-            If CInt(e.Handled) = 118 Then
+            If e.KeyCode = Keys.F7 Then
                 wordapp = CreateObject("Word.Application")
                 wordapp.WordBasic.FileNew()
-                wordapp.WordBasic.Insert(TextBox1.Text)
+                wordapp.WordBasic.Insert(TextBox2.Text)
                 wordapp.WordBasic.ToolsSpelling()
                 wordapp.WordBasic.EditSelectAll()
                 wordapp.WordBasic.SetDocumentVar("MyVar", wordapp.WordBasic.Selection)
                 wordapp.Visible = False
                 strWord = wordapp.WordBasic.GetDocumentVar("MyVar")
-                dat = dat.Substring(8, 9)
-                TextBox1.Text = dat(Microsoft.VisualBasic.Left(strWord, Len(strWord) - 1))
+                dat = Microsoft.VisualBasic.Left(strWord, Len(strWord) - 1)
+                TextBox2.Text = dat
                 wordapp.Documents.Close(0)
                 wordapp.Quit()
                 wordapp = Nothing
-                TextBox1.Focus()
+                TextBox2.Focus()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
