@@ -106,11 +106,12 @@ Public Class frm_aplicar_horarios
     ''' there, the first read throws and the Catch reports it.
     ''' </summary>
     Private Sub emergentes()
+        Dim rst18 As ADODB.Recordset = Nothing
         Try
             If ListView1.Items.Count > 0 Then
                 For c = 0 To ListView1.Items.Count - 1
                     If ListView1.Items(c).Checked = True Then
-                        Dim rst18 As New ADODB.Recordset
+                        rst18 = New ADODB.Recordset
                         ' Matched on account and number only, not partition. Two checked
                         ' partitions of one account touch the same row: the first inserts it and
                         ' the second updates it.
@@ -138,6 +139,12 @@ Public Class frm_aplicar_horarios
         Catch ex As Exception
             ' One Try covers the whole loop. A failure stops at that row, and rows already written
             ' stay written.
+            If rst18 Is Nothing = False Then
+                If rst18.State > 0 Then
+                    rst18.Close()
+                End If
+                rst18 = Nothing
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
@@ -148,18 +155,19 @@ Public Class frm_aplicar_horarios
     ''' partition number and usr.
     ''' </summary>
     Private Sub usuarios()
+        Dim rst37 As ADODB.Recordset = Nothing
         Try
             If ListView1.Items.Count > 0 Then
                 For c = 0 To ListView1.Items.Count - 1
                     If ListView1.Items(c).Checked = True Then
-                        Dim rst37 As New ADODB.Recordset
+                        rst37 = New ADODB.Recordset
                         rst37.Open("select * from usuarios where cuenta_mst = '" & sql_txt(ListView1.Items(c).Text) & "' and num_part = '" & sql_txt(ListView1.Items(c).SubItems(2).Text) & "' and usr = '" & sql_txt(frm_usr.ComboBox1.Text) & "'", dbs, 2, 3)
                         If rst37.EOF = False Then
                             ' TextBox5 feeds telefono2 and TextBox4 feeds titulo1. The insert uses
                             ' the same crossed mapping, so keep both in step.
                             dbs.Execute("Update usuarios set nombre = '" & sql_txt(frm_usr.TextBox1.Text) & "', direccion = '" & sql_txt(frm_usr.TextBox2.Text) & "', telefono1 = '" & sql_txt(frm_usr.TextBox3.Text) & "', telefono2 = '" & sql_txt(frm_usr.TextBox5.Text) & "', titulo1 = '" & sql_txt(frm_usr.TextBox4.Text) & "', titulo2 = '" & sql_txt(frm_usr.TextBox6.Text) & "', cargo = '" & sql_txt(frm_usr.TextBox7.Text) & "', clave = '" & sql_txt(frm_usr.TextBox8.Text) & "', nic = '" & sql_txt(frm_usr.TextBox9.Text) & "' where cuenta_mst = '" & sql_txt(ListView1.Items(c).Text) & "' and num_part = '" & sql_txt(ListView1.Items(c).SubItems(2).Text) & "' and usr = '" & sql_txt(frm_usr.ComboBox1.Text) & "'")
                             If idioma = "English" Then
-                                hist_aud(Me.ListView1.Items(c).Text, Me.ListView1.Items(c).SubItems(2).Text, "CONFIGURATION CHANGE", "MODIFIED USER" & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+                                hist_aud(Me.ListView1.Items(c).Text, Me.ListView1.Items(c).SubItems(2).Text, "CONFIGURATION CHANGE", "MODIFIED USER " & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                             Else
                                 hist_aud(Me.ListView1.Items(c).Text, Me.ListView1.Items(c).SubItems(2).Text, "CAMBIO CONFIGURACION", "MODIFICA USUARIO " & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Registro Automático del Sistema", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                             End If
@@ -168,7 +176,7 @@ Public Class frm_aplicar_horarios
                             ' list, which the update leaves untouched.
                             dbs.Execute("insert into usuarios (cuenta_mst,usr,num_part,nom_cuenta,particion,nombre,direccion,telefono1,telefono2,titulo1,titulo2,cargo,clave,nic) values ('" & sql_txt(ListView1.Items(c).Text) & "','" & sql_txt(frm_usr.ComboBox1.Text) & "','" & sql_txt(ListView1.Items(c).SubItems(2).Text) & "','" & sql_txt(ListView1.Items(c).SubItems(1).Text) & "','" & sql_txt(ListView1.Items(c).SubItems(3).Text) & "','" & sql_txt(frm_usr.TextBox1.Text) & "','" & sql_txt(frm_usr.TextBox2.Text) & "','" & sql_txt(frm_usr.TextBox3.Text) & "','" & sql_txt(frm_usr.TextBox5.Text) & "','" & sql_txt(frm_usr.TextBox4.Text) & "','" & sql_txt(frm_usr.TextBox6.Text) & "','" & sql_txt(frm_usr.TextBox7.Text) & "','" & sql_txt(frm_usr.TextBox8.Text) & "','" & sql_txt(frm_usr.TextBox9.Text) & "')")
                             If idioma = "English" Then
-                                hist_aud(Me.ListView1.Items(c).Text, Me.ListView1.Items(c).SubItems(2).Text, "CONFIGURATION CHANGE", "ADD USER" & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+                                hist_aud(Me.ListView1.Items(c).Text, Me.ListView1.Items(c).SubItems(2).Text, "CONFIGURATION CHANGE", "ADD USER " & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                             Else
                                 hist_aud(Me.ListView1.Items(c).Text, Me.ListView1.Items(c).SubItems(2).Text, "CAMBIO CONFIGURACION", "AGREGA USUARIO " & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Registro Automático del Sistema", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                             End If
@@ -179,6 +187,12 @@ Public Class frm_aplicar_horarios
                 Next
             End If
         Catch ex As Exception
+            If rst37 Is Nothing = False Then
+                If rst37.State > 0 Then
+                    rst37.Close()
+                End If
+                rst37 = Nothing
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
@@ -189,11 +203,12 @@ Public Class frm_aplicar_horarios
     ''' partition number and zona.
     ''' </summary>
     Private Sub zonas()
+        Dim rst52 As ADODB.Recordset = Nothing
         Try
             If ListView1.Items.Count > 0 Then
                 For c = 0 To ListView1.Items.Count - 1
                     If ListView1.Items(c).Checked = True Then
-                        Dim rst52 As New ADODB.Recordset
+                        rst52 = New ADODB.Recordset
                         rst52.Open("select * from zonas where cuenta_mst = '" & sql_txt(ListView1.Items(c).Text) & "' and num_part = '" & sql_txt(ListView1.Items(c).SubItems(2).Text) & "' and zona = '" & sql_txt(frm_zonas.ComboBox1.Text) & "'", dbs, 2, 3)
                         If rst52.EOF = False Then
                             ' Boolean.ToString stores inactiva as the text "True" or "False".
@@ -217,6 +232,12 @@ Public Class frm_aplicar_horarios
                 Next
             End If
         Catch ex As Exception
+            If rst52 Is Nothing = False Then
+                If rst52.State > 0 Then
+                    rst52.Close()
+                End If
+                rst52 = Nothing
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
@@ -285,7 +306,7 @@ Public Class frm_aplicar_horarios
                         ' Narrows rst82 to this partition. Its key uses the same list columns as
                         ' the SQL: item text for the account and SubItems(2) for the partition
                         ' number.
-                        rst82.Filter = "cuenta_mst   = '" & ListView1.Items(c).Text & "' and num_part = '" & ListView1.Items(c).SubItems(2).Text & "'"
+                        rst82.Filter = "cuenta_mst   = '" & sql_txt(ListView1.Items(c).Text) & "' and num_part = '" & sql_txt(ListView1.Items(c).SubItems(2).Text) & "'"
                         ' temp2 is seeded from convert_hora of the interval plus 2, and temp1
                         ' restarts at 0 in both the update and the insert.
                         tp = convert_hora(Format(frm_client.DateTimePicker1.Value, "HH:mm:ss")) + 2
@@ -334,6 +355,7 @@ Public Class frm_aplicar_horarios
     ''' Must run before Exit is used: it records the event and fills the list.
     ''' </summary>
     Friend Sub cargar_evento(ByVal evento As String)
+        Dim rst76 As ADODB.Recordset = Nothing
         Try
             evento_local = evento
             ' Only English replaces the captions. Otherwise the designer text stays, and
@@ -356,7 +378,7 @@ Public Class frm_aplicar_horarios
             End If
             ' The list is cleared first, so calling this again reloads rather than appends.
             Me.ListView1.Items.Clear()
-            Dim rst76 As New ADODB.Recordset
+            rst76 = New ADODB.Recordset
             ' Station 0 lists every partition. Any other value lists only partitions of accounts
             ' assigned to that station in cliente.
             If var_estacion = 0 Then
@@ -401,6 +423,13 @@ Public Class frm_aplicar_horarios
                 rst76 = Nothing
             End If
         Catch ex As Exception
+            If rst76 Is Nothing = False Then
+                If rst76.State > 0 Then
+                    rst76.Close()
+                End If
+                rst76 = Nothing
+            End If
+            MsgBox(ex.Message)
         End Try
     End Sub
 
