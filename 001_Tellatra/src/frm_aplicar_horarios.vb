@@ -116,11 +116,12 @@ Public Class frm_aplicar_horarios
     ''' shows the message and no further rows are processed.
     ''' </summary>
     Private Sub emergentes()
+        Dim rst As ADODB.Recordset = Nothing
         Try
             If ListView1.Items.Count > 0 Then
                 For i As Integer = 0 To ListView1.Items.Count - 1
                     If ListView1.Items(i).Checked Then
-                        Dim rst As New ADODB.Recordset
+                        rst = New ADODB.Recordset
                         ' Cursor type 2 and lock type 1 are adOpenDynamic and adLockReadOnly; the
                         ' recordset only tests whether the number already exists, while the write
                         ' itself goes through dbs.Execute.
@@ -144,6 +145,10 @@ Public Class frm_aplicar_horarios
                 Next
             End If
         Catch ex As Exception
+            If Not rst Is Nothing Then
+                If rst.State > 0 Then rst.Close()
+                rst = Nothing
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
@@ -156,11 +161,12 @@ Public Class frm_aplicar_horarios
     ''' untouched.
     ''' </summary>
     Private Sub usuarios()
+        Dim rst As ADODB.Recordset = Nothing
         Try
             If ListView1.Items.Count > 0 Then
                 For i As Integer = 0 To ListView1.Items.Count - 1
                     If ListView1.Items(i).Checked Then
-                        Dim rst As New ADODB.Recordset
+                        rst = New ADODB.Recordset
                         ' Lock type 3 is adLockOptimistic, but the recordset is only checked for
                         ' EOF; the row is written by the statements below.
                         rst.Open("select * from usuarios where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "' and usr = '" & texto_sql(frm_usr.ComboBox1.Text) & "'", dbs, 2, 3)
@@ -171,7 +177,7 @@ Public Class frm_aplicar_horarios
                             ' statements in step when changing either.
                             dbs.Execute("Update usuarios set nombre = '" & texto_sql(frm_usr.TextBox1.Text) & "', direccion = '" & texto_sql(frm_usr.TextBox2.Text) & "', telefono1 = '" & texto_sql(frm_usr.TextBox3.Text) & "', telefono2 = '" & texto_sql(frm_usr.TextBox5.Text) & "', titulo1 = '" & texto_sql(frm_usr.TextBox4.Text) & "', titulo2 = '" & texto_sql(frm_usr.TextBox6.Text) & "', cargo = '" & texto_sql(frm_usr.TextBox7.Text) & "', clave = '" & texto_sql(frm_usr.TextBox8.Text) & "', nic = '" & texto_sql(frm_usr.TextBox9.Text) & "' where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "' and usr = '" & texto_sql(frm_usr.ComboBox1.Text) & "'")
                             If idioma = "English" Then
-                                hist_aud(ListView1.Items(i).Text, ListView1.Items(i).SubItems(2).Text, "CONFIGURATION CHANGE", "MODIFIED USER" & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+                                hist_aud(ListView1.Items(i).Text, ListView1.Items(i).SubItems(2).Text, "CONFIGURATION CHANGE", "MODIFIED USER " & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                             Else
                                 hist_aud(ListView1.Items(i).Text, ListView1.Items(i).SubItems(2).Text, "CAMBIO CONFIGURACION", "MODIFICA USUARIO " & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Registro Automático del Sistema", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                             End If
@@ -181,7 +187,7 @@ Public Class frm_aplicar_horarios
                             ' are.
                             dbs.Execute("insert into usuarios (cuenta_mst,usr,num_part,nom_cuenta,particion,nombre,direccion,telefono1,telefono2,titulo1,titulo2,cargo,clave,nic) values ('" & texto_sql(ListView1.Items(i).Text) & "','" & texto_sql(frm_usr.ComboBox1.Text) & "','" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "','" & texto_sql(ListView1.Items(i).SubItems(1).Text) & "','" & texto_sql(ListView1.Items(i).SubItems(3).Text) & "','" & texto_sql(frm_usr.TextBox1.Text) & "','" & texto_sql(frm_usr.TextBox2.Text) & "','" & texto_sql(frm_usr.TextBox3.Text) & "','" & texto_sql(frm_usr.TextBox5.Text) & "','" & texto_sql(frm_usr.TextBox4.Text) & "','" & texto_sql(frm_usr.TextBox6.Text) & "','" & texto_sql(frm_usr.TextBox7.Text) & "','" & texto_sql(frm_usr.TextBox8.Text) & "','" & texto_sql(frm_usr.TextBox9.Text) & "')")
                             If idioma = "English" Then
-                                hist_aud(ListView1.Items(i).Text, ListView1.Items(i).SubItems(2).Text, "CONFIGURATION CHANGE", "ADD USER" & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
+                                hist_aud(ListView1.Items(i).Text, ListView1.Items(i).SubItems(2).Text, "CONFIGURATION CHANGE", "ADD USER " & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                             Else
                                 hist_aud(ListView1.Items(i).Text, ListView1.Items(i).SubItems(2).Text, "CAMBIO CONFIGURACION", "AGREGA USUARIO " & frm_usr.TextBox1.Text & " - " & frm_usr.ComboBox1.Text, hora_mon & " - " & operador_trn & " -  Registro Automático del Sistema", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                             End If
@@ -192,6 +198,10 @@ Public Class frm_aplicar_horarios
                 Next
             End If
         Catch ex As Exception
+            If Not rst Is Nothing Then
+                If rst.State > 0 Then rst.Close()
+                rst = Nothing
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
@@ -203,11 +213,12 @@ Public Class frm_aplicar_horarios
     ''' added or modified.
     ''' </summary>
     Private Sub zonas()
+        Dim rst As ADODB.Recordset = Nothing
         Try
             If ListView1.Items.Count > 0 Then
                 For i As Integer = 0 To ListView1.Items.Count - 1
                     If ListView1.Items(i).Checked Then
-                        Dim rst As New ADODB.Recordset
+                        rst = New ADODB.Recordset
                         rst.Open("select * from zonas where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "' and zona = '" & texto_sql(frm_zonas.ComboBox1.Text) & "'", dbs, 2, 3)
                         If Not rst.EOF Then
                             ' inactiva is stored as the Boolean's text, True or False, in both the
@@ -232,6 +243,10 @@ Public Class frm_aplicar_horarios
                 Next
             End If
         Catch ex As Exception
+            If Not rst Is Nothing Then
+                If rst.State > 0 Then rst.Close()
+                rst = Nothing
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
@@ -349,11 +364,12 @@ Public Class frm_aplicar_horarios
     ''' <summary>
     ''' Stores the event key, translates the captions when idioma is English, and fills the list
     ''' with partitions: all of them when var_estacion is 0, otherwise only those of accounts in
-    ''' cliente whose estacion matches. Any exception is swallowed, so the list can end up partly
-    ''' filled with no message. In Spanish, and for the emergentes event, the captions keep the
+    ''' cliente whose estacion matches. Any exception is shown in a message box, and the list can
+    ''' be left partly filled. In Spanish, and for the emergentes event, the captions keep the
     ''' designer text.
     ''' </summary>
     Friend Sub cargar_evento(evento As String)
+        Dim rst_cuenta As New ADODB.Recordset
         Try
             evento_local = evento
             If idioma = "English" Then
@@ -375,7 +391,6 @@ Public Class frm_aplicar_horarios
             ' Clearing first makes a repeated call replace the rows instead of appending
             ' duplicates.
             Me.ListView1.Items.Clear()
-            Dim rst_cuenta As New ADODB.Recordset
             If var_estacion = 0 Then
                 rst_part = New ADODB.Recordset
                 rst_part.Open("select num_part, particion, cuenta_mst, nom_cuenta from particiones", dbs, 2, 1)
@@ -415,6 +430,12 @@ Public Class frm_aplicar_horarios
                 rst_cuenta = Nothing
             End If
         Catch ex As Exception
+            If Not rst_cuenta Is Nothing Then
+                If rst_cuenta.State > 0 Then rst_cuenta.Close()
+                rst_cuenta = Nothing
+            End If
+            MsgBox(ex.Message)
+            Err.Clear()
         End Try
     End Sub
 
