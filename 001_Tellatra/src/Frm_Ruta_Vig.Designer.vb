@@ -54,7 +54,7 @@ Partial Class Frm_Ruta_Vig
         Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3})
         Me.ListView1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ListView1.GridLines = True
-        Me.ListView1.LabelEdit = True
+        Me.ListView1.LabelEdit = False
         Me.ListView1.Location = New System.Drawing.Point(3, 18)
         Me.ListView1.Margin = New System.Windows.Forms.Padding(4)
         Me.ListView1.MultiSelect = False

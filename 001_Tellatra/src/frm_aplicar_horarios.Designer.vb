@@ -66,7 +66,7 @@ Partial Class frm_aplicar_horarios
         Me.ListView1.CheckBoxes = True
         Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader4})
         Me.ListView1.GridLines = True
-        Me.ListView1.LabelEdit = True
+        Me.ListView1.LabelEdit = False
         Me.ListView1.Location = New System.Drawing.Point(0, 27)
         Me.ListView1.MultiSelect = False
         Me.ListView1.Name = "ListView1"
