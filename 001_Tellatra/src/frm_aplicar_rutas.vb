@@ -17,7 +17,9 @@ Public Class frm_aplicar_rutas
     End Sub
 
     Private Sub frm_aplicar_rutas_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        rst_part.Close()
+        If rst_part IsNot Nothing AndAlso (rst_part.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then
+            rst_part.Close()
+        End If
         rst_part = Nothing
     End Sub
     ''' <summary>
