@@ -98,6 +98,12 @@ Public Class frm_cam_list
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message)
+                If tabla IsNot Nothing Then
+                    If tabla.State > 0 Then
+                        tabla.Close()
+                    End If
+                    tabla = Nothing
+                End If
                 If tabla1 IsNot Nothing Then
                     If tabla1.State > 0 Then
                         tabla1.Close()
