@@ -296,13 +296,13 @@ Partial Public Class frm_client
                     If idioma = "English" Then
                         ' hist_aud is called only when the Execute above succeeded, because an
                         ' error jumps to the Catch below. A failed update therefore writes no
-                        ' audit entry and shows no message.
+                        ' audit entry, and its error is passed to the outer handler, which shows it.
                         hist_aud(Label1.Text, ComboBox3.Text, "CONFIGURATION CHANGE", "CHANGE DATA PARTITION", hora_mon & " - " & operador_trn & " - Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                     Else
                         hist_aud(Label1.Text, ComboBox3.Text, "CAMBIO CONFIGURACION", "CAMBIO DATOS PARTICION", hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                     End If
                 Catch ex As Exception
-                    Err.Clear()
+                    Throw
                 End Try
             ElseIf rst91.EOF = True Then
                 Try
@@ -316,7 +316,7 @@ Partial Public Class frm_client
                         hist_aud(Label1.Text, ComboBox3.Text, "CAMBIO CONFIGURACION", "CREACION NUEVA PARTICION", hora_mon & " - " & operador_trn & " - Registro Automático del Sistema", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)
                     End If
                 Catch ex As Exception
-                    Err.Clear()
+                    Throw
                 End Try
             End If
 
