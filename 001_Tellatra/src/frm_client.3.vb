@@ -88,10 +88,10 @@ Partial Public Class frm_client
     ''' Releases the four recordsets when focus leaves the form.
     ''' </summary>
     Private Sub frm_client_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
-        rst69.Close()
-        rst91.Close()
-        rst82.Close()
-        rst81.Close()
+        If rst69.State > 0 Then rst69.Close()
+        If rst91.State > 0 Then rst91.Close()
+        If rst82.State > 0 Then rst82.Close()
+        If rst81.State > 0 Then rst81.Close()
     End Sub
 
     Private Sub frm_client_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -371,8 +371,8 @@ Partial Public Class frm_client
                 If borra = 6 Then
                     Try
                         ' Each delete is keyed on the account and partition number. If one fails,
-                        ' the ones after it are skipped, the error is swallowed, and the audit
-                        ' entry is still written.
+                        ' the ones after it are skipped, the error is shown, and no audit entry
+                        ' is written.
                         comando_sql("delete from usuarios where cuenta_mst = ? and num_part = ?", Label1.Text, ComboBox3.Text).Execute()
                         comando_sql("delete from zonas  where cuenta_mst = ? and num_part = ?", Label1.Text, ComboBox3.Text).Execute()
                         comando_sql("delete from horario where cuenta_mst = ? and num_part = ?", Label1.Text, ComboBox3.Text).Execute()
@@ -381,7 +381,10 @@ Partial Public Class frm_client
                         comando_sql("delete from apertura where  cuenta_mst = ? and num_part = ?", Label1.Text, ComboBox3.Text).Execute()
                         comando_sql("delete from cierre where  cuenta_mst = ? and num_part = ?", Label1.Text, ComboBox3.Text).Execute()
                     Catch er As Exception
+                        MsgBox(er.Message)
                         Err.Clear()
+                        item_part()
+                        Exit Sub
                     End Try
                     If idioma = "English" Then
                         ' The audit entry records the account, the partition, a fixed category and
