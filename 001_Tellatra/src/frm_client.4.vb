@@ -27,6 +27,7 @@ Partial Public Class frm_client
             'Rellenar los datos del Cliente  Partición
             CheckBox2.Checked = False
             CheckBox3.Checked = False
+            CheckBox4.Checked = False
 
             ' An empty partition number only shows a message; the filter reset further down still
             ' runs.
@@ -37,9 +38,8 @@ Partial Public Class frm_client
                     MsgBox("Elija el Número de Partición")
                 End If
             Else
-                ' Stays False unless the load reaches its last step, so any exception swallowed by
-                ' the inner Catch leads to the same offer to create a new partition as a missing
-                ' row.
+                ' Stays False unless the load reaches its last step; an exception during the load
+                ' is passed on to the outer Catch, which shows its message.
                 Dim particion_encontrada As Boolean = False
                 Try
                     ' Requery reloads the rows so changes saved since the last read are seen
@@ -75,7 +75,7 @@ Partial Public Class frm_client
 
                         ' The check state comes from converting the column text to Boolean; text
                         ' that cannot be converted throws, skips the rest of the load and ends in
-                        ' the create-partition prompt.
+                        ' an error message.
                         CheckBox1.Checked = rst91.Fields("test").Value.ToString
 
 
@@ -128,7 +128,7 @@ Partial Public Class frm_client
                         particion_encontrada = True
                     End If
                 Catch ex As Exception
-                    Err.Clear()
+                    Throw
                 End Try
 
                 If Not particion_encontrada Then
@@ -321,7 +321,7 @@ Partial Public Class frm_client
             ' would not be found.
             rst81.Requery()
             ' The selected combo text is matched against the nombre column.
-            rst81.Find("nombre = '" & ComboBox1.Text & "'")
+            rst81.Find("nombre = '" & ComboBox1.Text.Replace("'", "''") & "'")
             ' EOF after Find means no city matched; in that case the nine labels are left as they
             ' were.
             If Not rst81.EOF Then
@@ -440,7 +440,7 @@ Partial Public Class frm_client
         Dim strTypedText As String
         Try
 
-            If CInt((e.Handled = True)) = Keys.V Then
+            If e.KeyCode = Keys.F7 Then
 
 
                 objNewObject = CreateObject("Word.Application")
@@ -448,7 +448,7 @@ Partial Public Class frm_client
                 objNewObject.WordBasic.FileNew()
 
                 'Pasamos el texto del textbox al Word.
-                objNewObject.WordBasic.Insert(TextBox1.Text)
+                objNewObject.WordBasic.Insert(TextBox3.Text)
 
                 'Aquí es donde le pedimos que haga una revisión ortográfica.
                 objNewObject.WordBasic.ToolsSpelling()
@@ -463,14 +463,14 @@ Partial Public Class frm_client
 
 
                 strTypedText = objNewObject.WordBasic.GetDocumentVar("MyVar")
-                strText = strText.Substring(8, 9)
-                TextBox1.Text = strText.Chars(Microsoft.VisualBasic.Left(strTypedText, Len(strTypedText) - 1))
+                strText = Microsoft.VisualBasic.Left(strTypedText, Len(strTypedText) - 1)
+                TextBox3.Text = strText
 
                 objNewObject.Documents.Close(0)
                 objNewObject.Quit()
                 objNewObject = Nothing
 
-                TextBox1.Focus()
+                TextBox3.Focus()
             End If
         Catch ex As Exception
             'Mostramos el mensaje de Error
@@ -663,8 +663,8 @@ Partial Public Class frm_client
 
             End If
         Catch ex As Exception
-            ' Any exception here is cleared without a message, so a failed load simply leaves the
-            ' history dialog unopened.
+            ' Any exception here is shown as a message and the history dialog stays unopened.
+            MsgBox(ex.Message)
             Err.Clear()
         End Try
 
