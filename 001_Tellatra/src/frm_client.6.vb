@@ -137,23 +137,23 @@ Partial Public Class frm_client
 
         Try
 
-            If e.Handled = Keys.F7 Then
+            If e.KeyCode = Keys.F7 Then
                 WordFile = CreateObject("Word.Application")
                 WordFile.WordBasic.FileNew()
-                WordFile.WordBasic.Insert(TextBox1.Text)
+                WordFile.WordBasic.Insert(TextBox3.Text)
                 WordFile.WordBasic.ToolsSpelling()
                 WordFile.WordBasic.EditSelectAll()
                 WordFile.WordBasic.SetDocumentVar("MyVar", WordFile.WordBasic.Selection)
                 WordFile.Visible = False
                 TextVar = WordFile.WordBasic.GetDocumentVar("MyVar")
-                convert = convert.Substring(8, 9)
-                TextBox1.Text = convert.Chars(Microsoft.VisualBasic.Left(TextVar, Len(TextVar) - 1))
+                convert = Microsoft.VisualBasic.Left(TextVar, Len(TextVar) - 1)
+                TextBox3.Text = convert
                 WordFile.Documents.Close(0)
                 WordFile.Quit()
                 WordFile = Nothing
                 WordFile = Nothing
 
-                TextBox1.Focus()
+                TextBox3.Focus()
             End If
 
 
