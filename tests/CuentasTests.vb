@@ -240,9 +240,10 @@ Public Class CuentasTests
                                  End Sub)
             Assert.Equal({"No Existe la Partición Crear una Nueva", "Desea Eliminar la Partición"}, d.Mensajes)
         End Using
-        ' The interval is kept in the culture's long time form, as the picker shows it.
+        ' The partition keeps the interval in the culture's long time form, as the picker shows
+        ' it; autotest keeps it as HH:mm:ss, as its update does.
         Dim media = FormatDateTime(CDate("00:30:00"), DateFormat.LongTime)
-        Assert.Equal("BODEGA|01|True|" & media & "|" & media & "|CLIENTE 5003|BODEGA", guardada)
+        Assert.Equal("BODEGA|01|True|" & media & "|00:30:00|CLIENTE 5003|BODEGA", guardada)
         Assert.Equal("1", Auditoria("5003", "CREACION NUEVA PARTICION"))
         Assert.Equal("1", Auditoria("5003", "ELIMINA PARTICION"))
         For Each tabla In {"particiones", "autotest", "horario"}

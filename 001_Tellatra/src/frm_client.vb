@@ -92,7 +92,7 @@ Partial Public Class frm_client
 
             Else
                 If CheckBox1.Checked = True Then
-                    ejecutar_sql("insert into autotest (hor_ini,intervalo,nom_cuenta,particion,num_part,cuenta_mst,sincronico,fecha) VALUES (?,?,?,?,?,?,?,?)", Format(Now().ToUniversalTime.ToLocalTime, "HH:mm:ss"), FormatDateTime(CDate(DateTimePicker1.Text), DateFormat.LongTime), TextBox1.Text, TextBox4.Text, ComboBox3.Text, Label1.Text, CStr(CheckBox2.Checked), Format(Now().ToUniversalTime.ToLocalTime, "dd/MM/yyyy"))
+                    ejecutar_sql("insert into autotest (hor_ini,intervalo,nom_cuenta,particion,num_part,cuenta_mst,sincronico,fecha) VALUES (?,?,?,?,?,?,?,?)", Format(Now().ToUniversalTime.ToLocalTime, "HH:mm:ss"), Format(DateTimePicker1.Value, "HH:mm:ss"), TextBox1.Text, TextBox4.Text, ComboBox3.Text, Label1.Text, CStr(CheckBox2.Checked), Format(Now().ToUniversalTime.ToLocalTime, "dd/MM/yyyy"))
                 End If
 
             End If
