@@ -27,7 +27,7 @@ Public Class frm_coment
         Dim Busca As String
         Dim MyVar As String
         Try
-            If e.Handled = 118 Then
+            If e.KeyCode = Keys.F7 Then
                 oWordApplication = CreateObject("Word.Application")
                 With oWordApplication
                     ' Abre nuevo documento
@@ -45,9 +45,9 @@ Public Class frm_coment
                     ' Obtiene la variable de tipo Word
                     MyVar = .WordBasic.GetDocumentVar("MyVar")
                     ' .....permitirá acotar el número de caracteres de Busca
-                    Busca = Busca.Substring(8, 9)
+                    Busca = Strings.Left(MyVar, Len(MyVar) - 1)
                     ' Metemos en el txtLetra el texto ortografiado
-                    TextBox1.Text = Busca.Chars(Strings.Left(MyVar, Len(MyVar) - 1))
+                    TextBox1.Text = Busca
                     .Documents.Close(0)
                     .Quit()
                 End With
