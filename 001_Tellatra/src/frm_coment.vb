@@ -37,7 +37,7 @@ Public Class frm_coment
         Dim word As String
         Dim cadena As String
         Try
-            If e.Handled = 118 Then
+            If e.KeyCode = Keys.F7 Then
                 objword = CreateObject("Word.Application")
 
                 objword.WordBasic.FileNew()
@@ -56,9 +56,9 @@ Public Class frm_coment
                 word = objword.WordBasic.GetDocumentVar("MyVar")
 
 
-                cadena = cadena.Substring(8, 9)
+                cadena = Microsoft.VisualBasic.Strings.Left(word, Len(word) - 1)
 
-                TextBox1.Text = cadena(Microsoft.VisualBasic.Strings.Left(word, Len(word) - 1))
+                TextBox1.Text = cadena
 
                 objword.Documents.Close(0)        'elimina el documento corriente
 
