@@ -45,7 +45,9 @@ Public Class frm_comentarios
     End Sub
 
     Private Sub frm_comentarios_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        rs_coment.Close()
+        If rs_coment IsNot Nothing AndAlso rs_coment.State = ADODB.ObjectStateEnum.adStateOpen Then
+            rs_coment.Close()
+        End If
         rs_coment = Nothing
     End Sub
 
@@ -66,8 +68,13 @@ Public Class frm_comentarios
             cmd_coment.Parameters.Append(cmd_coment.CreateParameter("estacion", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(Frmmon.Label12.Text)), Frmmon.Label12.Text))
             rs_coment.Open(cmd_coment)
             actualiza_lv1()
+            Button1.Enabled = True
+            Button2.Enabled = True
         Catch ex As Exception
-            ' Any failure here is swallowed, which leaves the list empty.
+            ' Any failure here is reported, and adding and deleting are turned off.
+            MsgBox(ex.Message)
+            Button1.Enabled = False
+            Button2.Enabled = False
             Err.Clear()
         End Try
       
@@ -145,9 +152,9 @@ Public Class frm_comentarios
                 End If
 
                 If eliminar = vbYes Then
-                    ' The id is read from the focused row's hidden column, and CLng keeps the
+                    ' The id is read from the selected row's hidden column, and CLng keeps the
                     ' concatenated SQL numeric.
-                    dbs.Execute("delete from comentarios where id = " & CLng(Me.ListView1.FocusedItem.SubItems(1).Text))
+                    dbs.Execute("delete from comentarios where id = " & CLng(Me.ListView1.SelectedItems(0).SubItems(1).Text))
                     actualiza_lv1()
                 End If
             Else
