@@ -216,6 +216,7 @@ Public Class frm_correos
                     If rst_tipos_sms.EOF = True Then
                         crear_comando("insert into correos_tipo(cuenta,id_mail,tipo) values (?,?,?)", Label1.Text, ListView1.FocusedItem.Text, ListView2.Items.Item(e.Index).Text).Execute()
                     End If
+                    rst_tipos_sms.Close()
                 Else
                     If ListView2.Items.Item(e.Index).Checked = True Then
                         crear_comando("delete from correos_tipo where id_mail = ? and cuenta = ? and tipo = ?", ListView1.FocusedItem.Text, Label1.Text, ListView2.Items.Item(e.Index).Text).Execute()
