@@ -282,6 +282,7 @@ Public Class frm_correos
                                     crear_comando("insert into correos_tipo(cuenta,id_mail,tipo) values (?,?,?)", Me.Label1.Text, ListView1.FocusedItem.Text, ListView2.Items(e.Index).Text).Execute()
 
                                 End If
+                                rst_tipos_sms.Close()
 
                             Else
 
