@@ -293,7 +293,7 @@ Public Class frm_desh
                 SaveFileDialog1.Title = "Guardar Como"
             End If
 
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then SaveFileDialog1.FileName = ""
             If SaveFileDialog1.FileName <> "" Then
                 ' Requery so the exported file matches the table as it is now, with the same
                 ' station filter as the list.
@@ -307,6 +307,7 @@ Public Class frm_desh
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
             Err.Clear()
         End Try
     End Sub
