@@ -639,6 +639,8 @@ Public Class AvisosTests
         Sql("delete from disp_gps where id_disp = ?", "900710")
         Sql("delete from rutas where nombre = ?", "RUTA 9010")
         Sql("delete from rutas_asigned where nm_ruta = ?", "RUTA 9010")
+        ' The same phone id under another station is left alone.
+        Sql("insert into disp_gps (id_disp, phone, name, estacion) values (?, ?, ?, ?)", "900710", "0999000000", "OTRA", "8")
         Dim guardado As String = "", editado As String = "", asignado As String = "", borrado As String = ""
         Using d As New ConSi
             d.AlAbrir = Sub(f)
@@ -648,12 +650,12 @@ Public Class AvisosTests
                                 g.TextBox2.Text = "0999009010"
                                 g.TextBox3.Text = "MOVIL NORTE"
                                 g.Button1.PerformClick()
-                                guardado = Valor("select concat_ws('|', phone, name, estacion) from disp_gps where id_disp = ?", "900710")
+                                guardado = Valor("select concat_ws('|', phone, name, estacion) from disp_gps where id_disp = ? and estacion = ?", "900710", "9")
                                 Elegir(g.ListView1, "900710", 1)
                                 LlamarPrivado(g, "ListView1_DoubleClick", Nothing, EventArgs.Empty)
                                 g.TextBox3.Text = "MOVIL SUR"
                                 g.Button1.PerformClick()
-                                editado = Valor("select concat(count(*), name) from disp_gps where id_disp = ?", "900710")
+                                editado = Valor("select concat(count(*), name) from disp_gps where id_disp = ? and estacion = ?", "900710", "9")
                                 g.Button3.PerformClick()
                                 g.ComboBox1.SelectedItem = "RUTA 9010"
                                 Elegir(g.ListView1, "900710", 1)
@@ -661,7 +663,7 @@ Public Class AvisosTests
                                 asignado = Valor("select nm_ruta from disp_gps where id_disp = ?", "900710") & "|" & Elegir(g.ListView1, "900710", 1).SubItems(4).Text & "|" &
                                            Valor("select group_concat(concat(cuenta_mst, ' ', num_part, ' ', nom_cuenta)) from ruta_bastones where id_disp = ?", "900710")
                                 g.Button2.PerformClick()
-                                borrado = Valor("select count(*) from disp_gps where id_disp = ?", "900710")
+                                borrado = Valor("select count(*) from disp_gps where id_disp = ? and estacion = ?", "900710", "9")
                                 g.Close()
                             ElseIf TypeOf f Is Frm_rutas Then
                                 Dim r = CType(f, Frm_rutas)
@@ -683,6 +685,7 @@ Public Class AvisosTests
         Assert.Equal("1MOVIL SUR", editado)
         Assert.Equal("RUTA 9010|RUTA 9010|9010 001 CLIENTE 9010", asignado)
         Assert.Equal("0", borrado)
+        Assert.Equal("0999000000|OTRA", Valor("select concat_ws('|', phone, name) from disp_gps where id_disp = ?", "900710"))
         Assert.Equal("9", Valor("select estacion from rutas where nombre = ?", "RUTA 9010"))
     End Sub
 

@@ -81,6 +81,7 @@ Public Class Frm_dispositivos
             rs_cb.Close()
             rs_cb = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message)
             If rs_cb IsNot Nothing Then
                 If rs_cb.State > ObjectStateEnum.adStateClosed Then
                     rs_cb.Close()
@@ -235,13 +236,20 @@ Public Class Frm_dispositivos
                 End If
                 ' id_disp decides between update and insert. Editing the ID PHONE of a loaded row
                 ' therefore adds a new record instead of renaming it.
-                If Not rs_dis.EOF Then
-                    crea_cmd("update disp_gps set phone = ?, name = ? where id_disp = ?", TextBox2.Text, TextBox3.Text, TextBox1.Text).Execute()
-                Else
-                    ' A new phone is stored under the current station value.
-                    crea_cmd("insert into disp_gps (id_disp,phone,name,estacion) values (?,?,?,?)", TextBox1.Text, TextBox2.Text, TextBox3.Text, var_estacion).Execute()
-                End If
-                rs_dis.Close()
+                Try
+                    If Not rs_dis.EOF Then
+                        If var_estacion > 0 Then
+                            crea_cmd("update disp_gps set phone = ?, name = ? where id_disp = ? and estacion = ?", TextBox2.Text, TextBox3.Text, TextBox1.Text, var_estacion).Execute()
+                        Else
+                            crea_cmd("update disp_gps set phone = ?, name = ? where id_disp = ?", TextBox2.Text, TextBox3.Text, TextBox1.Text).Execute()
+                        End If
+                    Else
+                        ' A new phone is stored under the current station value.
+                        crea_cmd("insert into disp_gps (id_disp,phone,name,estacion) values (?,?,?,?)", TextBox1.Text, TextBox2.Text, TextBox3.Text, var_estacion).Execute()
+                    End If
+                Finally
+                    rs_dis.Close()
+                End Try
                 rs_dis = Nothing
                 TextBox1.Text = ""
                 TextBox2.Text = ""
@@ -319,6 +327,7 @@ Public Class Frm_dispositivos
             My.Forms.Frm_rutas.TopLevel = True
             My.Forms.Frm_rutas.ShowDialog()
         Catch ex As Exception
+            MsgBox(ex.Message)
             Err.Clear()
         End Try
     End Sub
@@ -347,6 +356,7 @@ Public Class Frm_dispositivos
                             crea_cmd("update disp_gps set nm_ruta = ? where id_disp = ?", ComboBox1.Text, ListView1.FocusedItem.SubItems(1).Text).Execute()
 
                         Catch ex As Exception
+                            MsgBox(ex.Message)
                             Err.Clear()
                             If rs_ruta IsNot Nothing Then
                                 If rs_ruta.State > ObjectStateEnum.adStateClosed Then
