@@ -111,6 +111,7 @@ Public Class frm_events
         Timer2.Stop()
         Timer1.Stop()
         Button10.BackColor = System.Drawing.Color.Cornsilk
+        Button19.BackColor = System.Drawing.Color.Cornsilk
     End Sub
     ''' <summary>
     ''' KeyPreview is on, so these function keys work whichever control has focus. The handlers are
@@ -797,7 +798,7 @@ Public Class frm_events
             Frmmon.ToolStripStatusLabel3.Text = Label3.Text
             Frmmon.ToolStripStatusLabel4.Text = Label5.Text
             Frmmon.ToolStripStatusLabel5.Text = Label6.Text
-            Frmmon.ToolStripStatusLabel6.Text = "9".ToString
+            Frmmon.ToolStripStatusLabel6.Text = Label21.Text
             Frmmon.ToolStripStatusLabel7.Text = Label18.Text
             Frmmon.ToolStripStatusLabel8.Text = Label23.Text
             Frmmon.ToolStripStatusLabel9.Text = Label25.Text
