@@ -24,8 +24,8 @@ Public Class frm_hist
 
     Private Sub frm_hist_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Both recordsets opened in Load are released only here.
-        rst_hst_particiones.Close()
-        rst_hst_clientes.Close()
+        If rst_hst_particiones.State <> ADODB.ObjectStateEnum.adStateClosed Then rst_hst_particiones.Close()
+        If rst_hst_clientes.State <> ADODB.ObjectStateEnum.adStateClosed Then rst_hst_clientes.Close()
     End Sub
 
     Private Sub frm_hist_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
@@ -684,6 +684,11 @@ Public Class frm_hist
                 End If
             End If
         Catch ex As Exception
+            If idioma = "English" Then
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error Message")
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Mensaje de Error")
+            End If
             Err.Clear()
         End Try
     End Sub
@@ -695,7 +700,7 @@ Public Class frm_hist
     ''' that handler left it.
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        If TextBox2.Text <> "" Then
+        If TextBox2.Text <> "" AndAlso rst_hst_clientes.EOF = False Then
             rst_hst_clientes.Find("nombre like '*" + TextBox2.Text + "*'", 1, 1)
             ' When no later match exists, the cursor reaches EOF and the combo keeps the last
             ' match.
