@@ -654,8 +654,9 @@ Partial Public Class frm_horarios
 
         Catch ex As Exception
 
-            ' Every error ends here silently. The caller gets no sign that the load stopped
-            ' partway, and the form may show a mix of new values and values left from before.
+            ' Every error ends here and the user is warned that the load stopped partway. The
+            ' form may show a mix of new values and values left from before.
+            MsgBox(ex.Message)
             Err.Clear()
 
         End Try
