@@ -96,8 +96,10 @@ Partial Public Class frm_horarios
                 End If
             End If
         Catch ex As Exception
+            If rstCopy IsNot Nothing AndAlso rstCopy.State <> ObjectStateEnum.adStateClosed Then rstCopy.Close()
             rstCopy = Nothing
             Err.Clear()
+            MsgBox(ex.Message, vbCritical, "Error")
         End Try
 
     End Sub
