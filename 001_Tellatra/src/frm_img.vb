@@ -80,7 +80,7 @@ Public Class frm_img
                 Else
                     MsgBox("No Existen Fotos Ingresadas del Cliente", MsgBoxStyle.Exclamation)
                 End If
-                dbs_i.Close()
+                If dbs_i.State > 0 Then dbs_i.Close()
                 rst.Close()
                 Me.Close()
                 Exit Sub
@@ -142,8 +142,8 @@ Public Class frm_img
                 If Not IsDBNull(rst_img.Fields("ubicacion8").Value) Then
                     imagen_prv("8", rst_img)
                 End If
-                Me.Cursor = Cursors.Default
             End If
+            Me.Cursor = Cursors.Default
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -317,11 +317,16 @@ Public Class frm_img
             PictureBox9.Visible = False
             mystream.Open()
             mystream.Write(rst_img.Fields("ubicacion3").Value)
-            mystream.SaveToFile(ruta_img(rst_img.Fields("nombre3").Value), SaveOptionsEnum.adSaveCreateOverWrite)
+            Dim ruta As String = ruta_img(rst_img.Fields("nombre3").Value)
+            mystream.SaveToFile(ruta, SaveOptionsEnum.adSaveCreateOverWrite)
             mystream.Close()
+            Kill(ruta)
 
             PictureBox1.Image = PictureBox4.Image
         Catch ex As Exception
+            If mystream.State > 0 Then
+                mystream.Close()
+            End If
             MsgBox(ex.Message)
             Err.Clear()
         End Try
@@ -477,7 +482,7 @@ Public Class frm_img
             End If
 
         Catch ex As Exception
-            MsgBox("", "", ex.Message)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -507,6 +512,7 @@ Public Class frm_img
                     End If
                 End If
             End If
+            rst.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
             Err.Clear()
