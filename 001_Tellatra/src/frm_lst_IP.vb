@@ -231,8 +231,13 @@ Public Class Frm_lst_IP
             End If
 
         Catch ex As Exception
-            ' Any failure only shows its message. Rows added before the error stay in the list.
+            ' Any failure shows its message and releases the recordset. Rows added before the error
+            ' stay in the list.
             MsgBox(ex.Message)
+            If rst_cam IsNot Nothing Then
+                If rst_cam.State > 0 Then rst_cam.Close()
+                rst_cam = Nothing
+            End If
             Err.Clear()
         End Try
     End Sub
