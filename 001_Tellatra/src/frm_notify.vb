@@ -186,6 +186,7 @@ Public Class frm_notify
                                 If rst_tipos_notify.EOF = True Then
                                     crear_comando("insert into notify_tipo(cuenta_mst,id_nivel,tipo) values (?,?,?)", Label1.Text, ListView1.FocusedItem.Text, ListView2.Items(e.Index).Text).Execute()
                                 End If
+                                rst_tipos_notify.Close()
 
                             ElseIf ListView2.Items(e.Index).Checked = True Then
 
