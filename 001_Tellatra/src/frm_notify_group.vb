@@ -163,6 +163,7 @@ Public Class frm_notify_group
                                 If rst_tipos_notify.EOF = True Then
                                     nuevo_comando("insert into notify_group_tipo(grupo,id_nivel,tipo) values (?,?,?)", Label1.Text, ListView1.FocusedItem.Text, ListView2.Items(e.Index).Text).Execute()
                                 End If
+                                rst_tipos_notify.Close()
                             ElseIf ListView2.Items(e.Index).Checked = True Then
                                 nuevo_comando("delete from notify_group_tipo where id_nivel = ? and grupo = ? and tipo = ?", ListView1.FocusedItem.Text, Label1.Text, ListView2.Items(e.Index).Text).Execute()
                             End If
