@@ -207,10 +207,11 @@ Public Class frm_notify_tag_gprs
                                 If rst_tipos_notify.EOF = True Then
                                     crear_comando("insert into notify_tag_gprs_tipo(tag,id_nivel,tipo) values (?,?,?)", Me.Label1.Text, Me.ListView1.FocusedItem.Text, Me.ListView2.Items(e.Index).Text).Execute()
                                 End If
+                                rst_tipos_notify.Close()
 
 
                             ElseIf Me.ListView2.Items(e.Index).Checked = True Then
-                                rst_tipos_notify.Open(crear_comando("delete from notify_tag_gprs_tipo where id_nivel = ? and tag = ? and tipo = ?", Me.ListView1.FocusedItem.Text, Me.Label1.Text, Me.ListView2.Items(e.Index).Text))
+                                crear_comando("delete from notify_tag_gprs_tipo where id_nivel = ? and tag = ? and tipo = ?", Me.ListView1.FocusedItem.Text, Me.Label1.Text, Me.ListView2.Items(e.Index).Text).Execute()
 
                             End If
 
