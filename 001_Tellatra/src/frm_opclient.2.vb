@@ -7,6 +7,9 @@ Partial Public Class frm_opclient
     ''' printable report. When it is checked, they go to a spreadsheet file.
     ''' </summary>
     Private Sub list_mensajes()
+        Dim rst_grupos As ADODB.Recordset = Nothing
+        Dim rst_msj As ADODB.Recordset = Nothing
+        Dim rst_docs As ADODB.Recordset = Nothing
 
         Try
             Dim fila As DataRow
@@ -24,8 +27,7 @@ Partial Public Class frm_opclient
                     'carga listado de documentos general
                     Case ComboBox2.Text = "" And ComboBox1.Text <> ""
 
-                        Dim rst_grupos As New ADODB.Recordset
-                        Dim rst_msj As ADODB.Recordset
+                        rst_grupos = New ADODB.Recordset
                         ' Returns one row per account in the named group. A group account with no
                         ' client record adds no rows.
                         rst_grupos.Open("select grupos1.cuenta_mst,grupos1.id_grupo,grupos.id, grupos.nombre " & _
@@ -72,7 +74,6 @@ Partial Public Class frm_opclient
 
                     Case ComboBox2.Text = "" And ComboBox1.Text = ""
                         ComboBox1.Text = ""
-                        Dim rst_msj As ADODB.Recordset
                         rst_clientes.Requery()
 
                         While Not rst_clientes.EOF
@@ -99,7 +100,6 @@ Partial Public Class frm_opclient
 
                     Case ComboBox1.Text = "" And ComboBox2.Text <> ""
                         ComboBox1.Text = ""
-                        Dim rst_msj As ADODB.Recordset
                         rst_clientes.Requery()
                         ' The account code is taken as the last four characters of the selected
                         ' text. For example, "Shop 1234" gives "1234". Text shorter than four
@@ -133,7 +133,7 @@ Partial Public Class frm_opclient
                 Frm_reportes.TopLevel = True
                 Frm_reportes.ShowDialog()
             ElseIf CheckBox5.Checked = True Then
-                Dim rst_docs As New ADODB.Recordset
+                rst_docs = New ADODB.Recordset
 
                 With rst_docs.Fields
                     ' Type 202 is adVarWChar and attribute 32 is adFldIsNullable. cuenta_mst holds
@@ -151,8 +151,7 @@ Partial Public Class frm_opclient
                 Select Case True
                     'carga listado de documentos general
                     Case ComboBox2.Text = "" And ComboBox1.Text <> ""
-                        Dim rst_grupos As New ADODB.Recordset
-                        Dim rst_msj As ADODB.Recordset
+                        rst_grupos = New ADODB.Recordset
                         rst_grupos.Open("select grupos1.cuenta_mst,grupos1.id_grupo,grupos.id, grupos.nombre " & _
                                         " from grupos1, grupos " & _
                                         " where grupos.nombre = '" & Replace(ComboBox1.Text, "'", "''") & "' and grupos.id = grupos1.id_grupo", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -188,7 +187,6 @@ Partial Public Class frm_opclient
 
                     Case ComboBox2.Text = "" And ComboBox1.Text = ""
                         ComboBox1.Text = ""
-                        Dim rst_msj As ADODB.Recordset
                         rst_clientes.Requery()
 
                         While Not rst_clientes.EOF
@@ -217,7 +215,6 @@ Partial Public Class frm_opclient
 
                     Case ComboBox1.Text = "" And ComboBox2.Text <> ""
                         ComboBox1.Text = ""
-                        Dim rst_msj As ADODB.Recordset
                         rst_clientes.Requery()
                         rst_clientes.Filter = "cuenta = '" & Replace(Microsoft.VisualBasic.Right(ComboBox2.Text, 4), "'", "''") & "'"
                         While Not rst_clientes.EOF
@@ -249,7 +246,7 @@ Partial Public Class frm_opclient
 
                 ' Moves back to the first row. EOF here means no message rows were collected, and
                 ' in that case no save dialog is shown.
-                rst_docs.Requery()
+                If Not (rst_docs.BOF AndAlso rst_docs.EOF) Then rst_docs.MoveFirst()
                 If Not rst_docs.EOF Then
                     If idioma = "English" Then
                         ' The filter string uses the "description|pattern" format that
@@ -261,7 +258,7 @@ Partial Public Class frm_opclient
                         SaveFileDialog1.Title = "Guardar Como"
                     End If
 
-                    SaveFileDialog1.ShowDialog()
+                    If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then SaveFileDialog1.FileName = ""
                     ' An empty file name is treated as no file chosen, and the user is warned
                     ' instead of a file being written.
                     If SaveFileDialog1.FileName <> "" Then
@@ -290,6 +287,17 @@ Partial Public Class frm_opclient
             ' Clears the VB Err object as well, so a later On Error check does not see this
             ' failure. The method then returns with no report or file.
             Err.Clear()
+            cerrar_rst(rst_msj)
+            cerrar_rst(rst_grupos)
+            cerrar_rst(rst_docs)
+            If rst_clientes IsNot Nothing AndAlso rst_clientes.State > ADODB.ObjectStateEnum.adStateClosed Then rst_clientes.Filter = ""
         End Try
+    End Sub
+
+    Private Sub cerrar_rst(ByVal rst As ADODB.Recordset)
+        If rst IsNot Nothing AndAlso rst.State > ADODB.ObjectStateEnum.adStateClosed Then
+            If rst.EditMode <> ADODB.EditModeEnum.adEditNone Then rst.CancelUpdate()
+            rst.Close()
+        End If
     End Sub
 End Class
