@@ -204,8 +204,8 @@ Partial Public Class frm_opclient
             rsporg = Nothing
 
         Catch ex As Exception
-            ' The error is cleared and not raised again, so the caller cannot tell a failed query
-            ' from an account with no schedule.
+            ' The error is raised again after the recordset is released, so the caller can tell a
+            ' failed query from an account with no schedule.
             Err.Clear()
             If Not rsporg Is Nothing Then
                 ' State 0 is the closed state. Any other value means the recordset was opened and
@@ -215,6 +215,7 @@ Partial Public Class frm_opclient
                 End If
                 rsporg = Nothing
             End If
+            Throw
 
         End Try
 
@@ -300,6 +301,7 @@ Partial Public Class frm_opclient
                 End If
                 rsporg = Nothing
             End If
+            Throw
 
         End Try
 
@@ -347,8 +349,8 @@ Partial Public Class frm_opclient
             rsporg = Nothing
 
         Catch ex As Exception
-            ' Any query or open error ends the zone export quietly. Rows added before the error
-            ' stay in rst_zone_rep.
+            ' Any query or open error is raised again after the recordset is released. Rows added
+            ' before the error stay in rst_zone_rep.
             Err.Clear()
             If Not rsporg Is Nothing Then
                 If rsporg.State > 0 Then
@@ -356,6 +358,7 @@ Partial Public Class frm_opclient
                 End If
                 rsporg = Nothing
             End If
+            Throw
 
         End Try
 
