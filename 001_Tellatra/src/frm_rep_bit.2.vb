@@ -47,10 +47,10 @@ Public Class frm_rep_bit
 
     Private Sub db_reports(ByVal db_file As String)
         'db_file var que hace referencia al nombre de la definición de la base de datos 
+        Dim rst As ADODB.Recordset = Nothing
+        Dim cnn As ADODB.Connection = Nothing
+        Dim rst2 As ADODB.Recordset = Nothing
         Try
-            Dim rst As ADODB.Recordset
-            Dim cnn As ADODB.Connection
-            Dim rst2 As ADODB.Recordset
 
             Dim fecha, hora, hora2, fecha1 As String
             Dim fecha_reg As String
@@ -71,8 +71,8 @@ Public Class frm_rep_bit
             While Not rst2.EOF
 
                 'fecha & hora donde se definen los rangos de fechas y horas a buscar 
-                fecha1 = Format(DateTimePicker1.Value, "dd/MM/yyyy")
-                fecha = Format(DateTimePicker2.Value, "dd/MM/yyyy")
+                fecha1 = Format(DateTimePicker1.Value, "yyyy/MM/dd")
+                fecha = Format(DateTimePicker2.Value, "yyyy/MM/dd")
                 hora2 = Format(DateTimePicker3.Value, "HH:mm:ss")
                 hora = Format(DateTimePicker4.Value, "HH:mm:ss")
 
@@ -92,7 +92,7 @@ Public Class frm_rep_bit
                         hora_reg = ""
                         fec = rst.Fields("fecha").Value
 
-                        fecha_reg = Format(fec, "dd/MM/yyyy")
+                        fecha_reg = Format(fec, "yyyy/MM/dd")
                         hora_reg = Format(rst.Fields("hora").Value, "HH:mm:ss")
 
                         ' A record on the start date must be strictly after the start time, and
@@ -134,6 +134,9 @@ Public Class frm_rep_bit
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            If rst IsNot Nothing AndAlso rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
+            If rst2 IsNot Nothing AndAlso rst2.State = ADODB.ObjectStateEnum.adStateOpen Then rst2.Close()
+            If cnn IsNot Nothing AndAlso cnn.State = ADODB.ObjectStateEnum.adStateOpen Then cnn.Close()
             ' Errors are reported and swallowed here, so a failing month does not stop the loop
             ' over the remaining months in Button1_Click.
             Err.Clear()
@@ -151,9 +154,9 @@ Public Class frm_rep_bit
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             Dim i As Integer
-            ' When the start date text sorts after the end date text, a warning is shown and
+            ' When the start date is after the end date, a warning is shown and
             ' nothing is queried.
-            If DateTimePicker1.Text > DateTimePicker2.Text Then
+            If DateTimePicker1.Value.Date > DateTimePicker2.Value.Date Then
                 If idioma = "English" Then
                     MsgBox("Correct the Date Range")
                 Else
@@ -183,16 +186,16 @@ Public Class frm_rep_bit
                 ' db_reports works on the appended fields alone.
                 rst1_ado.Open(, , 2, 3)
 
-                ' The month is read from characters 4-5 of the short-date text, so this relies on
-                ' a dd/MM/yyyy display layout.
-                i = Mid(DateTimePicker1.Text, 4, 2)
-                db_ch1 = Mid(DateTimePicker2.Text, 4, 2)
+                ' The months are counted as year * 12 + month - 1, so a range may cross a
+                ' year boundary.
+                i = DateTimePicker1.Value.Year * 12 + DateTimePicker1.Value.Month - 1
+                db_ch1 = DateTimePicker2.Value.Year * 12 + DateTimePicker2.Value.Month - 1
                 ' No database is read when the start month is greater than the end month.
                 If i < db_ch1 Or db_ch1 = i Then
                     For i = i To db_ch1
-                        ' The year always comes from the start date. The month is not zero-padded,
+                        ' The year and month come from the month count. The month is not zero-padded,
                         ' so month 3 gives "bit_3" followed by the four-digit year.
-                        db_file = i & Mid(DateTimePicker1.Text, 7, 4)
+                        db_file = ((i Mod 12) + 1) & (i \ 12)
                         db_file = "bit_" + db_file
                         ' Months without a matching schema are skipped instead of failing in
                         ' db_reports. Quotes in the name are doubled before it goes into the SQL.
@@ -216,9 +219,8 @@ Public Class frm_rep_bit
                         SaveFileDialog1.Filter = "Archivo de Exel xls|*.xls"
                         SaveFileDialog1.Title = "Guardar Como"
                     End If
-                    SaveFileDialog1.ShowDialog()
-                    ' An empty file name means no file was chosen, so nothing is exported.
-                    If SaveFileDialog1.FileName <> "" Then
+                    ' A cancelled dialog or an empty file name means no file was chosen, so nothing is exported.
+                    If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
                         reporte_excel(rst1_ado, SaveFileDialog1.FileName)
                     Else
                         If idioma = "English" Then
