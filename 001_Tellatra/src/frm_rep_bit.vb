@@ -83,13 +83,12 @@ Public Class frm_rep_bit
     ''' pass the date and time window to rst1_ado.
     ''' </summary>
     Private Sub db_reports(ByVal db_file As String)
+        Dim rst1_dbf As New ADODB.Recordset
+
+        Dim db1_dbf As New ADODB.Connection
+
+        Dim rst2_dbf As New ADODB.Recordset
         Try
-
-            Dim rst1_dbf As New ADODB.Recordset
-
-            Dim db1_dbf As New ADODB.Connection
-
-            Dim rst2_dbf As New ADODB.Recordset
 
             carga_db(db1_dbf, db_file)
 
@@ -101,8 +100,8 @@ Public Class frm_rep_bit
 
             While rst2_dbf.EOF = False
 
-                Dim fecha_ini_env As String = Format(Me.DateTimePicker1.Value, "dd/MM/yyyy")
-                Dim fecha_final_env As String = Format(Me.DateTimePicker2.Value, "dd/MM/yyyy")
+                Dim fecha_ini_env As String = Format(Me.DateTimePicker1.Value, "yyyy/MM/dd")
+                Dim fecha_final_env As String = Format(Me.DateTimePicker2.Value, "yyyy/MM/dd")
 
                 Dim fecha_i_env As String
                 Dim hora_rec As String
@@ -125,7 +124,7 @@ Public Class frm_rep_bit
                         hora_rec = ""
 
 
-                        fecha_i_env = Format(CDate(rst1_dbf.Fields("fecha").Value), "dd/MM/yyyy")
+                        fecha_i_env = Format(CDate(rst1_dbf.Fields("fecha").Value), "yyyy/MM/dd")
                         hora_rec = Format(rst1_dbf.Fields("hora").Value, "HH:mm:ss")
 
                         If fecha_i_env >= fecha_ini_env AndAlso fecha_i_env <= fecha_final_env AndAlso (hora_rec > hora_ini_rec And fecha_i_env = fecha_ini_env Or fecha_i_env > fecha_ini_env) AndAlso (hora_rec < hora_final_rec And fecha_i_env = fecha_final_env Or fecha_i_env < fecha_final_env) Then
@@ -171,6 +170,10 @@ Public Class frm_rep_bit
         Catch ex As Exception
             MsgBox(ex.Message)
             Err.Clear()
+        Finally
+            If rst1_dbf.State > 0 Then rst1_dbf.Close()
+            If rst2_dbf IsNot Nothing AndAlso rst2_dbf.State > 0 Then rst2_dbf.Close()
+            If db1_dbf IsNot Nothing AndAlso db1_dbf.State > 0 Then db1_dbf.Close()
         End Try
     End Sub
 
@@ -306,6 +309,7 @@ Public Class frm_rep_bit
 
                             ' Seleccionamos la extención .xls 
                             'para el archivo de excel
+                            Me.SaveFileDialog1.FileName = ""
                             Me.SaveFileDialog1.ShowDialog()
                             ' Abre el explorador del equipo, 
                             'y al final de la accion guarda el documento .xls
@@ -353,6 +357,9 @@ Public Class frm_rep_bit
             MsgBox(ex.Message)
             Err.Clear()
             Cursor = Cursors.Default
+        Finally
+            If rst1_mdb IsNot Nothing AndAlso rst1_mdb.State > 0 Then rst1_mdb.Close()
+            If cnn1_mdb IsNot Nothing AndAlso cnn1_mdb.State > 0 Then cnn1_mdb.Close()
         End Try
     End Sub
 
