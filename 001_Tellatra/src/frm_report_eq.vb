@@ -140,7 +140,7 @@ Public Class frm_report_eq
                     & "order by id_sistema,nombre asc", dbs_reg_equipos, 2, 1)
 
                     ' An empty result shows nothing and gives no message, and the recordset is
-                    ' closed only on this non-empty path.
+                    ' closed on either path.
                     If Not rst.EOF Then
                         If CheckBox1.Checked Then
 
@@ -177,6 +177,7 @@ Public Class frm_report_eq
                             rst = Nothing
                         End If
                     End If
+                    If Not rst Is Nothing AndAlso rst.State > 0 Then rst.Close()
 
                 Else
                     ' No system chosen: every device of the selected account is fetched.
@@ -216,6 +217,7 @@ Public Class frm_report_eq
                             rst = Nothing
                         End If
                     End If
+                    If Not rst Is Nothing AndAlso rst.State > 0 Then rst.Close()
                 End If
             Else
                 ' No account chosen: devices of every account are fetched, limited to the
@@ -261,6 +263,7 @@ Public Class frm_report_eq
                         rst = Nothing
                     End If
                 End If
+                If Not rst Is Nothing AndAlso rst.State > 0 Then rst.Close()
             End If
         Catch ex As Exception
             Err.Clear()
@@ -322,9 +325,10 @@ Public Class frm_report_eq
             End If
 
         Catch ex As Exception
-            ' Errors here are cleared with no message, unlike the other handlers in this form, so
-            ' a failed report simply shows nothing.
+            ' Errors here are cleared and their message shown, like the other handlers in this
+            ' form.
             Err.Clear()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
