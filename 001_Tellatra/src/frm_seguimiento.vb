@@ -119,7 +119,7 @@ Public Class frm_seguimiento
             ListView1.Items.Clear()
             rst_seguimiento.Requery()
             ' The filter limits the pass to this account and is removed again after the loop.
-            rst_seguimiento.Filter = "cuenta_mst = '" & cuenta_mst & "'"
+            rst_seguimiento.Filter = "cuenta_mst = '" & Replace(cuenta_mst, "'", "''") & "'"
             Do While rst_seguimiento.EOF = False
                 With ListView1.Items.Add(rst_seguimiento.Fields("id").Value.ToString)
                     .SubItems.Add(1).Text = rst_seguimiento.Fields("fecha").Value.ToString
@@ -166,7 +166,7 @@ Public Class frm_seguimiento
         Dim a, DocumentVar As String
 
         Try
-            If 118 = e.Handled Then
+            If 118 = e.KeyValue Then
                 nc = CreateObject("Word.Application")
                 nc.WordBasic.FileNew()
                 nc.WordBasic.Insert(TextBox1.Text)
@@ -175,8 +175,8 @@ Public Class frm_seguimiento
                 nc.WordBasic.SetDocumentVar("MyVar", nc.WordBasic.Selection)
                 nc.Visible = False
                 DocumentVar = nc.WordBasic.GetDocumentVar("MyVar")
-                a = a.Substring(8, 9)
-                TextBox1.Text = a.Chars(Strings.Left(DocumentVar, Len(DocumentVar) - 1))
+                a = Strings.Left(DocumentVar, Len(DocumentVar) - 1)
+                TextBox1.Text = a
                 nc.Documents.Close(0)
                 nc.Quit()
                 nc = Nothing
@@ -301,6 +301,7 @@ Public Class frm_seguimiento
 
                 SaveFileDialog1.Filter = "Archivo de Exel xls|*.xls"
                 SaveFileDialog1.Title = "Guardar Como"
+                SaveFileDialog1.FileName = ""
                 SaveFileDialog1.ShowDialog()
 
                 ' Cancelling is detected by an empty FileName, not by the dialog result.
