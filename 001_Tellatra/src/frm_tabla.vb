@@ -168,12 +168,14 @@ Public Class frm_tabla
         Catch ex As Exception
             ' EditMode above zero means a change is pending on the current record. It is cancelled
             ' before closing, so the recordset does not stay in edit mode.
-            If (rst_tabla.BOF = False And rst_tabla.EOF = False) Then
-                If rst_tabla.EditMode > 0 Then
-                    rst_tabla.CancelUpdate()
-                    rst_tabla.Filter = ""
-                    rst_tabla.Close()
+            If rst_tabla.State > 0 Then
+                If (rst_tabla.BOF = False And rst_tabla.EOF = False) Then
+                    If rst_tabla.EditMode > 0 Then
+                        rst_tabla.CancelUpdate()
+                    End If
                 End If
+                rst_tabla.Filter = ""
+                rst_tabla.Close()
             End If
             MsgBox(ex.Message)
             Err.Clear()
@@ -352,6 +354,7 @@ Public Class frm_tabla
                             MsgBox("Debe Ingresar un Nombre para la Tabla", vbInformation)
                         End If
                         ComboBox1.Focus()
+                        rst_tablas.Close()
                         Exit Sub
                     Else
                         Me.Label7.Text = nombre
@@ -431,6 +434,7 @@ Public Class frm_tabla
                     rst_tabla = New ADODB.Recordset
                     rst_tabla.Open("select * from tabla where tabla = '" & sql_txt(ComboBox1.Text) & "' and codigo = '" & sql_txt(ComboBox2.Text) & "'", dbs, adOpenDynamic, adLockOptimistic)
                     If rst_tabla.EOF = False Then
+                        TextBox2.Text = ""
                         If IsDBNull(rst_tabla.Fields("descripcion").Value) = False Then
                             'La Tabla Existe
                             If rst_tabla.Fields("descripcion").Value.ToString <> "" Then
@@ -610,9 +614,18 @@ Public Class frm_tabla
 
                         ' The name is stored in tablas and is also copied into the nombre column
                         ' of every code row of that table.
-                        rst24.Fields("nombre").Value = nombre
-                        rst24.Update()
-                        dbs.Execute("update tabla set nombre = '" & sql_txt(nombre) & "' where tabla = '" & sql_txt(ComboBox1.Text) & "'")
+                        If nombre <> "" Then
+                            rst24.Fields("nombre").Value = nombre
+                            rst24.Update()
+                            dbs.Execute("update tabla set nombre = '" & sql_txt(nombre) & "' where tabla = '" & sql_txt(ComboBox1.Text) & "'")
+                            Me.Label7.Text = nombre
+                        Else
+                            If Module1.idioma = "English" Then
+                                Me.Label7.Text = "No Name"
+                            Else
+                                Me.Label7.Text = "Sin Nombre"
+                            End If
+                        End If
                     Else
                         If Module1.idioma = "English" Then
                             Me.Label7.Text = "No Name"
