@@ -231,7 +231,11 @@ Public Class frm_whats
                 End If
             End If
         Catch ex As Exception
-            ' Errors here are discarded without a message.
+            ' Errors here are shown, and the previous number's data is cleared.
+            MsgBox(ex.Message)
+            Me.RadioButton1.Checked = False
+            Me.RadioButton2.Checked = False
+            Me.ListView2.Items.Clear()
             Err.Clear()
         End Try
     End Sub
@@ -264,6 +268,7 @@ Public Class frm_whats
             rst_tipos_whats.Close()
             val_check = 0
         Catch ex As Exception
+            val_check = 0
             MsgBox(ex.Message)
             Err.Clear()
         End Try
