@@ -268,6 +268,9 @@ Public Class frm_whats
                 End If
             End If
         Catch ex As Exception
+            ListView2.Items.Clear()
+            RadioButton1.Checked = False
+            RadioButton2.Checked = False
             Err.Clear()
         End Try
     End Sub
@@ -303,6 +306,9 @@ Public Class frm_whats
             rst_tipos_whats.Close()
             val_check = 0
         Catch ex As Exception
+            val_check = 0
+            If rst_tipos.State <> ObjectStateEnum.adStateClosed Then rst_tipos.Close()
+            If rst_tipos_whats.State <> ObjectStateEnum.adStateClosed Then rst_tipos_whats.Close()
             MsgBox(ex.Message)
             Err.Clear()
         End Try
