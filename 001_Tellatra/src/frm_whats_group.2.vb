@@ -256,6 +256,8 @@ Public Class frm_whats_group
                 End If
             End If
         Catch ex As Exception
+            ' Without a loaded number the type list is emptied, so no tick is kept for another one.
+            ListView2.Items.Clear()
             Err.Clear()
         End Try
     End Sub
