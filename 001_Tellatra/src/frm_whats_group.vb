@@ -252,8 +252,8 @@ Public Class frm_whats_group
 
     ''' <summary>
     ''' Sets the service radio buttons from the stored strings, then rebuilds ListView2 for the
-    ''' focused number. Null or empty flags leave a button as it was. Unlike the other handlers,
-    ''' this one clears exceptions without showing a message.
+    ''' focused number. Null or empty flags leave a button as it was. On an error the radio buttons
+    ''' and ListView2 are cleared, and a message is shown only while a number is selected.
     ''' </summary>
     Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
         Try
@@ -283,6 +283,10 @@ Public Class frm_whats_group
                 End If
             End If
         Catch ex As Exception
+            RadioButton1.Checked = False
+            RadioButton2.Checked = False
+            ListView2.Items.Clear()
+            If ListView1.SelectedItems.Count > 0 Then MsgBox(ex.Message)
             Err.Clear()
         End Try
     End Sub
