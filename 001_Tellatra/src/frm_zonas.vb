@@ -371,6 +371,7 @@ Public Class frm_zonas
     ''' </summary>
     Private Sub CopiarUsuariosToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CopiarUsuariosToolStripMenuItem.Click
         Dim rst04 As New ADODB.Recordset
+        Dim rst05 As New ADODB.Recordset
         Dim respuesta As String
 
         Try
@@ -424,7 +425,6 @@ Public Class frm_zonas
                             MsgBox("El Número de Partición debe tener 3 Digitos", MsgBoxStyle.Critical, "Error")
                         End If
                     Else
-                        Dim rst05 As New ADODB.Recordset
                         ' Reads the source rows read-only. Each row is inserted under the current
                         ' account and partition, with particion and nom_cuenta taken from
                         ' frm_client.
@@ -475,7 +475,14 @@ Public Class frm_zonas
             rst04.Close()
             rst04 = Nothing
         Catch ex As Exception
+            If rst05 IsNot Nothing AndAlso rst05.State > 0 Then
+                rst05.Close()
+            End If
+            If rst04 IsNot Nothing AndAlso rst04.State > 0 Then
+                rst04.Close()
+            End If
             rst04 = Nothing
+            MsgBox(ex.Message)
             Err.Clear()
         End Try
     End Sub
