@@ -171,6 +171,10 @@ Partial Public Class Frmmon
                 rso.MoveNext()
             Loop
         Catch ex As Exception
+        Finally
+            If rso.State > 0 Then
+                rso.Close()
+            End If
         End Try
     End Sub
 End Class
