@@ -46,6 +46,7 @@ Public Class frmpass
                         MsgBox("El usuario no existe")
                     End If
                     rst_pass.Filter = ""
+                    rst_pass.Close()
                     Exit Sub
                 End If
 
@@ -96,7 +97,6 @@ Public Class frmpass
                         Frmmon.Label4.Text = rst_pass.Fields("indice").Value.ToString()
                         If IsDBNull(rst_pass.Fields("estacion").Value) = False Then
                             est_num_opr = rst_pass.Fields("estacion").Value
-                            est_num_opr = 0
                         End If
                         Frmmon.Show()
                         Frmmon.in_opr()
@@ -333,7 +333,7 @@ Public Class frmpass
         If Char.IsNumber(e.KeyChar) Then
             e.Handled = False
         ElseIf Char.IsControl(e.KeyChar) Then
-            e.Handled = True
+            e.Handled = False
         Else
             e.Handled = True
         End If
