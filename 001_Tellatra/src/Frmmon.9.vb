@@ -391,17 +391,3 @@ Partial Public Class Frmmon
 
     End Sub
 End Class
-
-Public Class axvlc_control
-    Inherits AxAXVLC.AxVLCPlugin2
-    ''' <summary>
-    ''' This keeps the plugin control passed in, alongside the instance this class itself is.
-    ''' </summary>
-    Private _axvlc As AxAXVLC.AxVLCPlugin2 = Nothing
-
-    Sub New(ByVal axvlc As AxAXVLC.AxVLCPlugin2)
-        MyBase.New()
-        _axvlc = axvlc
-    End Sub
-
-End Class

@@ -1,14 +1,6 @@
 Imports System.Windows.Forms
 Imports AxAXVLC
 Namespace Delegates_pop_up_cam.close_frm_pop_up
-Public Class axvlc_control
-    Inherits AxAXVLC.AxVLCPlugin2
-    Dim _axvlc As AxVLCPlugin2 = Nothing
-    Public Sub New(ByVal axvlc As AxVLCPlugin2)
-        MyBase.New()
-        _axvlc = axvlc
-    End Sub
-End Class
 
 Module container_pop_up
     Private Delegate Sub delappentext(ByVal frm As Form)
@@ -32,7 +24,7 @@ Module container_pop_up
                     ' Finds the player by the name it is given when the pop-up is built.
                     If con.Name = "AxVLCPlugin21" Then
                         Try
-                            ' The pop-up's own player is stopped (not a new wrapper around it).
+                            ' The pop-up's own player is stopped.
                             Dim vlc As AxVLCPlugin2 = con
                             ' Stop has its own catch, so a failed stop still reaches Dispose.
                             Try

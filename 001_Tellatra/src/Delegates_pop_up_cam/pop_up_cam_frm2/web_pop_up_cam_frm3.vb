@@ -2,14 +2,6 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports AxAXVLC
 Namespace Delegates_pop_up_cam.pop_up_cam_frm2
-Public Class axvlc_control
-    Inherits AxAXVLC.AxVLCPlugin2
-    Dim _axvlc As AxVLCPlugin2 = Nothing
-    Public Sub New(ByVal axvlc As AxVLCPlugin2)
-        MyBase.New()
-        _axvlc = axvlc
-    End Sub
-End Class
 Public Class CustomBorderlessForm
     Inherits System.Windows.Forms.Form
     Dim _form As Form = Nothing
