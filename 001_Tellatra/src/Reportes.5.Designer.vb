@@ -279,11 +279,11 @@ Partial Public Class Reportes
                     ByVal viernes_ci2 As String,  _
                     ByVal sabado_ci2 As String,  _
                     ByVal domingo_ci2 As String) As rpt_horarioRow
-            Dim rpt_horarioRowWithValues0 As rpt_horarioRow = CType(Me.NewRow,rpt_horarioRow)
+            Dim rowrpt_horarioRow As rpt_horarioRow = CType(Me.NewRow,rpt_horarioRow)
             Dim columnValuesArray() As Object = New Object() {cuenta_mst, num_part, lunes_ap1, martes_ap1, miercoles_ap1, jueves_ap1, viernes_ap1, sabado_ap1, domingo_ap1, activo2, activo1, lunes_ap2, martes_ap2, miercoles_ap2, jueves_ap2, viernes_ap2, sabado_ap2, domingo_ap2, lunes_ci1, martes_ci1, miercoles_ci1, jueves_ci1, viernes_ci1, sabado_ci1, domingo_ci1, lunes_ci2, martes_ci2, miercoles_ci2, jueves_ci2, viernes_ci2, sabado_ci2, domingo_ci2}
-            rpt_horarioRowWithValues0.ItemArray = columnValuesArray
-            Me.Rows.Add(rpt_horarioRowWithValues0)
-            Return rpt_horarioRowWithValues0
+            rowrpt_horarioRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowrpt_horarioRow)
+            Return rowrpt_horarioRow
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _

@@ -281,11 +281,11 @@ Partial Public Class dbs_reportsDataSet
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
         Public Overloads Function Addrpt_clienteRow(ByVal cuenta_mst As String, ByVal nom_cuenta As String, ByVal direccion As String, ByVal ciudad As String, ByVal nota As String, ByVal ini_monitoreo As String, ByVal num_id As String) As rpt_clienteRow
-            Dim rpt_clienteRowRperatedRow As rpt_clienteRow = CType(Me.NewRow,rpt_clienteRow)
+            Dim rowrpt_clienteRow As rpt_clienteRow = CType(Me.NewRow,rpt_clienteRow)
             Dim columnValuesArray() As Object = New Object() {Nothing, cuenta_mst, nom_cuenta, direccion, ciudad, nota, ini_monitoreo, num_id}
-            rpt_clienteRowRperatedRow.ItemArray = columnValuesArray
-            Me.Rows.Add(rpt_clienteRowRperatedRow)
-            Return rpt_clienteRowRperatedRow
+            rowrpt_clienteRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowrpt_clienteRow)
+            Return rowrpt_clienteRow
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

@@ -189,11 +189,11 @@ Partial Public Class dbs_reportsDataSet
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overloads Function Addrpt_list_correoRow(ByVal cuenta_mst As String, ByVal nom_cuenta As String, ByVal correo As String, ByVal referencia As String) As rpt_list_correoRow
-            Dim rpt_list_correoRowByRowBuilder As rpt_list_correoRow = CType(Me.NewRow,rpt_list_correoRow)
+            Dim rowrpt_list_correoRow As rpt_list_correoRow = CType(Me.NewRow,rpt_list_correoRow)
             Dim columnValuesArray() As Object = New Object() {Nothing, cuenta_mst, nom_cuenta, correo, referencia}
-            rpt_list_correoRowByRowBuilder.ItemArray = columnValuesArray
-            Me.Rows.Add(rpt_list_correoRowByRowBuilder)
-            Return rpt_list_correoRowByRowBuilder
+            rowrpt_list_correoRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowrpt_list_correoRow)
+            Return rowrpt_list_correoRow
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -480,11 +480,11 @@ Partial Public Class dbs_reportsDataSet
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overloads Function Addrpt_list_mensajesRow(ByVal cuenta_mst As String, ByVal nom_cuenta As String, ByVal num_sms As String, ByVal referencia As String) As rpt_list_mensajesRow
-            Dim rpt_list_mensajesRowByRowBuilder As rpt_list_mensajesRow = CType(Me.NewRow,rpt_list_mensajesRow)
+            Dim rowrpt_list_mensajesRow As rpt_list_mensajesRow = CType(Me.NewRow,rpt_list_mensajesRow)
             Dim columnValuesArray() As Object = New Object() {Nothing, cuenta_mst, nom_cuenta, num_sms, referencia}
-            rpt_list_mensajesRowByRowBuilder.ItemArray = columnValuesArray
-            Me.Rows.Add(rpt_list_mensajesRowByRowBuilder)
-            Return rpt_list_mensajesRowByRowBuilder
+            rowrpt_list_mensajesRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowrpt_list_mensajesRow)
+            Return rowrpt_list_mensajesRow
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
