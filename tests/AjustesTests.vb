@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 7: miscellaneous settings, an account's groups, panel data, photos, reminders, disabling
+''' Miscellaneous settings, an account's groups, panel data, photos, reminders, disabling
 ''' accounts, the external application of a number and polling, each opened as the program opens
 ''' it. Accounts 7001 to 7099, station 77.
 ''' </summary>
@@ -274,7 +274,7 @@ Public Class AjustesTests
 
     <Fact>
     Public Sub FotosGuardaLaImagenYFrmImgLaMuestra()
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "issue7_" & Guid.NewGuid().ToString("N"))
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "ajustes_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(carpeta)
         Dim archivo = IO.Path.Combine(carpeta, "foto7030.png")
         Using b As New Drawing.Bitmap(1, 1)

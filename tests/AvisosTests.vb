@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 9: the recipients that an outside sender reads (mail, SMS, WhatsApp/Telegram, Android
+''' The recipients that an outside sender reads (mail, SMS, WhatsApp/Telegram, Android
 ''' levels) of an account, a group and a GPRS stick; IP cameras, their list, viewers and pop-ups;
 ''' stored snapshots from the image server; the map link; GPS devices and routes; the tracker
 ''' watchdog. Accounts 9001-9099, station 9, event types "T9 ...".

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Drawing
 
 ''' <summary>
-''' Issue 4: server settings, login, the monitoring console, its live event list and attending an
+''' Server settings, login, the monitoring console, its live event list and attending an
 ''' event, driven through the program's own handlers. Operators 41-44, accounts 4001-4009,
 ''' station 44. The registration check in frmpass_Load stays in force: the tests begin behind it.
 ''' </summary>
@@ -133,7 +133,7 @@ Public Class ConsolaTests
 
     <Fact>
     Public Sub PrimerArranqueCreaServComYFrmServerGuardaLaFila()
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "issue4_" & Guid.NewGuid().ToString("N"))
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "consola_" & Guid.NewGuid().ToString("N"))
         Dim antes = Environ("appdata")
         IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "tellatra"))
         Try
@@ -169,7 +169,7 @@ Public Class ConsolaTests
 
     <Fact>
     Public Sub FilaDelServidorVaciaOErradaDaLosMensajesDeFrmpass()
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "issue4_" & Guid.NewGuid().ToString("N"))
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "consola_" & Guid.NewGuid().ToString("N"))
         Dim antes = Environ("appdata")
         Dim dbsAntes = dbs
         IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "tellatra"))

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Account administration (issue 5): the account manager, the client record, partitions, zones,
+''' Account administration: the account manager, the client record, partitions, zones,
 ''' schedules, apply-to-many, users, emergency numbers, event code tables and the state forms, each
 ''' from the menu or button that opens it. Accounts 5001 to 5099, event tables 51 and 52 and station 55
 ''' belong to these tests.
@@ -543,7 +543,7 @@ Public Class CuentasTests
     <Fact>
     Public Sub ElEstadoDeCuentasListaParticionesAbiertasYCerradasYLasExporta()
         CuentasDeEstacion()
-        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "issue5_estado.xls")
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "cuentas_estado.xls")
         IO.File.Delete(archivo)
         Dim vistas As New List(Of String)
         Dim ec As Frm_ctr_aper_cie = Nothing
@@ -574,7 +574,7 @@ Public Class CuentasTests
     <Fact>
     Public Sub LosUltimosHistoricosSeparanLasParticionesQueReportaronHoyYLosExporta()
         CuentasDeEstacion()
-        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "issue5_historicos.xls")
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "cuentas_historicos.xls")
         IO.File.Delete(archivo)
         Dim hoy As String = "", otras As String = ""
         Dim eh As Frm_est_hst = Nothing

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 6: handling an event — the event window's tools (frm_events → frm_dat_ev, frm_img,
+''' Handling an event — the event window's tools (frm_events → frm_dat_ev, frm_img,
 ''' Frm_procedimiento_evt, frm_seguimiento, Frm_Recordatorios1), links (Frm_enlace), account
 ''' information (Frmmon F9 → frm_hist), the delegates search (frm_bscUsr), the console's event
 ''' filters and dialing. Accounts 6001 to 6099.

@@ -1,7 +1,7 @@
 Imports System.Xml.Linq
 
 ''' <summary>
-''' Issue 8: the reports, the logbook, the maintenance audits and the digital board, each opened
+''' The reports, the logbook, the maintenance audits and the digital board, each opened
 ''' where the program opens it. A report works when the program fills a DataSet and hands it to the
 ''' viewer of Frm_reportes; an "Excel" output is a SpreadsheetML file. Accounts 8001…8099.
 ''' </summary>
@@ -74,7 +74,7 @@ Public Class ReportesTests
     End Function
 
     Private Shared Function Archivo(nombre As String) As String
-        Return IO.Path.Combine(IO.Path.GetTempPath(), "issue8_" & nombre & "_" & Guid.NewGuid().ToString("N") & ".xls")
+        Return IO.Path.Combine(IO.Path.GetTempPath(), "reporte_" & nombre & "_" & Guid.NewGuid().ToString("N") & ".xls")
     End Function
 
     ''' <summary>

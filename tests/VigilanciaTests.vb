@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 10: the guard-vigilance window (Frmmon menu Control Vigilancia → Frm_Vig_Registros) with the
+''' The guard-vigilance window (Frmmon menu Control Vigilancia → Frm_Vig_Registros) with the
 ''' forms it opens, and the equipment register (Frmmon menu Registro Equipos → frm_equipos → Frm_system
 ''' → frm_device). Accounts 1071…1083.
 ''' </summary>
