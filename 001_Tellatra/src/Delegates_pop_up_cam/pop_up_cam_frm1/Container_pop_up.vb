@@ -25,9 +25,9 @@ Module Container_pop_up
                 Dim web As String = variables(0)
                 Dim cta_mst As String = variables(1)
                 Dim clie_mnsj As String = variables(2)
-                Dim tÝtulo As String = variables(3)
+                Dim titulo As String = variables(3)
                 Dim nom_form As String = variables(4)
-                mm.cargar_web(web, cta_mst, clie_mnsj, tÝtulo)
+                mm.cargar_web(web, cta_mst, clie_mnsj, titulo)
                 mm.Name = nom_form
                 mm.Show()
                 Finally

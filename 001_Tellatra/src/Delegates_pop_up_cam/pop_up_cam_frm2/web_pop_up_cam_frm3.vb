@@ -12,7 +12,7 @@ Public Class CustomBorderlessForm
     ''' <summary>
     ''' Runs after the window has closed, disposing each player control.
     ''' </summary>
-    Public Sub CloseOwnerFormButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Me.FormClosed
+    Public Sub CustomBorderlessForm_FormClosed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.FormClosed
         For Each con As Control In Me.Controls
             If con.Name = "AxVLCPlugin21" Then
                 Try
@@ -49,15 +49,15 @@ Module Container_pop_up
                 Dim web As String = variables(0)
                 Dim cta_mst As String = variables(1)
                 Dim clie_mnsj As String = variables(2)
-                Dim tÝtulo As String = variables(3)
+                Dim titulo As String = variables(3)
                 Dim nom_form As String = variables(4)
-                Dim slipappen As New CustomBorderlessForm(frm2)
-                slipappen.Cursor = Cursors.WaitCursor
+                Dim ventana As New CustomBorderlessForm(frm2)
+                ventana.Cursor = Cursors.WaitCursor
                 Try
                     If idioma = "English" Then
-                        slipappen.Text = "ACCOUNT = " & cta_mst & " - " & "CLIENT = " & clie_mnsj & " - " & tÝtulo
+                        ventana.Text = "ACCOUNT = " & cta_mst & " - " & "CLIENT = " & clie_mnsj & " - " & titulo
                     Else
-                        slipappen.Text = "CUENTA = " & cta_mst & " - " & "CLIENTE = " & clie_mnsj & " - " & tÝtulo
+                        ventana.Text = "CUENTA = " & cta_mst & " - " & "CLIENTE = " & clie_mnsj & " - " & titulo
                     End If
                     ' A malformed url throws here, before the player is added. The window still
                     ' opens, but empty.
@@ -71,7 +71,7 @@ Module Container_pop_up
                     ' used.
                     ctrl.CreateControl()
                     ctrl.Toolbar = True
-                    slipappen.Controls.Add(ctrl)
+                    ventana.Controls.Add(ctrl)
                     ' Clears any leftover items so that only this stream plays.
                     If ctrl.playlist.itemCount > 0 Then
                         ctrl.playlist.items.clear()
@@ -82,9 +82,9 @@ Module Container_pop_up
                 Catch ex As Exception
                     Err.Clear()
                 End Try
-                slipappen.Name = nom_form
-                slipappen.Show()
-                slipappen.Cursor = Cursors.Default
+                ventana.Name = nom_form
+                ventana.Show()
+                ventana.Cursor = Cursors.Default
             End If
         Catch ex As Exception
         End Try
