@@ -4,10 +4,8 @@ Imports AxAXVLC
 Namespace Delegates_pop_up_cam.pop_up_cam_frm2
 Public Class CustomBorderlessForm
     Inherits System.Windows.Forms.Form
-    Dim _form As Form = Nothing
     Public Sub New(ByVal form As Form)
         MyBase.New()
-        _form = form
     End Sub
     ''' <summary>
     ''' Runs after the window has closed, disposing each player control.
