@@ -98,9 +98,9 @@ Partial Public Class frm_horarios
             If control_state() = True Then
                 ' Arguments go to graba_horario by position, and the picker numbers do not follow
                 ' column order past DateTimePicker42. DateTimePicker48 fills ret_cie_lun,
-                ' DateTimePicker43 fills ret_ape_lun, and DateTimePicker50 fills ret_cie_dom. Keep
-                ' this order when editing. "HH:mm:ss" keeps only the 24-hour time, so 2:05 PM is
-                ' stored as "14:05:00".
+                ' DateTimePicker43 fills ret_cie_dom, DateTimePicker55 fills ret_ape_lun, and
+                ' DateTimePicker50 fills ret_ape_dom. Keep this order when editing. "HH:mm:ss"
+                ' keeps only the 24-hour time, so 2:05 PM is stored as "14:05:00".
                 graba_horario(Format(DateTimePicker1.Value, "HH:mm:ss"), Format(DateTimePicker2.Value, "HH:mm:ss"), Format(DateTimePicker3.Value, "HH:mm:ss"), _
                               Format(DateTimePicker4.Value, "HH:mm:ss"), Format(DateTimePicker5.Value, "HH:mm:ss"), Format(DateTimePicker6.Value, "HH:mm:ss"), Format(DateTimePicker7.Value, "HH:mm:ss"), _
                               Format(DateTimePicker8.Value, "HH:mm:ss"), Format(DateTimePicker9.Value, "HH:mm:ss"), Format(DateTimePicker10.Value, "HH:mm:ss"), _
