@@ -148,8 +148,7 @@ Public Class Frm_Cam_IP
                 Else
                     resp = MsgBox("Desea Eliminar el Registro?", MsgBoxStyle.YesNo, "Eliminar")
                 End If
-                ' 6 is MsgBoxResult.Yes.
-                If resp = 6 Then
+                If resp = MsgBoxResult.Yes Then
                     crear_comando("delete from camaraIP where id = ? and cuenta_mst = ?", ListView1.FocusedItem.SubItems(3).Text, Label2.Text).Execute()
                     If idioma = "English" Then
                         hist_aud(frm_client.Label1.Text, frm_client.ComboBox3.Text, "CONFIGURATION CHANGED", "REMOVE IP CAMERA", hora_mon & " - " & operador_trn & " -  Automatic Registration System", Frmmon.Label3.Text & " - " & Frmmon.Label4.Text)

@@ -134,8 +134,8 @@ Public Class Frm_Recordatorios
                         value_pass = MsgBox("Desea Eliminar el Registro?", MsgBoxStyle.YesNo, "Eliminar")
                     End If
 
-                    ' 6 is MsgBoxResult.Yes. Any other answer leaves the record as it is.
-                    If value_pass = 6 Then
+                    ' Any other answer leaves the record as it is.
+                    If value_pass = MsgBoxResult.Yes Then
                         ' The first column of each row holds indice, as written by actualiza_lv1.
                         ejecuta_sql("DELETE from recordatorio where cuenta_mst = ? and indice = ?", Label5.Text, ListView1.FocusedItem.Text)
                         actualiza_lv1()

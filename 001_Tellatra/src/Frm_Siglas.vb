@@ -158,13 +158,11 @@ Public Class Frm_Siglas
 
                             Dim kk As String = ""
                             If idioma = "English" Then
-                                ' MsgBox returns a MsgBoxResult, which is stored here as text. Yes
-                                ' is 6, so kk = 6 holds only when the user answers Yes.
                                 kk = MsgBox("Do You Whant Upgrade Register", MsgBoxStyle.YesNo)
                             Else
                                 kk = MsgBox("Desea Cambiar el registro??", MsgBoxStyle.YesNo)
                             End If
-                            If kk = 6 Then
+                            If kk = MsgBoxResult.Yes Then
                                 ' Only the sigla is changed. A different client chosen in the
                                 ' combo is not written to the row.
                                 dbs_vigilancia.Execute("update siglas set sigla = '" & Replace(Me.TextBox1.Text, "'", "''") &
@@ -216,7 +214,7 @@ Public Class Frm_Siglas
                     Else
                         wwee = MsgBox("Desea borrar el registro??", MsgBoxStyle.YesNo)
                     End If
-                    If wwee = 6 Then
+                    If wwee = MsgBoxResult.Yes Then
                         ' The id comes from the focused row's third column and is passed as a
                         ' quoted string.
                         dbs_vigilancia.Execute("delete from siglas where id = '" & Replace(Me.ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "'")

@@ -394,8 +394,7 @@ Public Class Frm_mantenimiento
                 ElseIf idioma = "Español" Then
                     res = MsgBox("Desea Crear el Registro?", MsgBoxStyle.YesNo, "Eliminar")
                 End If
-                ' 6 is the value of MsgBoxResult.Yes.
-                If res = 6 Then
+                If res = MsgBoxResult.Yes Then
                     ' Date and time are written as yyyy-MM-dd and HH:mm:ss text. The three ?
                     ' placeholders take, in order, the operator name, the account from Label19 and
                     ' the record id from Label21.
@@ -1095,7 +1094,7 @@ Public Class Frm_mantenimiento
             If ListView2.Items.Count > 0 Then
                 If ListView2.SelectedItems.Count > 0 Then
                     Dim res As Integer = MsgBox("Delete", MsgBoxStyle.YesNo, "Borrar Correccion ??")
-                    If res = 6 Then
+                    If res = MsgBoxResult.Yes Then
                         Dim id_zon As String = ListView2.FocusedItem.SubItems(3).Text
                         ' The column is set to an empty string, not null. actualiza_lv_part shows
                         ' both the same way.

@@ -107,8 +107,7 @@ Public Class Frm_rutas
                 Else
                     resp = MsgBox("Desea Borrar la Ruta??", MsgBoxStyle.YesNo)
                 End If
-                ' 6 is MsgBoxResult.Yes.
-                If resp = 6 Then
+                If resp = MsgBoxResult.Yes Then
                     crear_comando("delete from rutas_asigned where id_ruta = ?", ListView1.FocusedItem.SubItems(1).Text).Execute()
                     crear_comando("delete from rutas where id = ?", ListView1.FocusedItem.SubItems(1).Text).Execute()
                     actualiza_lv1()

@@ -307,9 +307,8 @@ Public Class Frm_system
                     Else
                         resp = MsgBox("Desea Borrar el Sistema??", MsgBoxStyle.YesNo)
                     End If
-                    ' 6 is the value MsgBox returns for Yes; any other answer leaves the record
-                    ' alone.
-                    If resp = 6 Then
+                    ' Any answer but Yes leaves the record alone.
+                    If resp = MsgBoxResult.Yes Then
                         comando_sql("delete from sistemas where id = ?", CDbl(Me.ListView1.FocusedItem.SubItems.Item(1).Text)).Execute()
                         ' Audit row is written only after the delete command has run without an
                         ' exception.

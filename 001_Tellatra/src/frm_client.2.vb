@@ -156,9 +156,9 @@ Partial Public Class frm_client
     Private Sub CheckBox1_Click1(sender As Object, e As EventArgs) Handles CheckBox1.Click
         If CheckBox1.Checked = True And ComboBox3.Text = "" Then
             If idioma = "English" Then
-                MsgBox("Choose or Create a Partition", 48)
+                MsgBox("Choose or Create a Partition", MsgBoxStyle.Exclamation)
             Else
-                MsgBox("Elija o Cree una Partición", 48)
+                MsgBox("Elija o Cree una Partición", MsgBoxStyle.Exclamation)
             End If
             ' Zero time is compared and set as the culture's long-time string, the same form
             ' Button4_Click checks for an unset interval.
@@ -192,9 +192,9 @@ Partial Public Class frm_client
         ' sent back, while "007" and "1234" pass.
         If Len(ComboBox3.Text) < 3 Then
             If idioma = "English" Then
-                MsgBox("Enter 3 Digit Partition", 48)
+                MsgBox("Enter 3 Digit Partition", MsgBoxStyle.Exclamation)
             Else
-                MsgBox("Ingrese 3 Dígitos para Partición", 48)
+                MsgBox("Ingrese 3 Dígitos para Partición", MsgBoxStyle.Exclamation)
             End If
             ComboBox3.Focus()
             Exit Sub
@@ -275,9 +275,9 @@ Partial Public Class frm_client
             ' Synchronous test depends on autotest; the same pairing is kept by CheckBox1_Click1.
             If CheckBox2.Checked = True And CheckBox1.Checked = False Then
                 If idioma = "English" Then
-                    MsgBox("To Enable Synchro Must Enable Autotest", 0)
+                    MsgBox("To Enable Synchro Must Enable Autotest", MsgBoxStyle.OkOnly)
                 Else
-                    MsgBox("Para Habilitar Sincrónico debe habilitar Autotest", 0)
+                    MsgBox("Para Habilitar Sincrónico debe habilitar Autotest", MsgBoxStyle.OkOnly)
                 End If
                 Exit Sub
             End If

@@ -362,13 +362,11 @@ Partial Public Class frm_client
                 End If
             Else
                 If idioma = "English" Then
-                    ' Style 4 shows Yes/No buttons, and a result of 6 means Yes; the number is
-                    ' stored in the string field borra and compared back as 6.
-                    borra = MsgBox("You Want Delete Partition", 4, "Delete Partition")
+                    borra = MsgBox("You Want Delete Partition", MsgBoxStyle.YesNo, "Delete Partition")
                 Else
-                    borra = MsgBox("Desea Eliminar la Partición", 4, "Borrar Partición")
+                    borra = MsgBox("Desea Eliminar la Partición", MsgBoxStyle.YesNo, "Borrar Partición")
                 End If
-                If borra = 6 Then
+                If borra = MsgBoxResult.Yes Then
                     Try
                         ' Each delete is keyed on the account and partition number. If one fails,
                         ' the ones after it are skipped, the error is shown, and no audit entry

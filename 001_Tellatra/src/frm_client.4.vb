@@ -138,9 +138,9 @@ Partial Public Class frm_client
                         borra = MsgBox("No Existe la Partición Crear una Nueva", MsgBoxStyle.YesNo, "Crear Partición")
                     End If
 
-                    ' 6 is the Yes result of a Yes/No MsgBox; every field is blanked and the
-                    ' interval set to midnight so a new partition can be typed from scratch.
-                    If borra = 6 Then
+                    ' On Yes every field is blanked and the interval set to midnight so a new
+                    ' partition can be typed from scratch.
+                    If borra = MsgBoxResult.Yes Then
                         TextBox4.Text = ""
                         ComboBox4.Enabled = True
                         ComboBox5.Enabled = True

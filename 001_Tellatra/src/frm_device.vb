@@ -149,8 +149,7 @@ Public Class frm_device
                 Else
                     resp = MsgBox("Desea Borrar el Dispositivo??", MsgBoxStyle.YesNo)
                 End If
-                ' 6 is MsgBoxResult.Yes.
-                If resp = 6 Then
+                If resp = MsgBoxResult.Yes Then
                     comando_sql("delete from dispositivos where id = ? and id_sistema = ?", ListView1.FocusedItem.SubItems(17).Text, id_sistema).Execute()
                     actualiza_lv1()
                     limpia_ctr()

@@ -592,11 +592,11 @@ Partial Public Class frm_opclient
             rst_cli.Close()
             Dim borra As Integer
             If idioma = "English" Then
-                borra = MsgBox("You Want Delete Account", 4, "Delete Account")
+                borra = MsgBox("You Want Delete Account", MsgBoxStyle.YesNo, "Delete Account")
             Else
-                borra = MsgBox("Desea Eliminar la Cuenta", 4, "Borrar Cuenta")
+                borra = MsgBox("Desea Eliminar la Cuenta", MsgBoxStyle.YesNo, "Borrar Cuenta")
             End If
-            If borra = 6 Then
+            If borra = MsgBoxResult.Yes Then
                 comando_sql("delete from cliente where cuenta = ?", TextBox3.Text).Execute()
                 For Each tabla As String In New String() {"particiones", "usuarios", "zonas", "horario", "autotest", "apertura", "cierre", "emergentes"}
                     comando_sql("delete from " & tabla & " where cuenta_mst = ?", TextBox3.Text).Execute()

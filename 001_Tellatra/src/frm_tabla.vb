@@ -336,9 +336,9 @@ Public Class frm_tabla
                     respuesta = MsgBox("La Tabla no Existe Desea Crearla", vbYesNo, "Crear Tablas?")
                 End If
 
-                ' 6 is the value MsgBox returns for Yes, and the result is stored as its number in
-                ' text. Any other answer leaves the table uncreated.
-                If Val(respuesta) = 6 Then
+                ' The answer is stored as its number in text. Any answer but Yes leaves the table
+                ' uncreated.
+                If Val(respuesta) = MsgBoxResult.Yes Then
                     Me.Label7.Text = ""
                     'Creo la Tabla
                     If Module1.idioma = "English" Then
@@ -476,7 +476,7 @@ Public Class frm_tabla
                         End If
                         ' Yes clears the fields so a new code can be filled in. No leaves them as
                         ' they were.
-                        If respuesta = 6 Then
+                        If respuesta = MsgBoxResult.Yes Then
                             TextBox2.Text = ""
                             ComboBox3.Text = ""
                             ComboBox4.Text = ""
@@ -522,7 +522,7 @@ Public Class frm_tabla
                 respuesta = MsgBox("Desea Eliminar el Código", vbYesNo, "Borrar Código")
             End If
 
-            If respuesta = 6 Then
+            If respuesta = MsgBoxResult.Yes Then
                 ' The delete matches both code and table, so the same code in other tables stays.
                 dbs.Execute("delete from tabla where codigo = '" & sql_txt(ComboBox2.Text) & "' and tabla = '" & sql_txt(ComboBox1.Text) & "'")
                 If Module1.idioma = "English" Then
@@ -605,7 +605,7 @@ Public Class frm_tabla
                     Else
                         respuesta = MsgBox("Desea Ingresar Nombre", vbYesNo, "Nombre de Tabla")
                     End If
-                    If respuesta = 6 Then
+                    If respuesta = MsgBoxResult.Yes Then
                         If Module1.idioma = "English" Then
                             nombre = InputBox("Table Name", "Table Name")
                         Else
