@@ -545,7 +545,7 @@ Module Module1
     ''' </summary>
     Public Function carga_logo(ByVal myds As Tellatra.reportviewer) As boolean
         Dim rst_data As new ADODB.Recordset
-        Dim conecction As new ADODB.Connection 
+        Dim conexion As new ADODB.Connection 
         Dim undbase As new ADODB.Recordset 
         Dim db_name As String
         
@@ -556,7 +556,7 @@ Module Module1
             'Valida la existencia de la base de datos y carga las tablas en la DB
             db_name = "db_img"
             ' Schema check and connection are wrapped separately so a failure here is swallowed
-            ' and the method still goes on to query the logo table with whatever state conecction
+            ' and the method still goes on to query the logo table with whatever state conexion
             ' reached.
             Try
                 ' The unqualified schemata table resolves only because base_ver is opened with
@@ -564,16 +564,16 @@ Module Module1
                 undbase.Open("select schema_name from schemata WHERE schema_name = '" & db_name & "'", base_ver)
                 If undbase.EOF Then
                     ' When the database is missing it is created first and only then connected to;
-                    ' if creation fails conecction stays closed and the later query fails into the
+                    ' if creation fails conexion stays closed and the later query fails into the
                     ' outer Catch.
                     If crear_basdat(base_ver, db_name) = True Then
-                        If carga_db(conecction, db_name) = True Then
+                        If carga_db(conexion, db_name) = True Then
                         End If
                     End If
                 Else
                     ' The database already exists, so only the connection is opened; its Boolean
                     ' result is ignored.
-                    carga_db(conecction, db_name)
+                    carga_db(conexion, db_name)
                 End If
             Catch exp as Exception
                 ' Any error from the check is discarded; the Finally still closes the lookup
@@ -589,7 +589,7 @@ Module Module1
             dt = myds.Tables("logo_tellatra")
 
             ' Only the first enabled row is used; further enabled rows are ignored.
-            rst_data.open("select * from logo_tellatra where enable = 'True'",conecction,2,3)
+            rst_data.open("select * from logo_tellatra where enable = 'True'",conexion,2,3)
                 If Not rst_data.EOF Then
                     ' A NULL logo leaves dt untouched but still leads to a True result.
                     If Not IsDBNull(rst_data.Fields("logo").Value) Then
@@ -611,11 +611,11 @@ Module Module1
                         End If
                         rst_data =  Nothing
                      End If
-                    If conecction IsNot Nothing Then
-                         If conecction.State > 0 Then
-                              conecction.Close()
+                    If conexion IsNot Nothing Then
+                         If conexion.State > 0 Then
+                              conexion.Close()
                          End If
-                        conecction = Nothing
+                        conexion = Nothing
                     End If
                     Return false
                 End If
@@ -627,11 +627,11 @@ Module Module1
                 End If
                 rst_data =  Nothing
             End If
-            If conecction IsNot Nothing Then
-                 If conecction.State > 0 Then
-                      conecction.Close()
+            If conexion IsNot Nothing Then
+                 If conexion.State > 0 Then
+                      conexion.Close()
                  End If
-                conecction = Nothing
+                conexion = Nothing
             End If
             Return true
         Catch ex As Exception
@@ -644,11 +644,11 @@ Module Module1
                 End If
                 rst_data =  Nothing
             End If
-            If conecction IsNot Nothing Then
-                 If conecction.State > 0 Then
-                      conecction.Close()
+            If conexion IsNot Nothing Then
+                 If conexion.State > 0 Then
+                      conexion.Close()
                  End If
-                conecction = Nothing
+                conexion = Nothing
             End If
             Return false
             
@@ -797,11 +797,11 @@ Module Module1
     ''' base_ver. Returns True when Open succeeds and False on any error; the caller owns the
     ''' connection and must close it.
     ''' </summary>
-    Public Function carga_db(ByVal conecction As ADODB.Connection, ByVal db_file As String) As Boolean
+    Public Function carga_db(ByVal conexion As ADODB.Connection, ByVal db_file As String) As Boolean
         Try
             ' The connection must be closed when passed in, since ADO refuses to open a connection
             ' that is already open, and that error also yields False.
-            conecction.Open("Driver={mysql odbc 8.0 unicode driver}; Server=" & server_rst.Fields("campo_srv").Value & "; PORT=" & server_rst.Fields("campo_port").Value & "; Database=" & db_file & "; UID=" & server_rst.Fields("campo_usr").Value & "; PWD=" & server_rst.Fields("campo_psw").Value & "")
+            conexion.Open("Driver={mysql odbc 8.0 unicode driver}; Server=" & server_rst.Fields("campo_srv").Value & "; PORT=" & server_rst.Fields("campo_port").Value & "; Database=" & db_file & "; UID=" & server_rst.Fields("campo_usr").Value & "; PWD=" & server_rst.Fields("campo_psw").Value & "")
             Return  True
         Catch ex As Exception
             Err.Clear()
@@ -1577,17 +1577,17 @@ Module Module1
     ''' initialised.
     ''' </summary>
     Public function borra_space(texto As String) As String
-        Dim burro As String
+        Dim texto_sin_espacios As String
         Dim index As integer
         
         For index = 1 To Len(texto)
             If mid(texto,index,1) = " " Then
-                burro += "+"
+                texto_sin_espacios += "+"
             Else
-                burro += Mid(texto,index,1)
+                texto_sin_espacios += Mid(texto,index,1)
             End If
         Next 
-        return burro
+        return texto_sin_espacios
     End Function
     ''' <summary>
     ''' Returns the text with every backslash turned into a forward slash, e.g. "C:\img\a.png" gives
@@ -1595,18 +1595,18 @@ Module Module1
     ''' </summary>
     Public Function valida_path(texto As String) As String
 
-        Dim asno As String
+        Dim caracter As String
         Dim index As integer
-        Dim machote As String
+        Dim ruta As String
         
         For index = 1 To texto.Length
-            asno = Mid(texto,index,1)
-            If asno = "\" Then
-                asno = "/"
+            caracter = Mid(texto,index,1)
+            If caracter = "\" Then
+                caracter = "/"
             End If
-            machote += asno
+            ruta += caracter
         Next 
-        return machote
+        return ruta
     End Function
     ''' <summary>
     ''' Keeps only characters whose code lies between the space and the character Chr(165) yields,
@@ -1733,7 +1733,7 @@ Module Module1
     ''' </summary>
     Public function errors_log(msg_error As String,campo_err As String) As Boolean
         Dim rst_data As New ADODB.Recordset
-        Dim conecction As new ADODB.Connection 
+        Dim conexion As new ADODB.Connection 
 
         Try
             ' The existence test runs through base_ver, so it needs base_datver to have opened it
@@ -1742,12 +1742,12 @@ Module Module1
                 If Not rst_data.EOF Then
                     ' A private connection is opened for the insert and closed below, leaving the
                     ' shared connections untouched.
-                    If carga_db(conecction,"errors_log") = true Then
+                    If carga_db(conexion,"errors_log") = true Then
                         
                             ' Converting Now to UTC and back gives local time again; the message
                             ' is passed through valida_textbox, so characters such as quotes, &
                             ' and slashes are removed before it is stored.
-                            comando_sql(conecction, "insert into errors_hst (fecha,hora,mensaje,evento) values (?,?,?,?)", Format(Now.ToUniversalTime.ToLocalTime,"dd/MM/yyyy"), Format(Now.ToUniversalTime.ToLocalTime,"HH:mm:ss"), valida_textbox(msg_error), campo_err).Execute()
+                            comando_sql(conexion, "insert into errors_hst (fecha,hora,mensaje,evento) values (?,?,?,?)", Format(Now.ToUniversalTime.ToLocalTime,"dd/MM/yyyy"), Format(Now.ToUniversalTime.ToLocalTime,"HH:mm:ss"), valida_textbox(msg_error), campo_err).Execute()
                             
                     End if
                 End if
@@ -1759,11 +1759,11 @@ Module Module1
                 End If
                 rst_data =  Nothing
             End If
-            If conecction IsNot Nothing Then
-                 If conecction.State > 0 Then
-                      conecction.Close()
+            If conexion IsNot Nothing Then
+                 If conexion.State > 0 Then
+                      conexion.Close()
                  End If
-                conecction = Nothing
+                conexion = Nothing
             End If
         Catch ex As Exception
             If rst_data IsNot Nothing Then
@@ -1772,11 +1772,11 @@ Module Module1
                 End If
                 rst_data =  Nothing
             End If
-            If conecction IsNot Nothing Then
-                 If conecction.State > 0 Then
-                      conecction.Close()
+            If conexion IsNot Nothing Then
+                 If conexion.State > 0 Then
+                      conexion.Close()
                  End If
-                conecction = Nothing
+                conexion = Nothing
             End If
             Err.Clear()
         End Try
