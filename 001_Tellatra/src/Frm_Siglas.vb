@@ -156,13 +156,13 @@ Public Class Frm_Siglas
                         rs1_btngr.Open("select id from siglas where id = " & indi_emp, dbs_vigilancia, 2, 1)
                         If rs1_btngr.EOF = False Then
 
-                            Dim kk As String = ""
+                            Dim respuesta As String = ""
                             If idioma = "English" Then
-                                kk = MsgBox("Do You Whant Upgrade Register", MsgBoxStyle.YesNo)
+                                respuesta = MsgBox("Do You Whant Upgrade Register", MsgBoxStyle.YesNo)
                             Else
-                                kk = MsgBox("Desea Cambiar el registro??", MsgBoxStyle.YesNo)
+                                respuesta = MsgBox("Desea Cambiar el registro??", MsgBoxStyle.YesNo)
                             End If
-                            If kk = MsgBoxResult.Yes Then
+                            If respuesta = MsgBoxResult.Yes Then
                                 ' Only the sigla is changed. A different client chosen in the
                                 ' combo is not written to the row.
                                 dbs_vigilancia.Execute("update siglas set sigla = '" & Replace(Me.TextBox1.Text, "'", "''") &
@@ -208,13 +208,13 @@ Public Class Frm_Siglas
         Try
             If Me.ListView1.Items.Count > 0 Then
                 If Me.ListView1.SelectedItems.Count > 0 Then
-                    Dim wwee As String = ""
+                    Dim respuesta As String = ""
                     If idioma = "English" Then
-                        wwee = MsgBox("You want to delete the registry??", MsgBoxStyle.YesNo)
+                        respuesta = MsgBox("You want to delete the registry??", MsgBoxStyle.YesNo)
                     Else
-                        wwee = MsgBox("Desea borrar el registro??", MsgBoxStyle.YesNo)
+                        respuesta = MsgBox("Desea borrar el registro??", MsgBoxStyle.YesNo)
                     End If
-                    If wwee = MsgBoxResult.Yes Then
+                    If respuesta = MsgBoxResult.Yes Then
                         ' The id comes from the focused row's third column and is passed as a
                         ' quoted string.
                         dbs_vigilancia.Execute("delete from siglas where id = '" & Replace(Me.ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "'")

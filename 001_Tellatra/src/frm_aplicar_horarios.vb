@@ -320,7 +320,7 @@ Public Class frm_aplicar_horarios
                         rst82.Filter = "cuenta_mst   = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "'"
                         ' temp2 gets the value convert_hora returns for the interval plus 2, and
                         ' temp1 is reset to 0 by both the update and the insert.
-                        Dim hhh As Integer = convert_hora(Format(frm_client.DateTimePicker1.Value, "HH:mm:ss")) + 2
+                        Dim valor_temp2 As Integer = convert_hora(Format(frm_client.DateTimePicker1.Value, "HH:mm:ss")) + 2
                         If Not rst82.EOF Then
                             If frm_client.CheckBox1.Checked = False Then
                                 ' Deletes through the recordset rather than SQL; with the filter
@@ -330,11 +330,11 @@ Public Class frm_aplicar_horarios
                             Else
                                 ' hor_ini restarts at the current local time whenever the settings
                                 ' are reapplied to an existing row.
-                                dbs.Execute("Update autotest SET hor_ini = '" & Format(Now.ToUniversalTime.ToLocalTime, "HH:mm:ss") & "', intervalo = '" & Format(frm_client.DateTimePicker1.Value, "HH:mm:ss") & "',nom_cuenta = '" & texto_sql(ListView1.Items(i).SubItems(1).Text) & "', particion = '" & texto_sql(ListView1.Items(i).SubItems(3).Text) & "',temp1 = '0',temp2 = '" & hhh & "',sincronico = '" & frm_client.CheckBox2.Checked & "',fecha = '" & fecha_mon & "' where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "'")
+                                dbs.Execute("Update autotest SET hor_ini = '" & Format(Now.ToUniversalTime.ToLocalTime, "HH:mm:ss") & "', intervalo = '" & Format(frm_client.DateTimePicker1.Value, "HH:mm:ss") & "',nom_cuenta = '" & texto_sql(ListView1.Items(i).SubItems(1).Text) & "', particion = '" & texto_sql(ListView1.Items(i).SubItems(3).Text) & "',temp1 = '0',temp2 = '" & valor_temp2 & "',sincronico = '" & frm_client.CheckBox2.Checked & "',fecha = '" & fecha_mon & "' where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "'")
                             End If
                         Else
                             If frm_client.CheckBox1.Checked Then
-                                dbs.Execute("insert into autotest (hor_ini,intervalo,temp1,temp2,nom_cuenta,particion,num_part,cuenta_mst,sincronico,fecha) VALUES ('" & Format(Now.ToUniversalTime.ToLocalTime, "HH:mm:ss") & "','" & Format(frm_client.DateTimePicker1.Value, "HH:mm:ss") & "','0','" & hhh & "','" & texto_sql(ListView1.Items(i).SubItems(1).Text) & "','" & texto_sql(ListView1.Items(i).SubItems(3).Text) & "','" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "','" & texto_sql(ListView1.Items(i).Text) & "','" & frm_client.CheckBox2.Checked & "','" & fecha_mon & "')")
+                                dbs.Execute("insert into autotest (hor_ini,intervalo,temp1,temp2,nom_cuenta,particion,num_part,cuenta_mst,sincronico,fecha) VALUES ('" & Format(Now.ToUniversalTime.ToLocalTime, "HH:mm:ss") & "','" & Format(frm_client.DateTimePicker1.Value, "HH:mm:ss") & "','0','" & valor_temp2 & "','" & texto_sql(ListView1.Items(i).SubItems(1).Text) & "','" & texto_sql(ListView1.Items(i).SubItems(3).Text) & "','" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "','" & texto_sql(ListView1.Items(i).Text) & "','" & frm_client.CheckBox2.Checked & "','" & fecha_mon & "')")
                             End If
                         End If
                         ' The filter is cleared after each row, and again in the Catch, so rst82

@@ -155,13 +155,13 @@ Public Class frm_desh
         Try
             If ListView1.Items.Count > 0 Then
                 If ListView1.SelectedItems.Count > 0 Then
-                    Dim Elimi As String
+                    Dim respuesta As String
                     If idioma = "English" Then
-                        Elimi = MsgBox("You Want Delete Record?", vbYesNo, "Remove")
+                        respuesta = MsgBox("You Want Delete Record?", vbYesNo, "Remove")
                     Else
-                        Elimi = MsgBox("Desea Eliminar el Registro", vbYesNo, "Eliminar")
+                        respuesta = MsgBox("Desea Eliminar el Registro", vbYesNo, "Eliminar")
                     End If
-                    If Elimi = vbYes Then
+                    If respuesta = vbYes Then
                         rst93.Requery()
                         ' The row acted on is the focused item, and its Cuenta column is the key
                         ' for the lookup.

@@ -15,27 +15,27 @@ Public Class frm_equipos
         Try
             ListView1.Items.Clear()
 
-            Dim kj As Integer
+            Dim pos_abre As Integer
             ' Uses the second "(" and ")" when there are two, so a system name that itself ends in
             ' a parenthesis still yields the id; any third pair is not looked at.
-            kj = InStr(ComboBox1.Text, "(")
-            If InStr(kj + 1, ComboBox1.Text, "(") Then
-                kj = InStr(kj + 1, ComboBox1.Text, "(")
+            pos_abre = InStr(ComboBox1.Text, "(")
+            If InStr(pos_abre + 1, ComboBox1.Text, "(") Then
+                pos_abre = InStr(pos_abre + 1, ComboBox1.Text, "(")
             End If
-            Dim lk As Integer
-            lk = InStr(ComboBox1.Text, ")")
-            If InStr(lk + 1, ComboBox1.Text, ")") Then
-                lk = InStr(lk + 1, ComboBox1.Text, ")")
+            Dim pos_cierra As Integer
+            pos_cierra = InStr(ComboBox1.Text, ")")
+            If InStr(pos_cierra + 1, ComboBox1.Text, ")") Then
+                pos_cierra = InStr(pos_cierra + 1, ComboBox1.Text, ")")
             End If
 
 
-            Dim kj_2 As Integer
-            ' Example: "Cam(1)(34)" gives kj=7 and lk=10, so kj_2=3 and Right takes 4 characters,
-            ' "(34)", which num_text turns into 34. For the blank entry every position is 0, Right
-            ' returns "" and id is 0.
-            kj_2 = lk - kj
+            Dim distancia As Integer
+            ' Example: "Cam(1)(34)" gives pos_abre=7 and pos_cierra=10, so distancia=3 and Right takes
+            ' 4 characters, "(34)", which num_text turns into 34. For the blank entry every position is
+            ' 0, Right returns "" and id is 0.
+            distancia = pos_cierra - pos_abre
             Dim id As Integer
-            id = num_text(Microsoft.VisualBasic.Right(ComboBox1.Text, kj_2 + 1))
+            id = num_text(Microsoft.VisualBasic.Right(ComboBox1.Text, distancia + 1))
             Dim rst As New ADODB.Recordset
 
             ' With a system chosen, only that system's devices are listed; the blank entry drops
@@ -100,14 +100,14 @@ Public Class frm_equipos
     ''' reaches the caller's handler.
     ''' </summary>
     Private Function num_text(ByVal text As String) As Integer
-        Dim lkj As Integer = 0
+        Dim numero As Integer = 0
         Dim nm As Integer = 0
         For i = 1 To text.Length
             If IsNumeric(Mid(text, i, 1)) Then
-                lkj = lkj * 10 + Mid(text, i, 1)
+                numero = numero * 10 + Mid(text, i, 1)
             End If
         Next
-        Return lkj
+        Return numero
     End Function
 
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs)
