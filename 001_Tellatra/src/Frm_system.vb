@@ -238,7 +238,7 @@ Public Class Frm_system
                         opcion_Edit = "Editar"
                         opcion_Device = "Dispositivos"
                     End If
-                    Dim accion As String = e.ClickedItem.Text.ToString()
+                    Dim accion As String = e.ClickedItem.Text
                     If accion = opcion_Edit Then
                         ' The id text is converted to Double as it is stored, which switches the
                         ' next Guardar to update mode.

@@ -44,7 +44,7 @@ Partial Public Class Frmmon
 
         ' Matches on the clicked item's display text, so each label here must equal the menu text
         ' exactly in the current language; an item with no match does nothing.
-        Select Case e.ClickedItem.Text.ToString
+        Select Case e.ClickedItem.Text
 
             Case mi1
                 frm_opclient.crear_cli(ListView1.FocusedItem.SubItems(2).Text)

@@ -1338,7 +1338,7 @@ Public Class frm_dat_ev
 
             End If
             If busca_val = 3 Then
-                Dim opc As String = e.ClickedItem.Text.ToString
+                Dim opc As String = e.ClickedItem.Text
                 If opc = lbl_mar Then
                     If idioma = "English" Then
                         If marcar_telef(ListView1.FocusedItem.Text, "Tellatra", "Tellatra", "Operator-Assisted Dialing") Then
@@ -1385,7 +1385,7 @@ Public Class frm_dat_ev
 
                 ' Mode 4 mirrors mode 3, but the line goes into frm_seguimiento.TextBox1 instead
                 ' of frm_events.
-                Dim opc As String = e.ClickedItem.Text.ToString
+                Dim opc As String = e.ClickedItem.Text
                 If opc = lbl_mar Then
                     If idioma = "English" Then
                         If marcar_telef(ListView1.FocusedItem.Text, "Tellatra", "Tellatra", "Operator-Assisted Dialing") Then
@@ -1424,7 +1424,7 @@ Public Class frm_dat_ev
                 End If
 
             ElseIf busca_val = 1 Or busca_val = 5 Then
-                Dim opc As String = e.ClickedItem.Text.ToString
+                Dim opc As String = e.ClickedItem.Text
 
                 If opc = lbl_mar Then
                     If idioma = "English" Then
@@ -1442,7 +1442,7 @@ Public Class frm_dat_ev
                 End If
             ElseIf busca_val = 6 Then
                 ' Mode 6 dials the first column and logs nothing.
-                Dim opc As String = e.ClickedItem.Text.ToString
+                Dim opc As String = e.ClickedItem.Text
                 If opc = lbl_mar Then
                     If idioma = "English" Then
                         If marcar_telef(ListView1.FocusedItem.Text, "Tellatra", "Tellatra", "Operator-Assisted Dialing") Then
