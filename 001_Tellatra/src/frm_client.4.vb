@@ -178,8 +178,6 @@ Partial Public Class frm_client
 
     End Sub
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
-        Const BACKSPACE As Char = Chr(8)
-        Const CARRET_RETURN As Char = Chr(13)
         Const APOSTROPHE As Char = Chr(39)
         Const QUOTATION_MARK As Char = Chr(34)
         ' Letters, digits, control keys such as Backspace and Enter, and spaces pass; anything
@@ -213,8 +211,6 @@ Partial Public Class frm_client
         End If
     End Sub
     Private Sub TextBox5_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox5.KeyPress
-        Const BACKSPACE As Char = Chr(8)
-        Const CARRET_RETURN As Char = Chr(13)
         Const APOSTROPHE As Char = Chr(39)
         Const QUOTATION_MARK As Char = Chr(34)
         ' Phone entry allows digits, control keys, spaces and punctuation other than ' and ", so
@@ -246,8 +242,6 @@ Partial Public Class frm_client
         End If
     End Sub
     Private Sub TextBox6_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox6.KeyPress
-        Const BACKSPACE As Char = Chr(8)
-        Const CARRET_RETURN As Char = Chr(13)
         Const APOSTROPHE As Char = Chr(39)
         Const QUOTATION_MARK As Char = Chr(34)
         ' Same rule as the first phone box: digits, control keys, spaces and punctuation except
@@ -277,8 +271,6 @@ Partial Public Class frm_client
         End If
     End Sub
     Private Sub TextBox7_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox7.KeyPress
-        Const BACKSPACE As Char = Chr(8)
-        Const CARRET_RETURN As Char = Chr(13)
         Const APOSTROPHE As Char = Chr(39)
         Const QUOTATION_MARK As Char = Chr(34)
         ' Same rule as the other two phone boxes, so all three numbers accept identical
@@ -402,8 +394,6 @@ Partial Public Class frm_client
     End Sub
 
     Private Sub TextBox2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox2.KeyPress
-        Const BACKSPACE As Char = Chr(8)
-        Const CARRET_RETURN As Char = Chr(13)
         Const APOSTROPHE As Char = Chr(39)
         Const QUOTATION_MARK As Char = Chr(34)
         ' Same filter as TextBox1: letters, digits, control keys, spaces and punctuation other
@@ -480,8 +470,6 @@ Partial Public Class frm_client
     End Sub
 
     Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox3.KeyPress
-        Const BACKSPACE As Char = Chr(8)
-        Const CARRET_RETURN As Char = Chr(13)
         Const APOSTROPHE As Char = Chr(39)
         Const QUOTATION_MARK As Char = Chr(34)
         ' Same filter as TextBox1 and TextBox2, with quotes rejected by the same comparison trick.
@@ -517,9 +505,6 @@ Partial Public Class frm_client
     End Sub
 
     Private Sub TextBox9_KeyPress(sender As Object, e As KeyPressEventArgs)
-        Const BACKSPACE As Char = Chr(8)
-        Const APOSTROPHE As Char = Chr(39)
-        Const QUOTATION_MARK As Char = Chr(34)
 
         If Char.IsDigit(e.KeyChar) Then
             e.Handled = False

@@ -101,7 +101,6 @@ Public Class frm_equipos
     ''' </summary>
     Private Function num_text(ByVal text As String) As Integer
         Dim numero As Integer = 0
-        Dim nm As Integer = 0
         For i = 1 To text.Length
             If IsNumeric(Mid(text, i, 1)) Then
                 numero = numero * 10 + Mid(text, i, 1)
