@@ -50,7 +50,7 @@ Public Class AjustesTests
 
     ''' <summary>Answers Yes to the code's Yes/No questions while in use, keeping their text.</summary>
 
-    ' ---- job 1: miscellaneous settings ----
+    ' ---- miscellaneous settings ----
 
     <Fact>
     Public Sub MiscelaneasGuardaCiudadGrupoYTipo()
@@ -203,7 +203,7 @@ Public Class AjustesTests
         Formas.frm_coment.Close()
     End Sub
 
-    ' ---- job 2: groups of an account ----
+    ' ---- groups of an account ----
 
     <Fact>
     Public Sub GruposDeLaCuentaAgregaYQuita()
@@ -240,7 +240,7 @@ Public Class AjustesTests
         Assert.Equal("0", Valor("select count(*) from grupos1 where cuenta_mst = ?", "7010"))
     End Sub
 
-    ' ---- job 3: alarm panel data ----
+    ' ---- alarm panel data ----
 
     <Fact>
     Public Sub DatosDelPanelGuardaYMuestraLaFila()
@@ -270,7 +270,7 @@ Public Class AjustesTests
         p2.Close()
     End Sub
 
-    ' ---- job 4: photos ----
+    ' ---- photos ----
 
     <Fact>
     Public Sub FotosGuardaLaImagenYFrmImgLaMuestra()
@@ -319,7 +319,7 @@ Public Class AjustesTests
         IO.Directory.Delete(carpeta, True)
     End Sub
 
-    ' ---- job 5: reminders ----
+    ' ---- reminders ----
 
     <Fact>
     Public Sub RecordatoriosAgregaModificaYElimina()
@@ -382,7 +382,7 @@ Public Class AjustesTests
         Assert.Equal("0", Valor("select count(*) from recordatorio where cuenta_mst = ?", "7041"))
     End Sub
 
-    ' ---- job 6: disabling and enabling accounts ----
+    ' ---- disabling and enabling accounts ----
 
     ''' <summary>The administrator's addresses and a complete SMS port 1, as the settings leave them.</summary>
     Private Shared Sub Administrador()
@@ -460,7 +460,7 @@ Public Class AjustesTests
         Assert.Equal("0", Valor("select count(*) from correos where cuenta = ?", "7052"))
     End Sub
 
-    ' ---- job 7: external application of a number ----
+    ' ---- external application of a number ----
 
     <Fact>
     Public Sub AplicacionExternaSeAbreParaElClienteYElNumero()
@@ -477,7 +477,7 @@ Public Class AjustesTests
         Assert.Equal("7060|CLIENTE 7060", visto)
     End Sub
 
-    ' ---- job 8: polling ----
+    ' ---- polling ----
 
     <Fact>
     Public Sub PollingAbreSuFormularioYSalirLoCierra()

@@ -141,7 +141,7 @@ Public Class AvisosTests
         Assert.True(Tellatra.My.MyProject.Forms.frm_opclient.modif_cli(cuenta))
     End Sub
 
-    ' ---- job 1: recipients of an account, a group and a stick (job 3 opens the stick's) ----
+    ' ---- recipients of an account, a group and a stick ----
 
     <Fact>
     Public Sub FichaAbreCorreosQueAgregaEligeTiposYBorra()
@@ -310,7 +310,7 @@ Public Class AvisosTests
         Assert.Equal("0988119001 True", Valor("select concat(num_sms, ' ', send_telegram) from whats_msj_tag_gprs_conf where tag = ?", "TAG9001"))
     End Sub
 
-    ' ---- job 2: Android notification levels (of a group and of a stick; frm_notify, those of an
+    ' ---- Android notification levels (of a group and of a stick; frm_notify, those of an
     ' account, is opened by no form: the README names it) ----
 
     <Fact>
@@ -391,7 +391,7 @@ Public Class AvisosTests
         Assert.Equal("0", Valor("select count(*) from whats_msj_conf where cuenta = ?", "9003"))
     End Sub
 
-    ' ---- job 4: IP cameras, their list, viewers and pop-ups ----
+    ' ---- IP cameras, their list, viewers and pop-ups ----
 
     Private Shared Sub Camara(cuenta As String, zona As String, area As String, direccion As String, usuario As String, clave As String, vlc As String, grabador As String)
         Sql("insert into camaraIP (cuenta_mst, nom_cuenta, zona, area, direccion_ip, usuario, password, chrome, vlc_player, grabador) values (?,?,?,?,?,?,?,?,?,?)",
@@ -580,7 +580,7 @@ Public Class AvisosTests
         Sql("delete from pop_up_cam where cuenta_mst = ?", "9007")
     End Sub
 
-    ' ---- job 5: stored snapshots from the image server ----
+    ' ---- stored snapshots from the image server ----
 
     <Fact>
     Public Sub ImagenesGuardadasSeListanYSeCarganDelServidorDeImagenes()
@@ -616,7 +616,7 @@ Public Class AvisosTests
         Assert.Equal(New Drawing.Size(7, 5), tamano)
     End Sub
 
-    ' ---- job 6: the map link of an account ----
+    ' ---- the map link of an account ----
 
     <Fact>
     Public Sub MapaDeFotosMuestraElEnlaceDeLaCuenta()
@@ -631,7 +631,7 @@ Public Class AvisosTests
         Formas.Frm_web.Close()
     End Sub
 
-    ' ---- job 7: GPS devices and routes ----
+    ' ---- GPS devices and routes ----
 
     <Fact>
     Public Sub DispositivosGpsGuardaEditaAsignaRutaYBorra()
@@ -740,7 +740,7 @@ Public Class AvisosTests
         Assert.Equal("RUTA 9B", Valor("select nm_ruta from disp_gps where id_disp = ?", "901101"))
     End Sub
 
-    ' ---- job 8: the tracker ----
+    ' ---- the tracker ----
 
     ''' <summary>True while a process runs the tracker program (its command line names the .exe).</summary>
     Private Shared Function RastreadorCorre() As Boolean

@@ -129,7 +129,7 @@ Public Class ConsolaTests
         Next
     End Sub
 
-    ' ---- job 1: first start and server settings ----
+    ' ---- first start and server settings ----
 
     <Fact>
     Public Sub PrimerArranqueCreaServComYFrmServerGuardaLaFila()
@@ -210,7 +210,7 @@ Public Class ConsolaTests
         End Try
     End Sub
 
-    ' ---- job 2: login ----
+    ' ---- login ----
 
     <Fact>
     Public Sub IngresoCorrectoMuestraLaConsolaYRegistraInicioDeOperador()
@@ -280,7 +280,7 @@ Public Class ConsolaTests
         End Using
     End Sub
 
-    ' ---- job 3: the console ----
+    ' ---- the console ----
 
     <Fact>
     Public Sub ConsolaCargaEstacionTitulosYTemporizadoresAunqueNetTimeFalle()
@@ -318,7 +318,7 @@ Public Class ConsolaTests
         m.Dispose()
     End Sub
 
-    ' ---- job 4: live events ----
+    ' ---- live events ----
 
     <Fact>
     Public Sub EventoEnTemporalesApareceConSuColorYSaleAlBorrarse()
@@ -395,7 +395,7 @@ Public Class ConsolaTests
         End Using
     End Sub
 
-    ' ---- job 5: attending an event ----
+    ' ---- attending an event ----
 
     <Fact>
     Public Sub DobleClicAbreElEventoYAtendidoLoPasaALaHistoria()
@@ -501,7 +501,7 @@ Public Class ConsolaTests
         Assert.Equal("", Valor("select table_name from information_schema.tables where table_schema = 'hst_tellatra' and table_name like 't_40-9%'"))
     End Sub
 
-    ' ---- job 6: operator change and the console's menu ----
+    ' ---- operator change and the console's menu ----
 
     <Fact>
     Public Sub CambioDeOperadorRegistraYVuelveAlIngreso()
