@@ -19,9 +19,9 @@ Public Class Frm_Siglas
             Me.ComboBox1.Items.Add("")
             Dim rs3_cb As New ADODB.Recordset
             If Val(Frmmon.Label12.Text) > 0 Then
-                rs3_cb.Open("select cuenta, nombre from cliente  where estacion = " & Val(Frmmon.Label12.Text) & " order by nombre asc", dbs, 2, 1)
+                rs3_cb.Open("select cuenta, nombre from cliente  where estacion = " & Val(Frmmon.Label12.Text) & " order by nombre asc", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             Else
-                rs3_cb.Open("select cuenta, nombre from cliente order by nombre asc", dbs, 2, 1)
+                rs3_cb.Open("select cuenta, nombre from cliente order by nombre asc", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             End If
             Do While Not rs3_cb.EOF = True
                 Me.ComboBox1.Items.Add(rs3_cb.Fields("nombre").Value.ToString & " - " & rs3_cb.Fields("cuenta").Value.ToString)
@@ -88,15 +88,15 @@ Public Class Frm_Siglas
             Dim rs3_lv1 As New ADODB.Recordset
             If cliente <> "" Then
                 If Val(Frmmon.Label12.Text) > 0 Then
-                    rs3_lv1.Open("select * from siglas where estacion = " & Val(Frmmon.Label12.Text) & " and cuenta_mst = '" & Replace(cliente, "'", "''") & "' order by cuenta_mst asc", dbs_vigilancia, 2, 1)
+                    rs3_lv1.Open("select * from siglas where estacion = " & Val(Frmmon.Label12.Text) & " and cuenta_mst = '" & Replace(cliente, "'", "''") & "' order by cuenta_mst asc", dbs_vigilancia, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 Else
-                    rs3_lv1.Open("select * from siglas where cuenta_mst = '" & Replace(cliente, "'", "''") & "' order by cuenta_mst asc", dbs_vigilancia, 2, 1)
+                    rs3_lv1.Open("select * from siglas where cuenta_mst = '" & Replace(cliente, "'", "''") & "' order by cuenta_mst asc", dbs_vigilancia, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 End If
             Else
                 If Val(Frmmon.Label12.Text) > 0 Then
-                    rs3_lv1.Open("select * from siglas where estacion = " & Val(Frmmon.Label12.Text) & " order by cuenta_mst asc", dbs_vigilancia, 2, 1)
+                    rs3_lv1.Open("select * from siglas where estacion = " & Val(Frmmon.Label12.Text) & " order by cuenta_mst asc", dbs_vigilancia, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 Else
-                    rs3_lv1.Open("select * from siglas order by cuenta_mst asc", dbs_vigilancia, 2, 1)
+                    rs3_lv1.Open("select * from siglas order by cuenta_mst asc", dbs_vigilancia, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 End If
             End If
             Do While Not rs3_lv1.EOF = True
@@ -128,7 +128,7 @@ Public Class Frm_Siglas
                     If indi_emp = 0 Then
                         ' The duplicate check covers the whole siglas table, across all clients
                         ' and stations. It runs only in insert mode.
-                        rs1_btngr.Open("select sigla from siglas where sigla = '" & Replace(Me.TextBox1.Text, "'", "''") & "'", dbs_vigilancia, 2, 1)
+                        rs1_btngr.Open("select sigla from siglas where sigla = '" & Replace(Me.TextBox1.Text, "'", "''") & "'", dbs_vigilancia, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                         If rs1_btngr.EOF = False Then
 
                             If idioma = "English" Then
@@ -153,7 +153,7 @@ Public Class Frm_Siglas
 
                     ElseIf indi_emp > 0 Then
 
-                        rs1_btngr.Open("select id from siglas where id = " & indi_emp, dbs_vigilancia, 2, 1)
+                        rs1_btngr.Open("select id from siglas where id = " & indi_emp, dbs_vigilancia, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                         If rs1_btngr.EOF = False Then
 
                             Dim respuesta As String = ""
@@ -266,7 +266,7 @@ Public Class Frm_Siglas
             If Me.ListView1.Items.Count > 0 Then
                 If Me.ListView1.SelectedItems.Count > 0 Then
                     Dim rs_3op As New ADODB.Recordset
-                    rs_3op.Open("select * from siglas where id = " & Val(Me.ListView1.FocusedItem.SubItems(2).Text), dbs_vigilancia, 2, 1)
+                    rs_3op.Open("select * from siglas where id = " & Val(Me.ListView1.FocusedItem.SubItems(2).Text), dbs_vigilancia, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If rs_3op.EOF = False Then
                         Me.TextBox1.Text = rs_3op.Fields("sigla").Value.ToString
                         ' On a DropDownList, setting Text selects the item with matching text.

@@ -43,7 +43,7 @@ Public Class Frm_mantenimiento_list
             Dim rs As New ADODB.Recordset
             With rs
                 ' The ADO constants are 2 = adOpenDynamic and 1 = adLockReadOnly.
-                .Open("select * from registros " & busqueda & " order by id desc limit 100", dbs_mantenimiento, 2, 1)
+                .Open("select * from registros " & busqueda & " order by id desc limit 100", dbs_mantenimiento, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 Do While Not .EOF
                     ' The item text fills the first column (account).
                     With Me.ListView1.Items.Add(.Fields("cuenta").Value.ToString)
@@ -140,9 +140,9 @@ Public Class Frm_mantenimiento_list
             Dim rs As New ADODB.Recordset
             With rs
                 If var_estacion > 0 Then
-                    .Open("select cuenta,nombre from cliente where estacion = '" & var_estacion & "' order by nombre asc", dbs, 2, 1)
+                    .Open("select cuenta,nombre from cliente where estacion = '" & var_estacion & "' order by nombre asc", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 Else
-                    .Open("select cuenta,nombre from cliente order by nombre asc", dbs, 2, 1)
+                    .Open("select cuenta,nombre from cliente order by nombre asc", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 End If
                 Do While Not .EOF
                     ' Entries have the form "name - account". Other handlers depend on this
@@ -184,7 +184,7 @@ Public Class Frm_mantenimiento_list
                 Dim rs As New ADODB.Recordset
                 With rs
                     ' The new record's id is the highest id, taken from the last row of the ids in order.
-                    .Open("select id from registros order by id", dbs_mantenimiento, 2, 1)
+                    .Open("select id from registros order by id", dbs_mantenimiento, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not .EOF Then
                         .MoveLast()
                         Frm_mantenimiento.carga_estado(Val(.Fields("id").Value.ToString))
@@ -194,7 +194,7 @@ Public Class Frm_mantenimiento_list
                             ' the maintenance `zonas` table. Setting `id_cli` to the new visit id
                             ' ties each copy to that visit. `correccion`, `prueba_r` and
                             ' `prueba_v` are left NULL.
-                            .Open("select * from zonas where cuenta_mst = '" & Replace(cuenta_mant, "'", "''") & "'", dbs, 2, 1)
+                            .Open("select * from zonas where cuenta_mst = '" & Replace(cuenta_mant, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                             Do While Not .EOF
                                 dbs_mantenimiento.Execute("insert into zonas (zona,cuenta_mst,num_part,descripcion,id_cli) values ('" & Replace(.Fields("zona").Value.ToString, "'", "''") & "','" & Replace(.Fields("cuenta_mst").Value.ToString, "'", "''") & "','" & Replace(.Fields("num_part").Value.ToString, "'", "''") & "','" & Replace(.Fields("descripcion").Value.ToString, "'", "''") & "','" & rs.Fields("id").Value.ToString & "')")
                                 .MoveNext()

@@ -22,14 +22,14 @@ Partial Public Class frm_opclient
                 Select Case True
                     Case (ComboBox2.Text = "") And (ComboBox1.Text <> "")
                         Dim rst_grupos As New Recordset
-                        rst_grupos.Open("select grupos1.cuenta_mst,grupos1.id_grupo,grupos.id, grupos.nombre  from grupos1, grupos  where grupos.nombre = '" & Replace(ComboBox1.Text, "'", "''") & "' and grupos.id = grupos1.id_grupo", dbs, 2, 1)
+                        rst_grupos.Open("select grupos1.cuenta_mst,grupos1.id_grupo,grupos.id, grupos.nombre  from grupos1, grupos  where grupos.nombre = '" & Replace(ComboBox1.Text, "'", "''") & "' and grupos.id = grupos1.id_grupo", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                         Do Until rst_grupos.EOF()
                             rst_clientes.Requery()
                             rst_clientes.Filter = "cuenta = '" & rst_grupos("cuenta_mst").Value.ToString & "'"
                             Do Until rst_clientes.EOF()
 
                                 Dim rst_telegram As New Recordset
-                                rst_telegram.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, 2, 1)
+                                rst_telegram.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                                 Do Until rst_telegram.EOF()
                                     lRow = tbl.NewRow()
                                     lRow("cuenta_mst") = rst_clientes("cuenta").Value.ToString
@@ -56,7 +56,7 @@ Partial Public Class frm_opclient
                         rst_clientes.Requery()
                         Do Until rst_clientes.EOF()
                             Dim rst_telegram As New Recordset
-                            rst_telegram.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, 2, 1)
+                            rst_telegram.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                             Do Until rst_telegram.EOF()
                                 lRow = tbl.NewRow()
                                 lRow("cuenta_mst") = rst_clientes("cuenta").Value.ToString
@@ -81,7 +81,7 @@ Partial Public Class frm_opclient
                         rst_clientes.Filter = "cuenta = '" & Strings.Right(ComboBox2.Text, 4) & "'"
                         Do Until rst_clientes.EOF()
                             Dim rst_telegram As New Recordset
-                            rst_telegram.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, 2, 1)
+                            rst_telegram.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                             Do Until rst_telegram.EOF()
                                 lRow = tbl.NewRow()
 
@@ -117,14 +117,14 @@ Partial Public Class frm_opclient
                 Select Case True
                     Case (ComboBox2.Text = "") And (ComboBox1.Text <> "")
                         Dim rst_grupos As New Recordset
-                        rst_grupos.Open("select grupos1.cuenta_mst,grupos1.id_grupo,grupos.id, grupos.nombre  from grupos1, grupos  where grupos.nombre = '" & Replace(ComboBox1.Text, "'", "''") & "' and grupos.id = grupos1.id_grupo", dbs, 2, 1)
+                        rst_grupos.Open("select grupos1.cuenta_mst,grupos1.id_grupo,grupos.id, grupos.nombre  from grupos1, grupos  where grupos.nombre = '" & Replace(ComboBox1.Text, "'", "''") & "' and grupos.id = grupos1.id_grupo", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                         Do Until rst_grupos.EOF()
                             rst_clientes.Requery()
                             rst_clientes.Filter = "cuenta = '" & rst_grupos("cuenta_mst").Value.ToString & "'"
                             Do Until rst_clientes.EOF()
 
                                 Dim rst_telegram2 As New Recordset
-                                rst_telegram2.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, 2, 1)
+                                rst_telegram2.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                                 Do Until rst_telegram2.EOF()
                                     With rst_telegram
                                         .AddNew()
@@ -152,7 +152,7 @@ Partial Public Class frm_opclient
                         rst_clientes.Requery()
                         Do Until rst_clientes.EOF()
                             Dim rst_telegram2 As New Recordset
-                            rst_telegram2.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, 2, 1)
+                            rst_telegram2.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                             Do Until rst_telegram2.EOF()
                                 With rst_telegram
                                     .AddNew()
@@ -178,7 +178,7 @@ Partial Public Class frm_opclient
                         rst_clientes.Filter = "cuenta = '" & Strings.Right(ComboBox2.Text, 4) & "'"
                         Do Until rst_clientes.EOF()
                             Dim rst_telegram2 As New Recordset
-                            rst_telegram2.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, 2, 1)
+                            rst_telegram2.Open("select * from whats_msj_conf where cuenta = '" & Replace(rst_clientes("cuenta").Value.ToString, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                             Do Until rst_telegram2.EOF()
                                 With rst_telegram
                                     .AddNew()
@@ -242,7 +242,7 @@ Partial Public Class frm_opclient
         Dim miembros As New List(Of String)
         If ComboBox1.Text <> "" Then
             Dim rst_grupos As New Recordset
-            rst_grupos.Open(comando_sql("select grupos1.cuenta_mst from grupos1, grupos where grupos.nombre = ? and grupos.id = grupos1.id_grupo", ComboBox1.Text), , 2, 1)
+            rst_grupos.Open(comando_sql("select grupos1.cuenta_mst from grupos1, grupos where grupos.nombre = ? and grupos.id = grupos1.id_grupo", ComboBox1.Text), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             Do Until rst_grupos.EOF()
                 miembros.Add(rst_grupos("cuenta_mst").Value.ToString)
                 rst_grupos.MoveNext()
@@ -271,7 +271,7 @@ Partial Public Class frm_opclient
     ''' </summary>
     Private Sub llena_tabla(ByVal dt As DataTable, ByVal sql As String, ByVal ParamArray valores() As String)
         Dim rst As New Recordset
-        rst.Open(comando_sql(sql, valores), , 2, 1)
+        rst.Open(comando_sql(sql, valores), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
         Do Until rst.EOF()
             Dim fila As DataRow = dt.NewRow()
             For Each campo As Field In rst.Fields
@@ -415,7 +415,7 @@ Partial Public Class frm_opclient
                 If CheckBox4.Checked Then llena_tabla(reporte.Tables("rpt_horario"), horario & " from horario where cuenta_mst = ? order by num_part", cuenta)
                 If CheckBox5.Checked Then
                     Dim rst_part As New Recordset
-                    rst_part.Open(comando_sql("select num_part, particion, nom_cuenta from particiones where cuenta_mst = ? order by num_part", cuenta), , 2, 1)
+                    rst_part.Open(comando_sql("select num_part, particion, nom_cuenta from particiones where cuenta_mst = ? order by num_part", cuenta), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     Do Until rst_part.EOF()
                         If CheckBox2.Checked Then agrega_usuario_xls(cuenta, rst_part("num_part").Value.ToString, rst_usr, rst_part("nom_cuenta").Value.ToString, rst_part("particion").Value.ToString)
                         If CheckBox3.Checked Then agrega_zone_rep_xls(cuenta, rst_part("num_part").Value.ToString, rst_zon, rst_part("nom_cuenta").Value.ToString, rst_part("particion").Value.ToString)

@@ -103,7 +103,7 @@ Public Class Frm_system
                     ' The duplicate test looks for the same name anywhere in sistemas, not only
                     ' under this account. The cursor arguments are adOpenDynamic and
                     ' adLockReadOnly.
-                    db_var.Open(comando_sql("select equipo from sistemas where equipo = ?", TextBox1.Text), , 2, 1)
+                    db_var.Open(comando_sql("select equipo from sistemas where equipo = ?", TextBox1.Text), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not db_var.EOF Then
                         If Module1.idioma = "English" Then
                             MsgBox("System Already Exists", MsgBoxStyle.Exclamation)
@@ -157,7 +157,7 @@ Public Class Frm_system
         Try
             ListView1.Items.Clear()
             Dim db_var As New ADODB.Recordset
-            db_var.Open(comando_sql("select cuenta_mst,equipo,id from sistemas where cuenta_mst = ?", Label2.Text), , 2, 1)
+            db_var.Open(comando_sql("select cuenta_mst,equipo,id from sistemas where cuenta_mst = ?", Label2.Text), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             While Not db_var.EOF
                 ' Add(1) creates the sub-item and its text is then set to the id at once; the
                 ' list's ascending sort orders the rows by name.
@@ -278,7 +278,7 @@ Public Class Frm_system
                     Dim db_var As New ADODB.Recordset
                     ' The id is passed as text, so comando_sql binds it as a string parameter,
                     ' while the delete below converts it with CDbl and binds a number.
-                    db_var.Open(comando_sql("select id_sistema from dispositivos where id_sistema = ?", Me.ListView1.FocusedItem.SubItems.Item(1).Text), , 2, 1)
+                    db_var.Open(comando_sql("select id_sistema from dispositivos where id_sistema = ?", Me.ListView1.FocusedItem.SubItems.Item(1).Text), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     ' Any device still linked to this system stops the delete before the user is
                     ' asked to confirm.
                     If Not db_var.EOF Then

@@ -52,7 +52,7 @@ Partial Public Class Frmmon
                 ' Column 2 of the focused row is the account and column 5 the partition number.
                 ' Each single quote is doubled so an apostrophe cannot end the SQL string literal.
                 ' 2 and 1 are the ADODB dynamic cursor and read-only lock.
-                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, 2, 1)
+                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 ' Unlike the other actions, history still opens when no partition row exists,
                 ' using "NO ENCONTRADO" as the name and partition.
                 If matrix.EOF Then
@@ -72,14 +72,14 @@ Partial Public Class Frmmon
                 End If
 
             Case mi4
-                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, 2, 1)
+                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 If matrix.EOF = False Then
                     frm_dat_ev.usuarios(ListView1.FocusedItem.SubItems(2).Text, ListView1.FocusedItem.SubItems(5).Text, matrix.Fields("nom_cuenta").Value.ToString(), matrix.Fields("particion").Value.ToString, 0)
                     frm_dat_ev.ShowDialog()
                 End If
                 matrix.Close()
             Case mi5
-                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, 2, 1)
+                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 If matrix.EOF = False Then
 
                     frm_dat_ev.zonas(ListView1.FocusedItem.SubItems(2).Text, ListView1.FocusedItem.SubItems(5).Text, matrix.Fields("nom_cuenta").Value.ToString(), matrix.Fields("particion").Value.ToString)
@@ -88,7 +88,7 @@ Partial Public Class Frmmon
                 matrix.Close()
             Case mi7
 
-                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, 2, 1)
+                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 If matrix.EOF = False Then
                     frm_dat_ev.horario(ListView1.FocusedItem.SubItems(2).Text, ListView1.FocusedItem.SubItems(5).Text, matrix.Fields("nom_cuenta").Value.ToString(), matrix.Fields("particion").Value.ToString)
                     frm_dat_ev.ShowDialog()
@@ -97,7 +97,7 @@ Partial Public Class Frmmon
             Case mi6
                 ' Photos need only the account to exist in particiones, and the image form gets
                 ' column 3 instead of the partition number.
-                matrix.Open("select cuenta_mst from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "'", dbs, 2, 1)
+                matrix.Open("select cuenta_mst from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 If matrix.EOF = False Then
                     frm_img.carga_img(ListView1.FocusedItem.SubItems(2).Text, ListView1.FocusedItem.SubItems(3).Text)
                     frm_img.ShowDialog()
@@ -105,7 +105,7 @@ Partial Public Class Frmmon
                 End If
                 matrix.Close()
             Case mi8
-                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, 2, 1)
+                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 If matrix.EOF = False Then
                     frm_dat_ev.recordatorios(ListView1.FocusedItem.SubItems(2).Text, ListView1.FocusedItem.SubItems(5).Text)
 
@@ -113,14 +113,14 @@ Partial Public Class Frmmon
                 End If
                 matrix.Close()
             Case mi9
-                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, 2, 1)
+                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 If matrix.EOF = False Then
                     ' carga_IP shows the list itself (modally) when status is False.
                     Frm_lst_IP.carga_IP(ListView1.FocusedItem.SubItems(2).Text, matrix.Fields("nom_cuenta").Value.ToString(), Boolean.Parse("False"))
                 End If
                 matrix.Close()
             Case mi10
-                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, 2, 1)
+                matrix.Open("select cuenta_mst,num_part,nom_cuenta,particion from particiones where cuenta_mst = '" & Replace(ListView1.FocusedItem.SubItems(2).Text, "'", "''") & "' and num_part = '" & Replace(ListView1.FocusedItem.SubItems(5).Text, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 If matrix.EOF = False Then
 
                     frm_dat_ev.est_part(ListView1.FocusedItem.SubItems(2).Text, ListView1.FocusedItem.SubItems(5).Text, matrix.Fields("nom_cuenta").Value.ToString(), matrix.Fields("particion").Value.ToString)

@@ -8,7 +8,7 @@ Partial Public Class Frmmon
     Private Sub CambioDeOperadorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CambioDeOperadorToolStripMenuItem.Click
         Try
             Dim num_cue As New ADODB.Recordset
-            num_cue.Open("select * from particiones where cuenta_mst = '0000'", dbs, 2, 1)
+            num_cue.Open("select * from particiones where cuenta_mst = '0000'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             ' If the master account '0000' has no partition row, the change is still logged, using
             ' account "0000", partition "001" and generic system names.
             If num_cue.EOF Then
@@ -368,7 +368,7 @@ Partial Public Class Frmmon
                         ' Only forms whose index is found in vt_pop_up are passed on. The
                         ' recordset is closed on each pass and again in the catch, so no cursor is
                         ' left open.
-                        rst2.Open("select indice_vt from vt_pop_up where indice_vt = '" & Val(Strings.Left(frm.Name, 4)) & "'", dbs, 2, 1)
+                        rst2.Open("select indice_vt from vt_pop_up where indice_vt = '" & Val(Strings.Left(frm.Name, 4)) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                         If rst2.EOF = False Then
                             Delegates_pop_up_cam.close_frm_pop_up.container_pop_up.appendtext(frm)
                         End If

@@ -198,7 +198,7 @@ Module Module1
                     ' The account and partition are bound as ? parameters through comando_sql;
                     ' because the source is a Command, the recordset takes its connection from the
                     ' command and the connection argument is left empty.
-                    RST_horario.Open(comando_sql(dbs, "select lun_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select lun_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     ' Only the first matching row is read; a value is taken only when it is
                     ' neither NULL nor an empty string, otherwise "00:00:00" stays.
                     If Not RST_horario.EOF Then
@@ -213,7 +213,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Apertura2" Then
-                    RST_horario.Open(comando_sql(dbs, "select lun_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select lun_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("lun_ap2").Value) Then
                             If Not RST_horario.Fields("lun_ap2").Value.ToString = "" Then
@@ -224,7 +224,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre1" Then
-                    RST_horario.Open(comando_sql(dbs, "select lun_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select lun_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("lun_ci1").Value) Then
                             If Not RST_horario.Fields("lun_ci1").Value.ToString = "" Then
@@ -235,7 +235,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre2" Then
-                    RST_horario.Open(comando_sql(dbs, "select lun_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select lun_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("lun_ci2").Value) Then
                             If Not RST_horario.Fields("lun_ci2").Value.ToString = "" Then
@@ -249,7 +249,7 @@ Module Module1
             ' Tuesday: same four lookups against the mar_ columns.
             Case 2
                 If campo = "Apertura1" Then
-                    RST_horario.Open(comando_sql(dbs, "select mar_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select mar_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("mar_ap1").Value) Then
                             If Not RST_horario.Fields("mar_ap1").Value.ToString = "" Then
@@ -260,7 +260,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Apertura2" Then
-                    RST_horario.Open(comando_sql(dbs, "select mar_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select mar_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("mar_ap2").Value) Then
                             If Not RST_horario.Fields("mar_ap2").Value.ToString = "" Then
@@ -271,7 +271,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre1" Then
-                    RST_horario.Open(comando_sql(dbs, "select mar_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select mar_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("mar_ci1").Value) Then
                             If Not RST_horario.Fields("mar_ci1").Value.ToString = "" Then
@@ -282,7 +282,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre2" Then
-                    RST_horario.Open(comando_sql(dbs, "select mar_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select mar_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("mar_ci2").Value) Then
                             If Not RST_horario.Fields("mar_ci2").Value.ToString = "" Then
@@ -296,7 +296,7 @@ Module Module1
             ' Wednesday: mie_ columns.
             Case 3
                 If campo = "Apertura1" Then
-                    RST_horario.Open(comando_sql(dbs, "select mie_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select mie_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("mie_ap1").Value) Then
                             If Not RST_horario.Fields("mie_ap1").Value.ToString = "" Then
@@ -307,7 +307,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Apertura2" Then
-                    RST_horario.Open(comando_sql(dbs, "select mie_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select mie_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("mie_ap2").Value) Then
                             If Not RST_horario.Fields("mie_ap2").Value.ToString = "" Then
@@ -318,7 +318,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre1" Then
-                    RST_horario.Open(comando_sql(dbs, "select mie_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select mie_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("mie_ci1").Value) Then
                             If Not RST_horario.Fields("mie_ci1").Value.ToString = "" Then
@@ -329,7 +329,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre2" Then
-                    RST_horario.Open(comando_sql(dbs, "select mie_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select mie_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("mie_ci2").Value) Then
                             If Not RST_horario.Fields("mie_ci2").Value.ToString = "" Then
@@ -343,7 +343,7 @@ Module Module1
             ' Thursday: jue_ columns.
             Case 4
                 If campo = "Apertura1" Then
-                    RST_horario.Open(comando_sql(dbs, "select jue_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select jue_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("jue_ap1").Value) Then
                             If Not RST_horario.Fields("jue_ap1").Value.ToString = "" Then
@@ -354,7 +354,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Apertura2" Then
-                    RST_horario.Open(comando_sql(dbs, "select jue_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select jue_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("jue_ap2").Value) Then
                             If Not RST_horario.Fields("jue_ap2").Value.ToString = "" Then
@@ -365,7 +365,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre1" Then
-                    RST_horario.Open(comando_sql(dbs, "select jue_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select jue_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("jue_ci1").Value) Then
                             If Not RST_horario.Fields("jue_ci1").Value.ToString = "" Then
@@ -376,7 +376,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre2" Then
-                    RST_horario.Open(comando_sql(dbs, "select jue_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select jue_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("jue_ci2").Value) Then
                             If Not RST_horario.Fields("jue_ci2").Value.ToString = "" Then
@@ -390,7 +390,7 @@ Module Module1
             ' Friday: vie_ columns.
             Case 5
                 If campo = "Apertura1" Then
-                    RST_horario.Open(comando_sql(dbs, "select vie_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select vie_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("vie_ap1").Value) Then
                             If Not RST_horario.Fields("vie_ap1").Value.ToString = "" Then
@@ -401,7 +401,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Apertura2" Then
-                    RST_horario.Open(comando_sql(dbs, "select vie_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select vie_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("vie_ap2").Value) Then
                             If Not RST_horario.Fields("vie_ap2").Value.ToString = "" Then
@@ -412,7 +412,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre1" Then
-                    RST_horario.Open(comando_sql(dbs, "select vie_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select vie_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("vie_ci1").Value) Then
                             If Not RST_horario.Fields("vie_ci1").Value.ToString = "" Then
@@ -423,7 +423,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre2" Then
-                    RST_horario.Open(comando_sql(dbs, "select vie_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select vie_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("vie_ci2").Value) Then
                             If Not RST_horario.Fields("vie_ci2").Value.ToString = "" Then
@@ -437,7 +437,7 @@ Module Module1
             ' Saturday: sab_ columns.
             Case 6
                 If campo = "Apertura1" Then
-                    RST_horario.Open(comando_sql(dbs, "select sab_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select sab_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("sab_ap1").Value) Then
                             If Not RST_horario.Fields("sab_ap1").Value.ToString = "" Then
@@ -448,7 +448,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Apertura2" Then
-                    RST_horario.Open(comando_sql(dbs, "select sab_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select sab_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("sab_ap2").Value) Then
                             If Not RST_horario.Fields("sab_ap2").Value.ToString = "" Then
@@ -459,7 +459,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre1" Then
-                    RST_horario.Open(comando_sql(dbs, "select sab_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select sab_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("sab_ci1").Value) Then
                             If Not RST_horario.Fields("sab_ci1").Value.ToString = "" Then
@@ -470,7 +470,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre2" Then
-                    RST_horario.Open(comando_sql(dbs, "select sab_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select sab_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("sab_ci2").Value) Then
                             If Not RST_horario.Fields("sab_ci2").Value.ToString = "" Then
@@ -484,7 +484,7 @@ Module Module1
             ' Sunday, the last day because the week starts on Monday: dom_ columns.
             Case 7
                 If campo = "Apertura1" Then
-                    RST_horario.Open(comando_sql(dbs, "select dom_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select dom_ap1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("dom_ap1").Value) Then
                             If Not RST_horario.Fields("dom_ap1").Value.ToString = "" Then
@@ -495,7 +495,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Apertura2" Then
-                    RST_horario.Open(comando_sql(dbs, "select dom_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select dom_ap2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("dom_ap2").Value) Then
                             If Not RST_horario.Fields("dom_ap2").Value.ToString = "" Then
@@ -506,7 +506,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre1" Then
-                    RST_horario.Open(comando_sql(dbs, "select dom_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select dom_ci1,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("dom_ci1").Value) Then
                             If Not RST_horario.Fields("dom_ci1").Value.ToString = "" Then
@@ -517,7 +517,7 @@ Module Module1
                     RST_horario.Close()
                     RST_horario = Nothing
                 ElseIf campo = "Cierre2" Then
-                    RST_horario.Open(comando_sql(dbs, "select dom_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , 2, 1)
+                    RST_horario.Open(comando_sql(dbs, "select dom_ci2,cuenta_mst,num_part from horario where cuenta_mst = ? and num_part = ?", cuenta_mst, num_part), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not RST_horario.EOF Then
                         If Not IsDBNull(RST_horario.Fields("dom_ci2").Value) Then
                             If Not RST_horario.Fields("dom_ci2").Value.ToString = "" Then
@@ -589,7 +589,7 @@ Module Module1
             dt = myds.Tables("logo_tellatra")
 
             ' Only the first enabled row is used; further enabled rows are ignored.
-            rst_data.open("select * from logo_tellatra where enable = 'True'",conexion,2,3)
+            rst_data.open("select * from logo_tellatra where enable = 'True'",conexion,ADODB.CursorTypeEnum.adOpenDynamic,ADODB.LockTypeEnum.adLockOptimistic)
                 If Not rst_data.EOF Then
                     ' A NULL logo leaves dt untouched but still leads to a True result.
                     If Not IsDBNull(rst_data.Fields("logo").Value) Then
@@ -732,26 +732,26 @@ Module Module1
             rst99 = New ADODB.Recordset
             rst108 = New ADODB.Recordset
             '----------------------------------------
-            rst_est.Open("select * from estaciones", dbs, 2, 3)
+            rst_est.Open("select * from estaciones", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             ' Each table is loaded in full through dbs, including rst_est on estaciones just
             ' before; order matters because a failure stops every Open after it.
-            rst1.Open("select * from apertura", dbs, 2, 3)
-            rst4.Open("select * from autotest", dbs, 2, 3)
-            rst5.Open("select * from cierre", dbs, 2, 3)
-            rst6.Open("select * from ciudad", dbs, 2, 3)
-            rst7.Open("select * from cliente", dbs, 2, 3)
-            rst9.Open("select * from grupos", dbs, 2, 3)
-            rst10.Open("select * from horario", dbs, 2, 3)
-            rst12.Open("select * from particiones", dbs, 2, 3)
-            rst18.Open("select * from registro", dbs, 2, 3)
-            rst19.Open("select * from tablas", dbs, 2, 3)
+            rst1.Open("select * from apertura", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst4.Open("select * from autotest", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst5.Open("select * from cierre", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst6.Open("select * from ciudad", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst7.Open("select * from cliente", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst9.Open("select * from grupos", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst10.Open("select * from horario", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst12.Open("select * from particiones", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst18.Open("select * from registro", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst19.Open("select * from tablas", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             ' MySQL LIMIT 0,300 means offset 0 and at most 300 rows; three separate recordsets
             ' hold this same slice of temporales.
-            rst20.Open("select * from temporales limit 0,300", dbs, 2, 3)
-            rst97.Open("select * from temporales limit 0,300", dbs, 2, 3)
-            rst96.Open("select * from temporales limit 0,300", dbs, 2, 3)
-            rst21.Open("select * from tipos", dbs, 2, 3)
-            rst23.Open("select * from deshabilitada", dbs, 2, 3)
+            rst20.Open("select * from temporales limit 0,300", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst97.Open("select * from temporales limit 0,300", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst96.Open("select * from temporales limit 0,300", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst21.Open("select * from tipos", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            rst23.Open("select * from deshabilitada", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
         ' Normal exit, so the error label below runs only after a failure.
         Exit Sub
@@ -1424,7 +1424,7 @@ Module Module1
         Dim RSt_Data As New Recordset
         ' Only the first row of sms_conf is read; it holds the settings for all four ports in
         ' numbered columns.
-        RSt_Data.Open("select * from sms_conf",dbs,2,1)
+        RSt_Data.Open("select * from sms_conf",dbs,ADODB.CursorTypeEnum.adOpenDynamic,ADODB.LockTypeEnum.adLockReadOnly)
         Try
         ' With no configuration row nothing is queued and the recordset is still closed.
         If Not rst_data.EOF Then
@@ -1667,7 +1667,7 @@ Module Module1
         Try
             ' The account is bound as a parameter, so it is matched exactly as given, spaces
             ' included.
-            rst_des.Open(comando_sql(dbs, "select cuenta_mst from deshabilitada where cuenta_mst = ?", cuenta_mst), , 2, 1)
+            rst_des.Open(comando_sql(dbs, "select cuenta_mst from deshabilitada where cuenta_mst = ?", cuenta_mst), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
 
             If Not rst_des.EOF Then
                 rst_des.Close()
@@ -1985,7 +1985,7 @@ Module Module1
             ' because DBNull.ToString returns "".
             Dim rst_cl As New ADODB.Recordset
             Dim cent_cost As String = ""
-            rst_cl.Open(comando_sql(dbs, "select cuenta,cent_cost from cliente where cuenta = ?", cuenta), , 2, 1)
+            rst_cl.Open(comando_sql(dbs, "select cuenta,cent_cost from cliente where cuenta = ?", cuenta), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rst_cl.EOF Then
                 cent_cost = rst_cl.Fields("cent_cost").Value.ToString()
             End If
@@ -2186,7 +2186,7 @@ Module Module1
             Dim cent_cost As String = ""
             ' Centro de costos lookup on dbs, matched on the account after its spaces were
             ' removed.
-            rst_cl.Open(comando_sql(dbs, "select cuenta,cent_cost from cliente where cuenta = ?", cuenta), , 2, 1)
+            rst_cl.Open(comando_sql(dbs, "select cuenta,cent_cost from cliente where cuenta = ?", cuenta), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rst_cl.EOF Then
                 cent_cost = rst_cl.Fields("cent_cost").Value.ToString()
             End If

@@ -125,7 +125,7 @@ Public Class frm_aplicar_horarios
                         ' Cursor type 2 and lock type 1 are adOpenDynamic and adLockReadOnly; the
                         ' recordset only tests whether the number already exists, while the write
                         ' itself goes through dbs.Execute.
-                        rst.Open("select * from emergentes where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and numero = '" & texto_sql(frm_emergentes.ListView1.FocusedItem.SubItems(1).Text) & "'", dbs, 2, 1)
+                        rst.Open("select * from emergentes where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and numero = '" & texto_sql(frm_emergentes.ListView1.FocusedItem.SubItems(1).Text) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                         If Not rst.EOF Then
                             dbs.Execute("update emergentes set numero = '" & texto_sql(frm_emergentes.ListView1.FocusedItem.SubItems(1).Text) & "', nombre = '" & texto_sql(frm_emergentes.ListView1.FocusedItem.SubItems(2).Text) & "', relacion = '" & texto_sql(frm_emergentes.ListView1.FocusedItem.SubItems(3).Text) & "', observacion = '" & texto_sql(frm_emergentes.ListView1.FocusedItem.SubItems(5).Text) & "' , prioridad = '" & texto_sql(frm_emergentes.ListView1.FocusedItem.SubItems(4).Text) & "' where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and numero = '" & texto_sql(frm_emergentes.ListView1.FocusedItem.SubItems(1).Text) & "'")
                         Else
@@ -169,7 +169,7 @@ Public Class frm_aplicar_horarios
                         rst = New ADODB.Recordset
                         ' Lock type 3 is adLockOptimistic, but the recordset is only checked for
                         ' EOF; the row is written by the statements below.
-                        rst.Open("select * from usuarios where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "' and usr = '" & texto_sql(frm_usr.ComboBox1.Text) & "'", dbs, 2, 3)
+                        rst.Open("select * from usuarios where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "' and usr = '" & texto_sql(frm_usr.ComboBox1.Text) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                         If Not rst.EOF Then
                             ' Text box order does not follow column order: TextBox3 and TextBox5
                             ' feed telefono1 and telefono2, TextBox4 and TextBox6 feed titulo1 and
@@ -219,7 +219,7 @@ Public Class frm_aplicar_horarios
                 For i As Integer = 0 To ListView1.Items.Count - 1
                     If ListView1.Items(i).Checked Then
                         rst = New ADODB.Recordset
-                        rst.Open("select * from zonas where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "' and zona = '" & texto_sql(frm_zonas.ComboBox1.Text) & "'", dbs, 2, 3)
+                        rst.Open("select * from zonas where cuenta_mst = '" & texto_sql(ListView1.Items(i).Text) & "' and num_part = '" & texto_sql(ListView1.Items(i).SubItems(2).Text) & "' and zona = '" & texto_sql(frm_zonas.ComboBox1.Text) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                         If Not rst.EOF Then
                             ' inactiva is stored as the Boolean's text, True or False, in both the
                             ' update and the insert.
@@ -393,7 +393,7 @@ Public Class frm_aplicar_horarios
             Me.ListView1.Items.Clear()
             If var_estacion = 0 Then
                 rst_part = New ADODB.Recordset
-                rst_part.Open("select num_part, particion, cuenta_mst, nom_cuenta from particiones", dbs, 2, 1)
+                rst_part.Open("select num_part, particion, cuenta_mst, nom_cuenta from particiones", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 While Not rst_part.EOF
                     ' The number passed to SubItems.Add is only initial text that the following
                     ' .Text overwrites; the subitem's position comes from the order of the Add
@@ -410,10 +410,10 @@ Public Class frm_aplicar_horarios
             Else
                 ' var_estacion is placed in the SQL without quotes; each matching account then
                 ' gets its own partition query below.
-                rst_cuenta.Open("select cuenta, estacion from cliente where estacion = " & var_estacion, dbs, 2, 1)
+                rst_cuenta.Open("select cuenta, estacion from cliente where estacion = " & var_estacion, dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 While Not rst_cuenta.EOF
                     rst_part = New ADODB.Recordset
-                    rst_part.Open("select num_part, particion, cuenta_mst, nom_cuenta from particiones where cuenta_mst = '" & texto_sql(rst_cuenta.Fields("cuenta").Value.ToString) & "'", dbs, 2, 1)
+                    rst_part.Open("select num_part, particion, cuenta_mst, nom_cuenta from particiones where cuenta_mst = '" & texto_sql(rst_cuenta.Fields("cuenta").Value.ToString) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                     While Not rst_part.EOF
                         With ListView1.Items.Add(rst_part.Fields("cuenta_mst").Value.ToString)
                             .SubItems.Add(1).Text = rst_part.Fields("nom_cuenta").Value.ToString

@@ -61,7 +61,7 @@ Public Class frm_cam_list
                     ' valid varchar parameter: Nothing gives length 0, size 1 and value "".
                     cmd.Parameters.Append(cmd.CreateParameter("cuenta_mst", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, Math.Max(1, Len(cuenta_mst)), If(cuenta_mst, "")))
                     ' In ADO, 2 is adOpenDynamic and 3 is adLockOptimistic.
-                    tabla1.Open(cmd, , 2, 3)
+                    tabla1.Open(cmd, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                     While (Not tabla1.EOF)
                         ' Columns go fecha, hora, file_ubic, id, matching ColumnHeader1 to 4; the
                         ' numbers passed to SubItems.Add are only starting text, replaced on the

@@ -331,7 +331,7 @@ Partial Public Class frm_client
             ComboBox3_SelectedIndexChanged(ComboBox3, Nothing)
             ' Cursor type 2 and lock type 3 are the ADO dynamic cursor and optimistic lock. The
             ' query only checks whether a schedule row exists for this account and partition.
-            rst83.Open("select * from horario where cuenta_mst = '" & Replace(Label1.Text, "'", "''") & "' and num_part = '" & Replace(ComboBox3.Text, "'", "''") & "'", dbs, 2, 3)
+            rst83.Open("select * from horario where cuenta_mst = '" & Replace(Label1.Text, "'", "''") & "' and num_part = '" & Replace(ComboBox3.Text, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             If rst83.EOF = True Then
                 ' A missing schedule row is created with only the key and name columns filled, so
                 ' every saved partition ends up with one row in horario.

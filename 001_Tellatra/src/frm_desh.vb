@@ -99,7 +99,7 @@ Public Class frm_desh
                 Dim rstadmi As New ADODB.Recordset
                 ' Only the first administracion row is read. If the table is empty, no email or
                 ' SMS is queued.
-                rstadmi.Open("select * from administracion", dbs, 2, 1)
+                rstadmi.Open("select * from administracion", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 If Not rstadmi.EOF Then
                     'Si el campo de correo del administrador no está vacio, se genera el msj 
                     If rstadmi.Fields("correo").Value.ToString <> "" Then
@@ -183,7 +183,7 @@ Public Class frm_desh
                             ' NOT FOUND as the partition in the history.
                             dbs.Execute("DELETE from deshabilitada where fecha = '" & sql_txt(ListView1.FocusedItem.Text) & "' and hora = '" & sql_txt(ListView1.FocusedItem.SubItems(1).Text) & "' and cuenta_mst = '" & sql_txt(ListView1.FocusedItem.SubItems(2).Text) & "'")
                             Dim rstadmi As New ADODB.Recordset
-                            rstadmi.Open("select * from administracion", dbs, 2, 1)
+                            rstadmi.Open("select * from administracion", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                             If Not rstadmi.EOF Then
                                 'Si el campo de correo del administrador no está vacio, se genera el msj 
                                 If rstadmi.Fields("correo").Value.ToString <> "" Then
@@ -255,14 +255,14 @@ Public Class frm_desh
         rst80 = New ADODB.Recordset
         ' 2 is adOpenDynamic and 3 is adLockOptimistic. rst93 stays open for the whole life of the
         ' form and is filtered per lookup.
-        rst93.Open("select * from particiones", dbs, 2, 3)
+        rst93.Open("select * from particiones", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         ' A station number above 0 limits the list to that station, and 0 shows every station. Val
         ' of non-numeric text is 0, so it also shows all stations. A negative value opens nothing,
         ' and the Requery in actualiza_lv1 then fails into its catch.
         If Val(Frmmon.Label12.Text) > 0 Then
-            rst80.Open("select * from deshabilitada where estacion = " & Frmmon.Label12.Text, dbs, 2, 3)
+            rst80.Open("select * from deshabilitada where estacion = " & Frmmon.Label12.Text, dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         ElseIf Val(Frmmon.Label12.Text) = 0 Then
-            rst80.Open("select * from deshabilitada", dbs, 2, 3)
+            rst80.Open("select * from deshabilitada", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         End If
         Call actualiza_lv1()
     End Sub

@@ -73,7 +73,7 @@ Public Class frm_device
         Try
             ListView1.Items.Clear()
             Dim rst As New ADODB.Recordset
-            rst.Open(comando_sql("select * from dispositivos where id_sistema = ? order by nombre asc", id_sistema), , 2, 1)
+            rst.Open(comando_sql("select * from dispositivos where id_sistema = ? order by nombre asc", id_sistema), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             While Not rst.EOF
                 Dim list As ListViewItem = ListView1.Items.Add(rst.Fields("nombre").Value.ToString)
                 list.SubItems.Add(1).Text = rst.Fields("marca").Value.ToString
@@ -174,7 +174,7 @@ Public Class frm_device
         Try
             If ListView1.Items.Count > 0 AndAlso ListView1.SelectedItems.Count > 0 Then
                 Dim rst As New ADODB.Recordset
-                rst.Open(comando_sql("select * from dispositivos where id = ? and id_sistema = ?", ListView1.FocusedItem.SubItems(17).Text, id_sistema), , 2, 1)
+                rst.Open(comando_sql("select * from dispositivos where id = ? and id_sistema = ?", ListView1.FocusedItem.SubItems(17).Text, id_sistema), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 If Not rst.EOF Then
                     TextBox1.Text = rst.Fields("nombre").Value.ToString
                     TextBox2.Text = rst.Fields("marca").Value.ToString

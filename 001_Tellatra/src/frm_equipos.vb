@@ -43,9 +43,9 @@ Public Class frm_equipos
             If ComboBox1.Text <> "" Then
                 ' Cursor type 2 and lock type 1 open a dynamic, read-only recordset; the account
                 ' is the last four characters of the client entry, with quotes doubled.
-                rst.Open("select lv_tmp1.cuenta_mst,lv_tmp1.id, lv_tmp2.* from sistemas as lv_tmp1 inner join dispositivos as lv_tmp2 on lv_tmp2.id_sistema = lv_tmp1.id  and lv_tmp1.cuenta_mst = '" & Microsoft.VisualBasic.Right(ComboBox2.Text, 4).Replace("'", "''") & "' and lv_tmp1.id = " & id, dbs_reg_equipos, 2, 1)
+                rst.Open("select lv_tmp1.cuenta_mst,lv_tmp1.id, lv_tmp2.* from sistemas as lv_tmp1 inner join dispositivos as lv_tmp2 on lv_tmp2.id_sistema = lv_tmp1.id  and lv_tmp1.cuenta_mst = '" & Microsoft.VisualBasic.Right(ComboBox2.Text, 4).Replace("'", "''") & "' and lv_tmp1.id = " & id, dbs_reg_equipos, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             Else
-                rst.Open("select lv_tmp1.cuenta_mst,lv_tmp1.id, lv_tmp2.* from sistemas as lv_tmp1 inner join dispositivos as lv_tmp2 on lv_tmp2.id_sistema = lv_tmp1.id  and lv_tmp1.cuenta_mst = '" & Microsoft.VisualBasic.Right(ComboBox2.Text, 4).Replace("'", "''") & "'", dbs_reg_equipos, 2, 1)
+                rst.Open("select lv_tmp1.cuenta_mst,lv_tmp1.id, lv_tmp2.* from sistemas as lv_tmp1 inner join dispositivos as lv_tmp2 on lv_tmp2.id_sistema = lv_tmp1.id  and lv_tmp1.cuenta_mst = '" & Microsoft.VisualBasic.Right(ComboBox2.Text, 4).Replace("'", "''") & "'", dbs_reg_equipos, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             End If
 
 
@@ -139,7 +139,7 @@ Public Class frm_equipos
                 ComboBox1.Items.Clear()
                 ComboBox1.Items.Add("")
                 Dim rst As New ADODB.Recordset
-                rst.Open("select cuenta_mst,equipo,id from sistemas where cuenta_mst = '" & Microsoft.VisualBasic.Right(ComboBox2.Text, 4).Replace("'", "''") & "'", dbs_reg_equipos, 2, 1)
+                rst.Open("select cuenta_mst,equipo,id from sistemas where cuenta_mst = '" & Microsoft.VisualBasic.Right(ComboBox2.Text, 4).Replace("'", "''") & "'", dbs_reg_equipos, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 While Not rst.EOF
                     ComboBox1.Items.Add(rst.Fields("equipo").Value.ToString & "(" & rst.Fields("id").Value.ToString & ")")
                     rst.MoveNext()
@@ -172,10 +172,10 @@ Public Class frm_equipos
             ' Val returns 0 for empty or non-numeric text, so in that case every client is listed;
             ' otherwise only clients whose estacion equals var_estacion are listed.
             If Val(Frmmon.Label12.Text) > 0 Then
-                rst.Open("select cuenta,nombre from cliente where estacion = " & var_estacion, dbs, 2, 1)
+                rst.Open("select cuenta,nombre from cliente where estacion = " & var_estacion, dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
 
             Else
-                rst.Open("select cuenta,nombre from cliente", dbs, 2, 1)
+                rst.Open("select cuenta,nombre from cliente", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             End If
 
 

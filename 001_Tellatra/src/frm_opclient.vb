@@ -31,7 +31,7 @@ Partial Public Class frm_opclient
             cmd.Parameters.Append(cmd.CreateParameter("cuenta_mst", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, If(cuenta_mst, "")))
             cmd.Parameters.Append(cmd.CreateParameter("num_part", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, If(num_part, "")))
             ' 2 and 3 are the ADO values adOpenDynamic and adLockOptimistic.
-            rsporg.Open(cmd, , 2, 3)
+            rsporg.Open(cmd, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             ' Only the first matching schedule row is read, even if the query returns more. With
             ' no match, nothing is added to the report.
             If Not rsporg.EOF Then
@@ -232,7 +232,7 @@ Partial Public Class frm_opclient
             cmd.CommandText = "select * from usuarios where cuenta_mst = ? and num_part = ?"
             cmd.Parameters.Append(cmd.CreateParameter("cuenta_mst", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, If(cuenta_mst, "")))
             cmd.Parameters.Append(cmd.CreateParameter("num_part", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, If(num_part, "")))
-            rsporg.Open(cmd, , 2, 3)
+            rsporg.Open(cmd, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             Do While Not rsporg.EOF
                 Try
                     With rst_user_rep
@@ -319,7 +319,7 @@ Partial Public Class frm_opclient
             cmd.CommandText = "select * from zonas where cuenta_mst = ? and num_part = ?"
             cmd.Parameters.Append(cmd.CreateParameter("cuenta_mst", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, If(cuenta_mst, "")))
             cmd.Parameters.Append(cmd.CreateParameter("num_part", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, If(num_part, "")))
-            rsporg.Open(cmd, , 2, 3)
+            rsporg.Open(cmd, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             Do While Not rsporg.EOF
                 Try
                     With rst_zone_rep

@@ -113,7 +113,7 @@ Public Class frm_rep_bit
 
                 Dim part_db As String = rst2_dbf.Fields("table_name").Value.ToString
 
-                rst1_dbf.Open("select * from " & rst2_dbf.Fields("table_name").Value.ToString, db1_dbf, 2, 1)
+                rst1_dbf.Open("select * from " & rst2_dbf.Fields("table_name").Value.ToString, db1_dbf, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
 
                 While rst1_dbf.EOF = False
 
@@ -290,7 +290,7 @@ Public Class frm_rep_bit
                     agrega_param(cmd1_mdb, fecha_final_rec)
                     agrega_param(cmd1_mdb, hora_final_rec)
                     ' 2 and 1 are adOpenDynamic and adLockReadOnly.
-                    rst1_mdb.Open(cmd1_mdb, , 2, 1)
+                    rst1_mdb.Open(cmd1_mdb, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
 
                     ' An empty result shows no message on this path. DataReport and the export are
                     ' reached only with at least one row.
@@ -398,9 +398,9 @@ Public Class frm_rep_bit
                 cmd_cli.CommandText = "select * from cliente where estacion = ?"
                 agrega_param(cmd_cli, Frmmon.Label12.Text)
                 ' Lock type 3 is adLockOptimistic.
-                rst_cli.Open(cmd_cli, , 2, 3)
+                rst_cli.Open(cmd_cli, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             ElseIf Val(Frmmon.Label12.Text) = 0 Then
-                rst_cli.Open("select * from cliente", dbs, 2, 3)
+                rst_cli.Open("select * from cliente", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             End If
 
 
@@ -418,7 +418,7 @@ Public Class frm_rep_bit
             rst_tipo = New ADODB.Recordset
             ComboBox3.Items.Clear()
             ComboBox3.Items.Add("")
-            rst_tipo.Open("select * from tipos", dbs, 2, 3)
+            rst_tipo.Open("select * from tipos", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
             While rst_tipo.EOF = False
                 ' Null and empty type names are not listed, so the empty first item remains the

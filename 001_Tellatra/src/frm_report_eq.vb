@@ -50,7 +50,7 @@ Public Class frm_report_eq
                 Dim rst As New ADODB.Recordset
                 ' Single quotes are doubled so the account text stays inside the SQL string
                 ' literal; cursor type 2 and lock type 1 are the ADO dynamic, read-only constants.
-                rst.Open("select cuenta_mst,equipo,id from sistemas where cuenta_mst = '" & Replace(Microsoft.VisualBasic.Right(ComboBox1.Text, 4), "'", "''") & "'", dbs_reg_equipos, 2, 1)
+                rst.Open("select cuenta_mst,equipo,id from sistemas where cuenta_mst = '" & Replace(Microsoft.VisualBasic.Right(ComboBox1.Text, 4), "'", "''") & "'", dbs_reg_equipos, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                 Do While Not rst.EOF
                     ' Each entry is "equipo(id)", and Button1_Click pulls the id back out from
                     ' between the last pair of parentheses.
@@ -103,9 +103,9 @@ Public Class frm_report_eq
             If Val(Frmmon.Label12.Text) > 0 Then
                 ' The station number is formatted with the invariant culture so the SQL never gets
                 ' a locale decimal separator.
-                rst.Open("select cuenta,nombre from cliente where estacion = " & Val(Frmmon.Label12.Text).ToString(System.Globalization.CultureInfo.InvariantCulture), dbs, 2, 1)
+                rst.Open("select cuenta,nombre from cliente where estacion = " & Val(Frmmon.Label12.Text).ToString(System.Globalization.CultureInfo.InvariantCulture), dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             Else
-                rst.Open("select cuenta,nombre from cliente", dbs, 2, 1)
+                rst.Open("select cuenta,nombre from cliente", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             End If
             Do While Not rst.EOF
                 ' Entries are "nombre - cuenta", which is the format the last-four-characters

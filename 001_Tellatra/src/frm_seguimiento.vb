@@ -101,7 +101,7 @@ Public Class frm_seguimiento
             Label9.Text = nom_cuenta
             TextBox1.Text = ""
             ' Single quotes in the account code are doubled to keep the literal intact.
-            rst_seguimiento.Open("select * from seguimiento where cuenta_mst = '" & Replace(cuenta_mst, "'", "''") & "'", dbs, 2, 3)
+            rst_seguimiento.Open("select * from seguimiento where cuenta_mst = '" & Replace(cuenta_mst, "'", "''") & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             actualiza_lv1()
         Catch ex As Exception
             Err.Clear()

@@ -49,7 +49,7 @@ Public Class frm_whats
         ListView1.Items.Clear()
         ' Cursor type 2 is adOpenDynamic and lock type 1 is adLockReadOnly, and every Open in this
         ' form uses the same pair.
-        rst_sms.Open(comando_sql("select * from whats_msj_conf where cuenta = ?", cuenta), , 2, 1)
+        rst_sms.Open(comando_sql("select * from whats_msj_conf where cuenta = ?", cuenta), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
         Do While rst_sms.EOF = False
             ' Column 0 keeps the row id, which Button2 and the type links use as id_sms.
             Dim sbit As ListViewItem = ListView1.Items.Add(rst_sms.Fields("id").Value.ToString)
@@ -215,7 +215,7 @@ Public Class frm_whats
                         If ListView2.Items.Count > 0 Then
                             If ListView2.Items(e.Index).Checked = False Then
                                 rst_tipos_whats = New Recordset
-                                rst_tipos_whats.Open(comando_sql("select * from whats_msj_tipo where id_sms = ? and cuenta = ? and tipo = ?", ListView1.FocusedItem.Text, Label1.Text, ListView2.Items(e.Index).Text), , 2, 1)
+                                rst_tipos_whats.Open(comando_sql("select * from whats_msj_tipo where id_sms = ? and cuenta = ? and tipo = ?", ListView1.FocusedItem.Text, Label1.Text, ListView2.Items(e.Index).Text), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                                 If rst_tipos_whats.EOF = True Then
                                     comando_sql("insert into whats_msj_tipo(cuenta,id_sms,tipo) values (?,?,?)", Label1.Text, ListView1.FocusedItem.Text, ListView2.Items(e.Index).Text).Execute()
                                 End If
@@ -247,7 +247,7 @@ Public Class frm_whats
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         Try
             Dim rst_conf As New Recordset
-            rst_conf.Open(comando_sql("select * from whats_msj_conf where id = ? and cuenta = ?", ListView1.FocusedItem.Text, Label1.Text), , 2, 1)
+            rst_conf.Open(comando_sql("select * from whats_msj_conf where id = ? and cuenta = ?", ListView1.FocusedItem.Text, Label1.Text), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             If rst_conf.EOF = False Then
                 If IsDBNull(rst_conf.Fields("send_telegram").Value) = False Then
                     If rst_conf.Fields("send_telegram").Value.ToString <> "" Then
@@ -282,10 +282,10 @@ Public Class frm_whats
     Private Sub actualiza_lv2(ByVal cuenta As String, ByVal id_sms As Long)
         Try
             rst_tipos_whats = New Recordset
-            rst_tipos_whats.Open(comando_sql("select * from whats_msj_tipo where id_sms = ? and cuenta = ?", ListView1.FocusedItem.Text, Label1.Text), , 2, 1)
+            rst_tipos_whats.Open(comando_sql("select * from whats_msj_tipo where id_sms = ? and cuenta = ?", ListView1.FocusedItem.Text, Label1.Text), , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             ListView2.Items.Clear()
             rst_tipos = New Recordset
-            rst_tipos.Open("select * from tipos order by nombre asc", dbs, 2, 1)
+            rst_tipos.Open("select * from tipos order by nombre asc", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             Do While rst_tipos.EOF = False
                 ListView2.Items.Add(rst_tipos.Fields("nombre").Value.ToString)
                 ' Requery runs the query again and starts from the first record; without it, the

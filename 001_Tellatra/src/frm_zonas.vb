@@ -47,7 +47,7 @@ Public Class frm_zonas
             TextBox1.Text = ""
             ' 2 and 3 are the ADODB dynamic cursor and optimistic lock values; only rows matching
             ' both keys are listed.
-            rst67.Open("select zona,num_part from zonas where cuenta_mst = '" & texto_sql(cuenta_zn) & "' and num_part = '" & texto_sql(num_part_zn) & "'", dbs, 2, 3)
+            rst67.Open("select zona,num_part from zonas where cuenta_mst = '" & texto_sql(cuenta_zn) & "' and num_part = '" & texto_sql(num_part_zn) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             While rst67.EOF = False
                 ' Null or empty zone values are skipped, so they never appear as blank entries in
                 ' the list.
@@ -114,7 +114,7 @@ Public Class frm_zonas
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         Try
-            rst67.Open("select * from zonas where cuenta_mst = '" & texto_sql(cuenta_zn) & "' and num_part = '" & texto_sql(num_part_zn) & "' and zona = '" & texto_sql(ComboBox1.Text) & "'", dbs, 2, 3)
+            rst67.Open("select * from zonas where cuenta_mst = '" & texto_sql(cuenta_zn) & "' and num_part = '" & texto_sql(num_part_zn) & "' and zona = '" & texto_sql(ComboBox1.Text) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             If rst67.EOF = False Then
                 TextBox1.Text = rst67.Fields("descripcion").Value.ToString
                 If Not IsDBNull(rst67.Fields("inactiva").Value) Then
@@ -290,7 +290,7 @@ Public Class frm_zonas
                     MsgBox("Complete los Datos Requeridos para Crear la Zona")
                 End If
             Else
-                rst67.Open("select * from zonas where cuenta_mst = '" & texto_sql(cuenta_zn) & "' and num_part = '" & texto_sql(num_part_zn) & "' and zona = '" & texto_sql(ComboBox1.Text) & "'", dbs, 2, 3)
+                rst67.Open("select * from zonas where cuenta_mst = '" & texto_sql(cuenta_zn) & "' and num_part = '" & texto_sql(num_part_zn) & "' and zona = '" & texto_sql(ComboBox1.Text) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                 If rst67.EOF = False Then
                     ' inactiva is written as the text "True" or "False", which the loader turns
                     ' back into the checkbox state.
@@ -341,7 +341,7 @@ Public Class frm_zonas
         Try
             ' Frmmon.Label4 holds the operator indice. If no operator row matches, the checkbox
             ' keeps its designer state, which is disabled.
-            rst.Open("select indice,h from operador where indice = '" & texto_sql(Frmmon.Label4.Text) & "'", dbs, 2, 3)
+            rst.Open("select indice,h from operador where indice = '" & texto_sql(Frmmon.Label4.Text) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             If rst.EOF = False Then
                 If rst.Fields("h").Value.ToString = "True" Then
                     CheckBox1.Enabled = True
@@ -377,7 +377,7 @@ Public Class frm_zonas
         Try
             ' Lock type 1 opens this recordset read-only, because it is only used to test for
             ' existing rows.
-            rst04.Open("select * from zonas where cuenta_mst = '" & texto_sql(cuenta_zn) & "' and num_part = '" & texto_sql(num_part_zn) & "'", dbs, 2, 1)
+            rst04.Open("select * from zonas where cuenta_mst = '" & texto_sql(cuenta_zn) & "' and num_part = '" & texto_sql(num_part_zn) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rst04.EOF Then
                 If idioma = "English" Then
                     MsgBox("Already Exists Records", MsgBoxStyle.Critical, "Error")
@@ -428,7 +428,7 @@ Public Class frm_zonas
                         ' Reads the source rows read-only. Each row is inserted under the current
                         ' account and partition, with particion and nom_cuenta taken from
                         ' frm_client.
-                        rst05.Open("select * from zonas where cuenta_mst = '" & texto_sql(respuesta) & "' and num_part = '" & texto_sql(respuesta2) & "'", dbs, 2, 1)
+                        rst05.Open("select * from zonas where cuenta_mst = '" & texto_sql(respuesta) & "' and num_part = '" & texto_sql(respuesta2) & "'", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                         While Not rst05.EOF
                             ' A null or empty inactiva becomes "False", and null or empty URL
                             ' fields become "", so every copied row has values in these columns.

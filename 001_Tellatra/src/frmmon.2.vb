@@ -64,7 +64,7 @@ Partial Public Class Frmmon
             cmdOp.CommandText = "select indice,e,f,g from operador where indice = ?"
             ' Val returns 0 for non-numeric label text, which matches no operator.
             cmdOp.Parameters.Append(cmdOp.CreateParameter("indice", DataTypeEnum.adInteger, ParameterDirectionEnum.adParamInput, , Val(Me.Label4.Text)))
-            rs.Open(cmdOp, , 2, 3)
+            rs.Open(cmdOp, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             ' With no matching operator the menu stays empty but is still shown below.
             If rs.EOF = False Then
                 Dim rsD As New ADODB.Recordset
@@ -148,7 +148,7 @@ Partial Public Class Frmmon
         Try
             ' Cursor type 2 and lock type 3 give an updatable recordset, which the row Delete
             ' below requires.
-            rso.Open("select * from temporales_bkp", dbs, 2, 3)
+            rso.Open("select * from temporales_bkp", dbs, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             Do While rso.EOF = False
                 ins = "INSERT INTO temporales (fecha,hora,cuenta_mst,nom_cuenta,particion,tipo,prioridad,codigo,descripcion,num_part,estado,color,receptor,linea) VALUES(?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
                 Dim cmdIns As New ADODB.Command

@@ -39,7 +39,7 @@ Public Module agrega_lv
                             cmd_99.CommandText = "select * from temporales where tipo = ? and color = ? ORDER BY prioridad ASC, fecha,hora desc limit 0,300"
                             cmd_99.Parameters.Append(cmd_99.CreateParameter("tipo", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, filtrar_evento))
                             cmd_99.Parameters.Append(cmd_99.CreateParameter("color", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, estacion))
-                            rst_99.Open(cmd_99, , 2, 1)
+                            rst_99.Open(cmd_99, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                         Else
                             If omitir_evento <> "" Then
 
@@ -48,16 +48,16 @@ Public Module agrega_lv
                                 cmd_99.CommandText = "select * from temporales where tipo != ? and color = ? ORDER BY prioridad ASC, fecha,hora desc limit 0,300"
                                 cmd_99.Parameters.Append(cmd_99.CreateParameter("tipo", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, omitir_evento))
                                 cmd_99.Parameters.Append(cmd_99.CreateParameter("color", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, estacion))
-                                rst_99.Open(cmd_99, , 2, 1)
+                                rst_99.Open(cmd_99, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                             ElseIf Val(estacion) > 0 Then
 
                                 Dim cmd_99 As New ADODB.Command
                                 cmd_99.ActiveConnection = cnn_99
                                 cmd_99.CommandText = "select * from temporales where color = ? ORDER BY prioridad ASC, fecha,hora desc limit 0,300"
                                 cmd_99.Parameters.Append(cmd_99.CreateParameter("color", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, estacion))
-                                rst_99.Open(cmd_99, , 2, 1)
+                                rst_99.Open(cmd_99, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                             Else
-                                rst_99.Open("select * from temporales ORDER BY prioridad ASC limit 0,300", cnn_99, 2, 1)
+                                rst_99.Open("select * from temporales ORDER BY prioridad ASC limit 0,300", cnn_99, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
                             End If
                         End If
                         Do While rst_99.EOF = False
