@@ -24,6 +24,26 @@ Public Class ArranqueTests
         Dim marca = "aud " & Guid.NewGuid().ToString("N")
         hist_aud("12 34", "001", "MODIFICACION", marca, "comentario", "PRUEBA")
         Assert.Equal("1234", Valor("select cuenta_mst from aud_tellatra.historia where descripcion = ?", marca))
+        ' With no server answering, the audit gives up after one more try and returns.
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "arranque_" & Guid.NewGuid().ToString("N"))
+        Dim antes = Environ("appdata")
+        IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "tellatra"))
+        Try
+            Environment.SetEnvironmentVariable("appdata", carpeta)
+            Dim cn As New ADODB.Connection
+            cn.Open("Provider = Microsoft.Jet.OLEDB.4.0; data source=" & carpeta & "\tellatra\server.dll")
+            cn.Execute("create table serv_com(campo_srv VARCHAR(255) NULL,campo_usr VARCHAR(255) NULL,campo_port VARCHAR(255) NULL,lenguaje VARCHAR(255) NULL,justphone VARCHAR(10) NULL,campo_psw VARCHAR(255) NULL)")
+            cn.Execute("insert into serv_com (campo_srv, campo_usr, campo_psw, campo_port) values ('127.0.0.1', 'tellatra', 'tellatra', '1')")
+            cn.Close()
+            LlamarPrivado(New frmpass, "base_dat")
+            base_ver.Close()
+            Assert.True(Threading.Tasks.Task.Run(Sub() hist_aud("1234", "001", "MODIFICACION", marca, "", "PRUEBA")).Wait(30000))
+        Finally
+            Environment.SetEnvironmentVariable("appdata", antes)
+            LlamarPrivado(New frmpass, "base_dat")
+            base_datver()
+            IO.Directory.Delete(carpeta, True)
+        End Try
     End Sub
 
 End Class

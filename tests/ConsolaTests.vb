@@ -398,6 +398,11 @@ Public Class ConsolaTests
     ' ---- attending an event ----
 
     <Fact>
+    Public Sub ValorUsrDaCeroSiElUltimoParentesisNoTieneDigitos()
+        Assert.Equal(0, CInt(LlamarPrivado(Formas.Frmmon, "Valor_usr", "PUERTA (A)")))
+    End Sub
+
+    <Fact>
     Public Sub DobleClicAbreElEventoYAtendidoLoPasaALaHistoria()
         Operador("41", "CLAVE41", "TTTTTTTTT")
         Cuenta("4006")
@@ -498,6 +503,10 @@ Public Class ConsolaTests
         hist_dat("4009", "1", "E130", "ALARMA", "3", "ROBO", "CLIENTE 4009", "PRINCIPAL", "10:05:00", Format(Now, "dd/MM/yyyy"), "NOTA", "1", "1", "REAL", Nothing)
         Assert.Equal("4009|10:05:00|" & Format(Now, "yyyy-MM-dd") & "|NOTA|REAL|OPERADOR 49", Valor("select concat(cuenta_mst, '|', hora, '|', fecha, '|', comentario, '|', clacificar, '|', opr) from hst_tellatra.t_4009historia order by id desc"))
         Assert.False(hist_dat("40-9", "1", "E130", "ALARMA", "3", "ROBO", "X", "P", "10:05:00", Format(Now, "dd/MM/yyyy"), "", "1", "1", "", Nothing))
+        ' An event with no priority whose receptor is too long for its column is not stored, and
+        ' the failure stays inside hist_dat.
+        hist_dat("4009", "1", "E130", "ALARMA", "", "ROBO", "CLIENTE 4009", "PRINCIPAL", "10:06:00", Format(Now, "dd/MM/yyyy"), "", "123456", "1", "", Nothing)
+        Assert.Equal("0", Valor("select count(*) from hst_tellatra.t_4009historia where hora = ?", "10:06:00"))
         Assert.Equal("", Valor("select table_name from information_schema.tables where table_schema = 'hst_tellatra' and table_name like 't_40-9%'"))
     End Sub
 

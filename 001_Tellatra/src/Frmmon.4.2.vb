@@ -200,6 +200,7 @@ Salir:
             ' month: March 2024 gives "hst_32024" and November 2024 gives "hst_112024".
             Dim baseh As String = "hst_" & Format(Now(), "Myyyy")
             Dim rs As ADODB.Recordset = Nothing
+            Dim intentos As Integer = 0
 
 b:
             Try
@@ -245,9 +246,11 @@ b:
                     End If
                 End If
 
-                ' On any failure the checking connection is rebuilt and the check starts again.
-                ' There is no attempt limit, so this repeats until the check succeeds.
+                ' On a failure the checking connection is rebuilt and the check starts once more;
+                ' a second failure goes to the outer Catch.
                 base_datver()
+                intentos += 1
+                If intentos > 1 Then Throw
                 GoTo b
             End Try
 

@@ -41,6 +41,8 @@ Partial Public Class Frmmon
             End If
         Catch ex As Exception
             Err.Clear()
+            ' No digits in the last group leave sal_val empty, which reads as 0.
+            sal_val = "0"
             Return CInt(sal_val)
         Finally
             Valor_usr = CInt(sal_val)

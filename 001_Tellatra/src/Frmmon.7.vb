@@ -71,8 +71,9 @@ Partial Public Class Frmmon
             cuenta = val_cuenta(cuenta)
             gdbn = "bit_Tellatra"
 
-            ' The loop only exits after the schema query succeeds. Each failure closes base_ver,
-            ' calls base_datver to reconnect and tries again, with no limit on attempts.
+            ' A failed schema query closes base_ver, calls base_datver to reconnect and tries once
+            ' more; a second failure goes to the outer Catch.
+            Dim intentos As Integer = 0
             Do
                 Try
                     base_rs = New ADODB.Recordset
@@ -107,6 +108,8 @@ Partial Public Class Frmmon
                         End If
                     End If
                     base_datver()
+                    intentos += 1
+                    If intentos > 1 Then Throw
                 End Try
             Loop
 

@@ -956,9 +956,10 @@ Module Module1
             ' "1234".
             cuenta = val_cuenta(cuenta)
             db_name = "aud_Tellatra"
-            ' The database check repeats until one attempt gets through without throwing; there is
-            ' no attempt counter, so the method does not go on to write until base_ver can answer
+            ' A failed database check is tried once more with a rebuilt base_ver; a second failure
+            ' goes to the outer Catch, so the method does not write when base_ver cannot answer
             ' the query.
+            Dim intentos As Integer = 0
             Do 
                 Try
                     rst_data = new ADODB.Recordset
@@ -978,7 +979,7 @@ Module Module1
                     End If
                     rst_data.close()
                     rst_data =  Nothing
-                    ' Leaves the retry loop only after a check that did not throw.
+                    ' Leaves the retry loop after a check that did not throw.
                     Exit Do
                 Catch exp as Exception
                     If rst_data IsNot Nothing Then
@@ -1002,6 +1003,8 @@ Module Module1
 
                     End If
                     base_datver()
+                    intentos += 1
+                    If intentos > 1 Then Throw
                 End Try
 
 
@@ -1862,8 +1865,9 @@ Module Module1
             cuenta = val_cuenta(cuenta)
             db_name = "hst_Tellatra"
             
-            ' Same retry loop as hist_aud: repeats until the schemata lookup succeeds, rebuilding
-            ' the shared base_ver after each failure.
+            ' Same retry loop as hist_aud: a failed schemata lookup is tried once more after the
+            ' shared base_ver is rebuilt.
+            Dim intentos As Integer = 0
             Do 
                 Try
                     rst_data = new ADODB.Recordset
@@ -1898,6 +1902,8 @@ Module Module1
 
                     End If
                     base_datver()
+                    intentos += 1
+                    If intentos > 1 Then Throw
                 End Try
 
 
@@ -2022,12 +2028,11 @@ Module Module1
 
     ''' <summary>
     ''' Forwards an event that hist_dat or hist_dat_id could not store to hist_dat_id. The values
-    ''' pass through an Integer priority and DateTime time and date, so priority must convert to a
-    ''' whole number and the time and date to dates; hist_dat_id then receives them back as their
-    ''' string forms and parses them again. The retry runs once: a failure inside it does not
-    ''' call hist_dat_id again.
+    ''' pass through as the texts they were given, so a priority that is not a whole number or a
+    ''' day-first date cannot fail here; hist_dat_id parses them. The retry runs once: a failure
+    ''' inside it does not call hist_dat_id again.
     ''' </summary>
-    Private Sub re_hist_dat(cuenta As string, num_part As string, codigo As String, tipo As String, prioridad As Integer, descripcion As String, nom_cuenta As String, particion As String, hora_d As DateTime, fecha_d As DateTime, comentario As String, receptor As String, linea As String, clacificar As String)
+    Private Sub re_hist_dat(cuenta As string, num_part As string, codigo As String, tipo As String, prioridad As String, descripcion As String, nom_cuenta As String, particion As String, hora_d As String, fecha_d As String, comentario As String, receptor As String, linea As String, clacificar As String)
             If hist_reintento Then Exit Sub
             hist_reintento = True
             Try
@@ -2065,8 +2070,9 @@ Module Module1
             cuenta = val_cuenta(cuenta)
             db_name = "hst_Tellatra"
 
-            ' Until the schemata lookup succeeds, the shared base_ver is rebuilt and the check
-            ' repeated.
+            ' After a failed schemata lookup the shared base_ver is rebuilt and the check is
+            ' repeated once.
+            Dim intentos As Integer = 0
             Do 
                 Try
                     rst_data = new ADODB.Recordset
@@ -2101,6 +2107,8 @@ Module Module1
 
                     End If
                     base_datver()
+                    intentos += 1
+                    If intentos > 1 Then Throw
                 End Try
 
 

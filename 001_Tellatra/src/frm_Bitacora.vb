@@ -231,8 +231,9 @@ Public Class frm_Bitacora
         dbs_bit = New Connection
         Try
             db_name = "bit_Tellatra"
-            ' Retries until one full pass succeeds. Each failure closes rs_bit and base_ver,
-            ' reconnects through base_datver and tries again, with no limit on attempts.
+            ' A failed pass closes rs_bit and base_ver, reconnects through base_datver and tries
+            ' once more; a second failure goes to the outer Catch.
+            Dim intentos As Integer = 0
             Do While (1)
 
                 Try
@@ -279,6 +280,8 @@ Public Class frm_Bitacora
                         End If
                     End If
                     Call base_datver()
+                    intentos += 1
+                    If intentos > 1 Then Throw
 
                 End Try
             Loop
