@@ -543,6 +543,15 @@ Public Class CuentasTests
     <Fact>
     Public Sub ElEstadoDeCuentasListaParticionesAbiertasYCerradasYLasExporta()
         CuentasDeEstacion()
+        ' A group holding 5021, whose two partitions are both open and both closed.
+        Sql("delete from grupos1 where id_grupo in (select id from grupos where nombre = ?)", "GRUPO 5021")
+        Sql("delete from grupos where nombre = ?", "GRUPO 5021")
+        Sql("insert into grupos (nombre, descripcion) values (?, ?)", "GRUPO 5021", "D")
+        Sql("insert into grupos1 (id_grupo, cuenta_mst) values (?, ?)", Valor("select id from grupos where nombre = ?", "GRUPO 5021"), "5021")
+        For Each p In {"002", "003"}
+            Sql("insert into apertura (cuenta_mst, nom_cuenta, num_part, particion, apertura) values (?, ?, ?, ?, ?)", "5021", "CLIENTE 5021", p, "PARTE " & p, "1")
+            Sql("insert into cierre (cuenta_mst, nom_cuenta, num_part, particion, cierre) values (?, ?, ?, ?, ?)", "5021", "CLIENTE 5021", p, "PARTE " & p, "1")
+        Next
         Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "cuentas_estado.xls")
         IO.File.Delete(archivo)
         Dim vistas As New List(Of String)
@@ -560,13 +569,19 @@ Public Class CuentasTests
                                                 vistas.Add(Filas(ec.ListView1, "5020"))
                                             Next
                                             ec.ExportarAExcelToolStripMenuItem.PerformClick()
+                                            ec.ComboBox1.Text = "GRUPO 5021"
+                                            For Each r In {ec.RadioButton2, ec.RadioButton1}
+                                                r.Checked = True
+                                                vistas.Add(Filas(ec.ListView1, "5021"))
+                                            Next
                                             ec.Close()
                                         End Sub)
                         End Sub
             Formas.Frmmon.EstadoDeCuentasToolStripMenuItem.PerformClick()
             Assert.Empty(d.Mensajes)
         End Using
-        Assert.Equal({"5020|CLIENTE 5020|002|SEGUNDA", "5020|CLIENTE 5020|001|PRINCIPAL", "5020|CLIENTE 5020|002|SEGUNDA", "5020|CLIENTE 5020|001|PRINCIPAL"}, vistas)
+        Assert.Equal({"5020|CLIENTE 5020|002|SEGUNDA", "5020|CLIENTE 5020|001|PRINCIPAL", "5020|CLIENTE 5020|002|SEGUNDA", "5020|CLIENTE 5020|001|PRINCIPAL",
+                      "5021|CLIENTE 5021|002|PARTE 002;5021|CLIENTE 5021|003|PARTE 003", "5021|CLIENTE 5021|002|PARTE 002;5021|CLIENTE 5021|003|PARTE 003"}, vistas)
         Dim hoja = Celdas(archivo)
         Assert.Equal({"5020", "PRINCIPAL", "CLIENTE 5020", "001", "Abierto"}, hoja.Skip(hoja.IndexOf("5020")).Take(5))
     End Sub

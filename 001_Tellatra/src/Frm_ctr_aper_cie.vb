@@ -94,9 +94,8 @@ Public Class Frm_ctr_aper_cie
                 & "from grupos1, grupos  where grupos.nombre = ? and grupos.id = grupos1.id_grupo", ComboBox1.Text), , CursorTypeEnum.adOpenDynamic)
 
 
-                    ' For a group, each member account gets its own query and only the first
-                    ' matching open partition of that account is added, because the result is
-                    ' tested with If rather than looped.
+                    ' For a group, each member account gets its own query, and each of its open
+                    ' partitions is added, as in the view without a group.
                     While Not rst_gr.EOF
                         rst_aper = New Recordset
                         If est_num_opr > 0 Then
@@ -119,12 +118,13 @@ Public Class Frm_ctr_aper_cie
                                  & " apr_st.cuenta_mst = cli_st.cuenta and apr_st.apertura = '1' and apr_st.cuenta_mst = ?", rst_gr.Fields("cuenta_mst").Value.ToString), , CursorTypeEnum.adOpenDynamic)
                         End If
 
-                        If Not rst_aper.EOF Then
+                        While Not rst_aper.EOF
                             Dim lista As ListViewItem = ListView1.Items.Add(rst_aper.Fields("cuenta_mst").Value.ToString)
                             lista.SubItems.Add(1).Text = rst_aper.Fields("nom_cuenta").Value.ToString
                             lista.SubItems.Add(2).Text = rst_aper.Fields("num_part").Value.ToString
                             lista.SubItems.Add(3).Text = rst_aper.Fields("particion").Value.ToString
-                        End If
+                            rst_aper.MoveNext()
+                        End While
                         rst_aper.Close()
                         rst_aper = Nothing
                         rst_gr.MoveNext()
@@ -134,7 +134,7 @@ Public Class Frm_ctr_aper_cie
                 End If
             End If
         Catch ex As Exception
-            If rst_aper.State > 0 Then
+            If rst_aper IsNot Nothing AndAlso rst_aper.State > 0 Then
                 rst_aper.Close()
                 rst_aper = Nothing
             End If
@@ -195,9 +195,9 @@ Public Class Frm_ctr_aper_cie
                     While Not rst_gr.EOF
                         rst_cierr = New Recordset
                         rst_cierr.Open(consulta("select * from cierre where cuenta_mst = ?", rst_gr.Fields("cuenta_mst").Value.ToString))
-                        ' As in the opened view, only the first cierre row per group account is
+                        ' As in the opened view, every cierre row of the group account is
                         ' considered.
-                        If Not rst_cierr.EOF Then
+                        While Not rst_cierr.EOF
                             If Not IsDBNull(rst_cierr.Fields("cierre").Value) Then
                                 If CInt(Val(rst_cierr.Fields("cierre").Value.ToString)) > 0 Then
                                     If Val(Frmmon.Label12.Text) > 0 Then
@@ -221,7 +221,8 @@ Public Class Frm_ctr_aper_cie
 16:
                                 End If
                             End If
-                        End If
+                            rst_cierr.MoveNext()
+                        End While
                         rst_cierr.Close()
                         rst_cierr = Nothing
                         rst_gr.MoveNext()
@@ -231,7 +232,7 @@ Public Class Frm_ctr_aper_cie
                 End If
             End If
         Catch ex As Exception
-            If rst_cierr.State > 0 Then
+            If rst_cierr IsNot Nothing AndAlso rst_cierr.State > 0 Then
                 rst_cierr.Close()
                 rst_cierr = Nothing
             End If
@@ -290,7 +291,7 @@ Public Class Frm_ctr_aper_cie
                 rst_aper = Nothing
             End If
         Catch ex As Exception
-            If rst_aper.State > 0 Then
+            If rst_aper IsNot Nothing AndAlso rst_aper.State > 0 Then
                 rst_aper.Close()
                 rst_cli.Close()
                 rst_aper = Nothing
@@ -339,7 +340,7 @@ Public Class Frm_ctr_aper_cie
                 rst_aper = Nothing
             End If
         Catch ex As Exception
-            If rst_aper.State > 0 Then
+            If rst_aper IsNot Nothing AndAlso rst_aper.State > 0 Then
                 rst_aper.Close()
                 rst_cli.Close()
                 rst_aper = Nothing
