@@ -82,13 +82,17 @@ Public Class EventoTests
     <Fact>
     Public Sub TeclasDelEventoAbrenHistoriaZonaUsuariosHorariosYFotos()
         Const c = "6001"
-        Sql("drop table if exists hst_tellatra.t_6001historia")
+        Sql("drop database if exists hst_tellatra")
         Temporal(c, "001", "3", "E130", "ROBO")
+        ' Before any event is archived there is no archive database; the pending event still shows.
+        Dim ev = Evento(c, "001", "3")
+        Assert.Equal({"frm_dat_ev: HISTORIA - CUENTA : 6001 - CLIENTE 6001 PARTICION: 001 - CASA", "05/03/2024|10:00:00|E130|ROBO|EVENTO E130||2|1"},
+                     Abre(Sub() LlamarPrivado(ev, "frm_events_KeyDown", ev, New KeyEventArgs(Keys.F2))))
         hist_dat(c, "001", "R401", "CIERRE", "3", "CIERRE USUARIO 1", "CLIENTE 6001", "CASA", "09:00:00", "04/03/2024", "cerrado", "1", "2", "Sin Clasificar", Nothing)
         Sql("insert into zonas (cuenta_mst, num_part, zona, descripcion) values (?,?,?,?)", c, "001", "1", "PUERTA")
         Sql("insert into usuarios (cuenta_mst, num_part, usr, nombre, telefono1) values (?,?,?,?,?)", c, "001", "1", "ANA", "555")
+        Sql("insert into usuarios (cuenta_mst, num_part, usr, telefono1) values (?,?,?,?)", c, "001", "2", "556")
         Sql("insert into horario (cuenta_mst, num_part, lun_ap1, lun_ci1, vie_ap1, activo1) values (?,?,?,?,?,?)", c, "001", "08:00", "18:00", "09:00", "True")
-        Dim ev = Evento(c, "001", "3")
         Dim vistas As New List(Of String)
         For Each k In {Keys.F2, Keys.F3, Keys.F6, Keys.F7, Keys.F9}
             vistas.AddRange(Abre(Sub() LlamarPrivado(ev, "frm_events_KeyDown", ev, New KeyEventArgs(k))))
@@ -99,7 +103,7 @@ Public Class EventoTests
                       "frm_dat_ev: ZONIFICACION - CUENTA : 6001 - CLIENTE 6001 PARTICION: 001 - CASA",
                       "1|PUERTA",
                       "frm_dat_ev: USUARIOS - CUENTA : 6001 - CLIENTE 6001 PARTICION: 001 - CASA",
-                      "1|ANA|||555||||",
+                      "1|ANA|||555||||", "2||||556||||",
                       "frm_dat_ev: HORARIOS - CUENTA : 6001 - CLIENTE 6001 PARTICION: 001 - CASA",
                       "HORARIO 1: |08:00||||09:00|||True", "|18:00||||||", "HORARIO 2:|||||||", " |||||||",
                       "frm_img: Imágenes"}, vistas)

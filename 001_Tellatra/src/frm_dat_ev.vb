@@ -414,7 +414,7 @@ Public Class frm_dat_ev
                 rst_cliente.Close()
                 rst_cliente = Nothing
             End If
-            If rst_prt.State > 0 Then
+            If rst_prt IsNot Nothing AndAlso rst_prt.State > 0 Then
                 rst_prt.Close()
                 rst_prt = Nothing
             End If
@@ -658,6 +658,8 @@ Public Class frm_dat_ev
                     Dim lv1 As ListViewItem = ListView1.Items.Add(rst62.Fields("usr").Value.ToString)
                     If Not IsDBNull(rst62.Fields("nombre").Value) AndAlso rst62.Fields("nombre").Value.ToString <> "" Then
                         lv1.SubItems.Add(1).Text = rst62.Fields("nombre").Value.ToString
+                    Else
+                        lv1.SubItems.Add(1).Text = ""
                     End If
                     ' Each field from cargo onward adds one subitem, left empty when the value is
                     ' null or blank. The third column shows cargo under the CODE heading.
@@ -875,7 +877,7 @@ Public Class frm_dat_ev
 
 
             End If
-            db_n.Close()
+            If db_n.State > 0 Then db_n.Close()
             db_n = Nothing
 
 
@@ -918,7 +920,7 @@ Public Class frm_dat_ev
 
         Catch ex As Exception
             If rst84.State > 0 Then rst84.Close()
-            If rst62.State > 0 Then rst62.Close()
+            If rst62 IsNot Nothing AndAlso rst62.State > 0 Then rst62.Close()
             Err.Clear()
 
         End Try
