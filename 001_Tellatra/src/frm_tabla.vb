@@ -611,28 +611,21 @@ Public Class frm_tabla
                         Else
                             nombre = InputBox("Nombre de la Tabla", "Nombre de la Tabla")
                         End If
+                    End If
 
-                        ' The name is stored in tablas and is also copied into the nombre column
-                        ' of every code row of that table.
-                        If nombre <> "" Then
-                            rst24.Fields("nombre").Value = nombre
-                            rst24.Update()
-                            dbs.Execute("update tabla set nombre = '" & sql_txt(nombre) & "' where tabla = '" & sql_txt(ComboBox1.Text) & "'")
-                            Me.Label7.Text = nombre
-                        Else
-                            If Module1.idioma = "English" Then
-                                Me.Label7.Text = "No Name"
-                            Else
-                                Me.Label7.Text = "Sin Nombre"
-                            End If
-                        End If
+                    ' The name is stored in tablas and is also copied into the nombre column of
+                    ' every code row of that table. No, or an empty name, shows the no-name text.
+                    If nombre <> "" Then
+                        rst24.Fields("nombre").Value = nombre
+                        rst24.Update()
+                        dbs.Execute("update tabla set nombre = '" & sql_txt(nombre) & "' where tabla = '" & sql_txt(ComboBox1.Text) & "'")
+                        Me.Label7.Text = nombre
                     Else
                         If Module1.idioma = "English" Then
                             Me.Label7.Text = "No Name"
                         Else
                             Me.Label7.Text = "Sin Nombre"
                         End If
-
                     End If
                 End If
             End If
