@@ -175,9 +175,7 @@ Public Class ConsolaTests
         IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "tellatra"))
         Try
             Environment.SetEnvironmentVariable("appdata", carpeta)
-            Dim cn As New ADODB.Connection
-            cn.Open("Provider = Microsoft.Jet.OLEDB.4.0; data source=" & carpeta & "\tellatra\server.dll")
-            cn.Execute("create table serv_com(campo_srv VARCHAR(255) NULL,campo_usr VARCHAR(255) NULL,campo_port VARCHAR(255) NULL,lenguaje VARCHAR(255) NULL,justphone VARCHAR(10) NULL,campo_psw VARCHAR(255) NULL)")
+            Dim cn = ArchivoDelServidor(carpeta & "\tellatra")
             cn.Execute("insert into serv_com (campo_srv, campo_usr, campo_psw, campo_port) values ('127.0.0.1', '', 'x', '1')")
             Dim abiertos As New List(Of String)
             Using d As New Dialogos

@@ -16,9 +16,7 @@ Friend Module Entorno
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         Dim carpeta = Environ("appdata") & "\tellatra"
         IO.Directory.CreateDirectory(carpeta.Replace("\", "/"))
-        Dim cn As New ADODB.Connection
-        cn.Open("Provider = Microsoft.Jet.OLEDB.4.0; data source=" & carpeta & "\server.dll")
-        cn.Execute("create table if not exists serv_com(campo_srv VARCHAR(255) NULL,campo_usr VARCHAR(255) NULL,campo_port VARCHAR(255) NULL,lenguaje VARCHAR(255) NULL,justphone VARCHAR(10) NULL,campo_psw VARCHAR(255) NULL)")
+        Dim cn = ArchivoDelServidor(carpeta)
         cn.Execute("delete from serv_com")
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = cn
@@ -38,6 +36,13 @@ Friend Module Entorno
         operador_trn = "PRUEBA"
         listo = True
     End Sub
+
+    ''' <summary>The settings file server.dll in carpeta, opened, with the serv_com table the login reads.</summary>
+    Friend Function ArchivoDelServidor(carpeta As String) As ADODB.Connection
+        ArchivoDelServidor = New ADODB.Connection
+        ArchivoDelServidor.Open("Provider = Microsoft.Jet.OLEDB.4.0; data source=" & carpeta & "\server.dll")
+        ArchivoDelServidor.Execute("create table if not exists serv_com(campo_srv VARCHAR(255) NULL,campo_usr VARCHAR(255) NULL,campo_port VARCHAR(255) NULL,lenguaje VARCHAR(255) NULL,justphone VARCHAR(10) NULL,campo_psw VARCHAR(255) NULL)")
+    End Function
 
     Private Function Comando(texto As String, valores() As Object) As ADODB.Command
         Comando = New ADODB.Command
